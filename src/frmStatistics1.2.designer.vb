@@ -1,0 +1,64 @@
+Partial Friend Class frmStatistics1
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents lblAvgTrans As System.Windows.Forms.Label
+	Public WithEvents lblPerTrans As System.Windows.Forms.Label
+	Public WithEvents Label47 As System.Windows.Forms.Label
+	Public WithEvents Label48 As System.Windows.Forms.Label
+	Public WithEvents Label50 As System.Windows.Forms.Label
+	Public WithEvents Frame10 As System.Windows.Forms.GroupBox
+	Public WithEvents _FrameTab_1 As System.Windows.Forms.Panel
+	Public WithEvents lblFLastSell As System.Windows.Forms.Label
+	Public WithEvents Label39 As System.Windows.Forms.Label
+	Public WithEvents lblFFirstBuy As System.Windows.Forms.Label
+	Public WithEvents Label35 As System.Windows.Forms.Label
+	Public WithEvents lblFilterTrades As System.Windows.Forms.Label
+	Public WithEvents Label31 As System.Windows.Forms.Label
+	Public WithEvents fmResults As System.Windows.Forms.GroupBox
+	Public WithEvents cmdApply As System.Windows.Forms.Button
+	Public WithEvents cboPeriod As System.Windows.Forms.ComboBox
+	Public WithEvents Label12 As System.Windows.Forms.Label
+	Public WithEvents Label4 As System.Windows.Forms.Label
+	Public WithEvents Label13 As System.Windows.Forms.Label
+	Public WithEvents fmFilter As System.Windows.Forms.GroupBox
+	Public WithEvents optDisplay_0 As System.Windows.Forms.RadioButton
+	Public WithEvents optDisplay_1 As System.Windows.Forms.RadioButton
+	Public WithEvents optDisplay_2 As System.Windows.Forms.RadioButton
+	Public WithEvents Label16 As System.Windows.Forms.Label
+	Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+	Public WithEvents optType_0 As System.Windows.Forms.RadioButton
+	Public WithEvents optType_1 As System.Windows.Forms.RadioButton
+	Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+	Public WithEvents optVol_2 As System.Windows.Forms.RadioButton
+	Public WithEvents optVol_1 As System.Windows.Forms.RadioButton
+	Public WithEvents optVol_0 As System.Windows.Forms.RadioButton
+	Public WithEvents fmVolatility As System.Windows.Forms.GroupBox
+	Public WithEvents optCategory_3 As System.Windows.Forms.RadioButton
+	Public WithEvents optCategory_2 As System.Windows.Forms.RadioButton
+	Public WithEvents optCategory_1 As System.Windows.Forms.RadioButton
+	Public WithEvents optCategory_0 As System.Windows.Forms.RadioButton
+	Public WithEvents fmCategory As System.Windows.Forms.GroupBox
+	Public WithEvents lstEntrySignals As System.Windows.Forms.ListBox
+	Public WithEvents lblEntrySignals As System.Windows.Forms.Label
+	Public WithEvents fmAdFilter As System.Windows.Forms.GroupBox
+	Public WithEvents _FrameTab_5 As System.Windows.Forms.Panel
+	Public WithEvents opyAnalyse_2 As System.Windows.Forms.RadioButton
+	Public WithEvents opyAnalyse_1 As System.Windows.Forms.RadioButton
+	Public WithEvents opyAnalyse_0 As System.Windows.Forms.RadioButton
+	Public WithEvents fmAnalyseBy As System.Windows.Forms.GroupBox
+	Public WithEvents lvAnAllTrades As System.Windows.Forms.ListView
+	Public WithEvents lvAnProfitTrades As System.Windows.Forms.ListView
+	Public WithEvents lvAnLossTrades As System.Windows.Forms.ListView
+	Public WithEvents Label32 As System.Windows.Forms.Label
+	Public WithEvents lblProfitTrades As System.Windows.Forms.Label
+	Public WithEvents Label30 As System.Windows.Forms.Label
+	Public WithEvents _FrameTab_4 As System.Windows.Forms.Panel
+	Public WithEvents cmdEdit As System.Windows.Forms.Button
+	Public WithEvents lvClosedTrades As System.Windows.Forms.ListView
+	Public WithEvents lvTradeSeq As System.Windows.Forms.ListView
+	Public WithEvents lblDetails As System.Windows.Forms.Label
+	Public WithEvents Label33 As System.Windows.Forms.Label
+	Public WithEvents _FrameTab_0 As System.Windows.Forms.Panel
+	Public WithEvents cmdSave As System.Windows.Forms.Button
+#End Region
+End Class
