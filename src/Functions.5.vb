@@ -1,6 +1,6 @@
 Imports EntityLayerTM
 
-Partial Public Module Functions
+Partial Module Functions
 
     Public Function GetInterest(ByVal lBuyID As Integer, ByRef dSellDate As Date, ByVal lSellQty As Integer) As Double
 

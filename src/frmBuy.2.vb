@@ -8,7 +8,6 @@ Imports EntityLayerTM
 Partial Friend Class frmBuy
     Inherits System.Windows.Forms.Form
 
-    Dim m_PosSizeStructure As PositionSizeFields = New PositionSizeFields
 
 #Region "Constructors"
     ''' <summary>

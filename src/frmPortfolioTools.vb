@@ -133,7 +133,7 @@ Friend Class frmPortfolioTools
         Dim iObj As CFDRiskWarning
         Dim frm As frmRiskWarning
 
-        If NumberOfPortfoliosExceeded() = True Then Exit Sub
+        If clsGALDEVIOLite.NumberOfPortfoliosExceeded() = True Then Exit Sub
 
         If File.Exists(Path.Combine(g_sDBLocation, "TrademasterIsLocked.DoNotDelete")) = True Then
             MessageBox.Show("This action is not permitted due to the existence of a lock file.", "Importing not permitted", MessageBoxButtons.OK, MessageBoxIcon.Warning)

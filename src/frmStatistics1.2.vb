@@ -16,6 +16,7 @@ Partial Friend Class frmStatistics1
     Dim dLastSell As Date = Today.Date
     Dim iChartCount As Integer = 0
     Dim QuickInfoView As UCQuickView = New UCQuickView()
+    Dim SCX As AxSTOCKCHARTXLib.AxStockChartX
 
     Public Sub New()
         ' m_FormLoad is True only while InitializeComponent runs, so anything that reads it can

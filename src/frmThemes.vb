@@ -11,6 +11,7 @@ Partial Friend Class frmThemes
     Private sFileName As String
     Dim bOnLoad As Boolean = True
     Dim sInitialTheme As String
+    Dim SCX As AxSTOCKCHARTXLib.AxStockChartX
 
     Public Sub New(ByRef _SCX As AxSTOCKCHARTXLib.AxStockChartX)
         MyBase.New()

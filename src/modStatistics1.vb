@@ -61,7 +61,7 @@ Module modStatistics1
 
         ' Sorting must come after loading and before the summary, since the summary walks
         ' ClosedTradeInfo in order and reaches m_tTrades through arrPos.
-        If GetRecords(frm, dStartDate, dEndDate, bClosedTrade, pb) Then
+        If GetClosedRecords(frm, dStartDate, dEndDate, bClosedTrade, pb) Then
             Dim q As New clsArraySort
             Array.Sort(ClosedTradeInfo, q)
             GetSummaryAndChartValues()

@@ -326,7 +326,7 @@ Partial Module modUtil
 
             ' Months step by 31 and years by 400, so a later date always gives a larger number.
             ' Example: 15 March 2010 gives 15 + 93 + 44000 = 44108.
-            iDateCalc = Day(dDateIn) + (31 * Month(dDateIn)) + ((Year(dDateIn) - 1900) * 400)
+            iDateCalc = DateAndTime.Day(dDateIn) + (31 * Month(dDateIn)) + ((Year(dDateIn) - 1900) * 400)
 
         End If
 

@@ -1,5 +1,5 @@
 Public Class clsStockChartX
-
+    Public StockChartX As AxSTOCKCHARTXLib.AxStockChartX
 End Class
 ''' <summary>
 ''' Builds a short Windows name from Environment.OSVersion. An unrecognised platform or version
