@@ -380,7 +380,7 @@ Partial Friend Class frmPortProfile
             lPrevPortfolioID = tPortSettings.PortfolioID
             sPrevPortfolioName = tPortSettings.PortfolioName
         End If
-        OpenPortfolioProfileXMLFile(0, OpenFileDialog1, True, "Select a Profile to Import", "", blnCancel)
+        OpenPortfolioProfileXMLFile(0, OpenFileDialog1, True, "Select a Profile to Import", "", blnCancel, Enumerators.XMLType.PortfolioAndProfileSettings)
         ' The import goes on only when blnCancel comes back True. Any other result leaves the form
         ' as it was.
         If Not blnCancel Then

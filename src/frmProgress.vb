@@ -8,6 +8,13 @@ Partial Friend Class frmProgress
     Dim m_LV As System.Windows.Forms.ListView
     Dim ExportingLV As Boolean = False
     Dim ClipboardContent As String
+    ' The chart export settings that the chart constructor stores for ExportToExcel.
+    Private Structure UDTChartExport
+        Dim SCX As AxSTOCKCHARTXLib.AxStockChartX
+        Dim UpperLimit As Integer
+        Dim ExportChart As Integer
+    End Structure
+    Dim tCharts As UDTChartExport
 
     ''' <summary>
     ''' Every constructor enables Timer1, so the job runs on the first tick after the form is shown
