@@ -36,15 +36,9 @@ Public Class CFDRiskWarning
     ''' DBName must be set before calling.
     ''' </summary>
     Public Sub ExecuteNonQuery(ByVal strSQL As String)
-        Dim dbConn As String
-        dbConn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _dbName & _
-                 ";User Id=admin;Password=;"
-        Dim cn As New OleDbConnection(dbConn)
-        Dim cmd As New OleDbCommand(strSQL, cn)
+        Dim cn As DAO.Database = New DAO.DBEngine().OpenDatabase(_dbName)
 
-        cn.Open()
-        cmd.CommandType = CommandType.Text
-        cmd.ExecuteNonQuery()
+        cn.Execute(strSQL)
         cn.Close()
     End Sub
 

@@ -15,18 +15,19 @@ Public Class HedgeCalculations
 
     Function GetDataTable(ByVal strSQL As String) As DataTable
         Try
-            Dim StrConnect As String
-            Dim ConnectDb As System.Data.OleDb.OleDbConnection
-            Dim DataAdapt As System.Data.OleDb.OleDbDataAdapter
+            Dim ConnectDb As DAO.Database
+            Dim DataAdapt As DAO.Recordset
             Dim DataTbl As New System.Data.DataTable
 
             ' On any error this shows a message box and returns Nothing instead of throwing.
-            StrConnect = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _dbName & ";User Id=admin;Password=;"
-            ConnectDb = New System.Data.OleDb.OleDbConnection(StrConnect)
-            DataAdapt = New System.Data.OleDb.OleDbDataAdapter(strSQL, ConnectDb)
-            DataAdapt.Fill(DataTbl)
+            ConnectDb = New DAO.DBEngine().OpenDatabase(_dbName)
+            DataAdapt = ConnectDb.OpenRecordset(strSQL)
+            For Each fld As DAO.Field In DataAdapt.Fields : DataTbl.Columns.Add(fld.Name, GetType(Object)) : Next
+            Do Until DataAdapt.EOF
+                DataTbl.Rows.Add((From fld As DAO.Field In DataAdapt.Fields Select fld.Value).ToArray())
+                DataAdapt.MoveNext()
+            Loop
             ConnectDb.Close()
-            DataAdapt.Dispose()
             Return DataTbl
 
         Catch ex As Exception
@@ -39,16 +40,10 @@ Public Class HedgeCalculations
     ''' There is no Catch here, so errors reach the caller.
     ''' </summary>
     Sub ExecuteNonQuery(ByVal strSQL As String)
-        Dim StrConnect As String
-        Dim ConnectDB As System.Data.OleDb.OleDbConnection
-        Dim CMD As System.Data.OleDb.OleDbCommand
+        Dim ConnectDB As DAO.Database
 
-        StrConnect = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _dbName & ";User Id=admin;Password=;"
-        ConnectDB = New System.Data.OleDb.OleDbConnection(StrConnect)
-        CMD = New System.Data.OleDb.OleDbCommand(strSQL, ConnectDB)
-        ConnectDB.Open()
-        CMD.CommandType = CommandType.Text
-        CMD.ExecuteNonQuery()
+        ConnectDB = New DAO.DBEngine().OpenDatabase(_dbName)
+        ConnectDB.Execute(strSQL)
         ConnectDB.Close()
     End Sub
 
