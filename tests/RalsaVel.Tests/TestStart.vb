@@ -1,0 +1,108 @@
+Imports System.IO
+Imports System.Reflection
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' Starts the program the way frmMainSplash does, behind the licence check, on a fresh database
+''' made from src/TradeMaster.sql in a temporary folder and on the price stand-in's sample folder.
+''' </summary>
+Public Module TestStart
+
+    Public ReadOnly RepoRoot As String = FindRepoRoot()
+
+    Private Function FindRepoRoot() As String
+        Dim folder As String = Path.GetDirectoryName(GetType(TestStart).Assembly.Location)
+        Do Until File.Exists(Path.Combine(folder, "RalsaVel.sln"))
+            folder = Path.GetDirectoryName(folder)
+        Loop
+        Return folder
+    End Function
+
+    ''' <summary>
+    ''' A new database file made from src/TradeMaster.sql, as the start command makes it.
+    ''' </summary>
+    Public Function NewDatabase() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "RalsaVelTest" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        ' The program joins its paths with backslashes (MONO_IOMAP=all lets them work).
+        Dim dbFile As String = folder & "\TradeMaster.mdb"
+        Using cn As New SqliteConnection("Data Source=" & dbFile.Replace("\", "/"))
+            cn.Open()
+            Using cmd As New SqliteCommand(File.ReadAllText(Path.Combine(RepoRoot, "src", "TradeMaster.sql")), cn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Return dbFile
+    End Function
+
+    ''' <summary>
+    ''' Opens and upgrades the database through the program's own code, then loads the settings and
+    ''' the price lists. The licence would enable the exchanges; here the test does it.
+    ''' </summary>
+    Public Function StartProgram(Optional ByVal dbFile As String = Nothing) As String
+        If dbFile Is Nothing Then dbFile = NewDatabase()
+        Environment.SetEnvironmentVariable("RALSAVEL_PRICEDATA", Path.Combine(RepoRoot, "stubs", "PriceData"))
+        g_sAppData = dbFile.Substring(0, dbFile.LastIndexOf("\"))
+        If Not CheckDBIsOK(False, dbFile) Then Throw New InvalidOperationException("CheckDBIsOK failed on " & dbFile)
+        CleanMiscTable()
+        If Not InitApp() Then Throw New InvalidOperationException("InitApp failed")
+
+        ListExchanges.Clear()
+        ListExchanges.Add(New ExchangeInformation With {.ExchangeName = "XASX", .MarketID = 10, .ExchangeEnabled = True})
+        g_NorgateDBLocation = New pdu.dataapi.Utils().NgdbBinPath
+        ngDB = New pdu.dataapi.PduApi(g_NorgateDBLocation)
+        g_EquitiesList.Clear()
+        g_IndicesList.Clear()
+        Dim worker As New ComponentModel.BackgroundWorker With {.WorkerReportsProgress = True}
+        LoadNorgateData(worker)
+        Return dbFile
+    End Function
+
+    ''' <summary>
+    ''' One value read straight from the database file, for checking what a job left behind.
+    ''' </summary>
+    Public Function ReadValue(ByVal dbFile As String, ByVal sql As String) As Object
+        Using cn As New SqliteConnection("Data Source=" & dbFile.Replace("\", "/"))
+            cn.Open()
+            Using cmd As New SqliteCommand(sql, cn)
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Answers the message boxes that the code under test shows (Mono's MessageBox is a Form):
+    ''' each one's text is kept in Texts, and it is closed with the button whose caption is next in
+    ''' Answers, or with its first button.
+    ''' </summary>
+    Public Class MessageBoxAnswerer
+        Implements IDisposable
+
+        Public ReadOnly Texts As New List(Of String)
+        Public ReadOnly Answers As New Queue(Of String)
+        Private WithEvents m_Timer As New Timer With {.Interval = 50, .Enabled = True}
+
+        Public Sub New(ByVal ParamArray answers() As String)
+            For Each answer As String In answers
+                Me.Answers.Enqueue(answer)
+            Next
+        End Sub
+
+        Private Sub m_Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_Timer.Tick
+            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                Dim textField As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                If textField Is Nothing OrElse Not frm.Visible Then Continue For
+                Texts.Add(CStr(textField.GetValue(frm)))
+                Dim buttons() As Button = CType(frm.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), Button())
+                Dim caption As String = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+                Dim chosen As Button = buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso (caption Is Nothing OrElse b.Text.Replace("&", "") = caption))
+                chosen.PerformClick()
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            m_Timer.Dispose()
+        End Sub
+    End Class
+
+End Module
