@@ -118,8 +118,8 @@ Namespace Enumerators
     Public Enum OperationType
         SaveNew
         Modify
-        AddNewFeeGroup
-        EditExistingFeeGroup
+        AddNewFeeGroup = SaveNew
+        EditExistingFeeGroup = Modify
     End Enum
 
     Public Enum ShareCategoryType

@@ -44,7 +44,7 @@ Public Enum TransactionValidationTypeCodes
 End Enum
 
 Public Enum enumTreeViewIcon
-    tvwBuy = 0
+    tvwBuy = 2
 End Enum
 
 ''' <summary>

@@ -254,7 +254,7 @@ Partial Module Functions
 
         sw.Close()
         ' The file opens in whatever program Windows associates with .csv.
-        Process.Start(g_ALTALIXMyDocsFolder & "\RalsaVel\Temp\" & sFileName & ".csv")
+        WindowsShell.Open(g_ALTALIXMyDocsFolder & "\RalsaVel\Temp\" & sFileName & ".csv")
 
     End Sub
     Public Function CheckDBIsOK(ByRef bOnStartup As Boolean, ByRef sDBLocation As String) As Boolean
@@ -400,7 +400,8 @@ Partial Module Functions
         OpenFileDialog1.Title = "Select GALDEVIO3 TradeMaster Database"
 
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            Return OpenFileDialog1.FileName
+            ' Callers split the path at its last backslash, so it is returned with backslashes.
+            Return OpenFileDialog1.FileName.Replace(IO.Path.DirectorySeparatorChar, "\"c)
         Else
             Return ""
         End If

@@ -156,6 +156,7 @@ Partial Module Functions
             m.CurrencySymbol = rec.Fields("CurrencySymbol").Value
             m.MarketID = rec.Fields("MarketID").Value
             m.MarketName = rec.Fields("MarketName").Value
+            m.Exchange = m.MarketName
             lMarkets.Add(m)
             rec.MoveNext()
 

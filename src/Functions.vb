@@ -15,9 +15,6 @@ Partial Module Functions
 
     Public m_nProcessType As Integer
 
-    Public Declare Function BmpToJpeg Lib "Bmp2Jpeg.dll" (ByVal bmpFileName As String, _
-    ByVal JpegFilename As String, ByVal CompressQuality As Short) As Short
-
     ''' <summary>
     ''' Swaps the last three characters for "jpg", so a path like "C:\Charts\a.bmp" becomes
     ''' "C:\Charts\a.jpg". This assumes a three-letter extension, and a path shorter than three

@@ -402,7 +402,7 @@ Friend Class frmAdjust
 
     End Sub
 
-    Private Function GetAdjustmentDate() As Date
+    Friend Function GetAdjustmentDate() As Date
 
         Select Case TabControl1.SelectedIndex
             Case 0

@@ -162,6 +162,7 @@ Partial Public Class frmAdjustView
 
 		If fAdjust.DialogResult = System.Windows.Forms.DialogResult.OK Then
 
+            dAdjustDate = fAdjust.GetAdjustmentDate()
             If dAdjustDate < FirstAdjustmentDate Then
 
                 FirstAdjustmentDate = dAdjustDate

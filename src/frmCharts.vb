@@ -81,7 +81,7 @@ Friend Class frmCharts
         ' Slot 0 of tDefaultCharts is never used; charts are read from index 1.
         ReDim tDefaultCharts(0)
         ' A saved layout replaces the default set of charts.
-        If FileExists(g_sDBLocation & "\charts\" & tPortSettings.PortfolioName & "_layout.scx") Then
+        If FileExists(g_sDBLocation & "\Charts\" & tPortSettings.PortfolioName & "_layout.scx") Then
             LoadChartLayout()
         Else
             AddDefaultCharts()
@@ -1002,7 +1002,7 @@ Friend Class frmCharts
                 SaveChartLayout()
             Case "delete_layout"
                 ' Only the file is removed; the current chart and tDefaultCharts stay as they are.
-                If FileExists(g_sDBLocation & "\charts\" & tPortSettings.PortfolioName & "_layout.scx") Then File.Delete(g_sDBLocation & "\charts\" & tPortSettings.PortfolioName & "_layout.scx")
+                If FileExists(g_sDBLocation & "\Charts\" & tPortSettings.PortfolioName & "_layout.scx") Then File.Delete(g_sDBLocation & "\Charts\" & tPortSettings.PortfolioName & "_layout.scx")
             Case "restore_layout"
                 ' Rebuilds from tDefaultCharts, which was read when the form was created; a layout
                 ' saved since then is not reread here.
@@ -1308,10 +1308,10 @@ Friend Class frmCharts
 
         If Not mLogMode.Checked Then
             mLogMode.Checked = True
-            StockChartX1.ScaleType = STOCKCHARTXLib.ScaleType.stLinearScale
+            StockChartX1.ScaleType = STOCKCHARTXLib.ScaleType.stSemiLogScale
         Else
             mLogMode.Checked = False
-            StockChartX1.ScaleType = STOCKCHARTXLib.ScaleType.stSemiLogScale
+            StockChartX1.ScaleType = STOCKCHARTXLib.ScaleType.stLinearScale
         End If
 
         ResetMenu()

@@ -110,7 +110,7 @@ Friend Class frmMainSplash
     End Sub
 
     Private Sub lblWebsite_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblWebsite.Click
-        Call System.Diagnostics.Process.Start("http://www.fabrikam.example/")
+        Call WindowsShell.Open("http://www.fabrikam.example/")
     End Sub
 
     Private Sub Picture1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Picture1.Click
@@ -254,10 +254,10 @@ Friend Class frmMainSplash
             ' check that the user is registered
             If Not CheckRegistrationInfo() Then
 
-                ' Quits the application when activation is not found. The timer is already
-                ' running, but LoadData cannot start because b_LoadData is still False.
+                ' Quits the application when activation is not found, through OnEnd as closing
+                ' frmSplash does (Mono's Application.Exit raises no FormClosed).
                 MessageBox.Show("GALDEVIO3 TradeMaster is not currently activated on this computer. To enable access to GALDEVIO3 TradeMaster please download, install and activate Beyond Charts.", "Not Registered", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                System.Windows.Forms.Application.Exit()
+                OnEnd()
                 CheckStartUpOptions = False
                 Exit Function
 

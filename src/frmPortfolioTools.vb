@@ -12,18 +12,6 @@ Friend Class frmPortfolioTools
   Private sExchange As String
 
 #Region "Tortedex Code"
-	Private Declare Function InternetCloseHandle Lib "wininet.dll" (ByVal hInet As Integer) As Short
-
-	Private Declare Function InternetConnect Lib "wininet.dll"  Alias "InternetConnectA"(ByVal hInternetSession As Integer, ByVal sServerName As String, ByVal nServerPort As Short, ByVal sUserName As String, ByVal sPassword As String, ByVal lService As Integer, ByVal lFlags As Integer, ByVal lContext As Integer) As Integer
-
-	Private Declare Function InternetOpen Lib "wininet.dll"  Alias "InternetOpenA"(ByVal sAgent As String, ByVal lAccessType As Integer, ByVal sProxyName As String, ByVal sProxyBypass As String, ByVal lFlags As Integer) As Integer
-
-	Private Declare Function FtpSetCurrentDirectory Lib "wininet.dll"  Alias "FtpSetCurrentDirectoryA"(ByVal hFtpSession As Integer, ByVal lpszDirectory As String) As Boolean
-
-	Private Declare Function FtpGetCurrentDirectory Lib "wininet.dll"  Alias "FtpGetCurrentDirectoryA"(ByVal hFtpSession As Integer, ByVal lpszCurrentDirectory As String, ByRef lpdwCurrentDirectory As Integer) As Integer
-
-	Private Declare Function FtpPutFile Lib "wininet.dll"  Alias "FtpPutFileA"(ByVal hConnect As Integer, ByVal lpszLocalFile As String, ByVal lpszNewRemoteFile As String, ByVal dwFlags As Integer, ByVal dwContext As Integer) As Boolean
-
 	Const FTP_TRANSFER_TYPE_UNKNOWN As Integer = &H0
 	Const INTERNET_DEFAULT_FTP_PORT As Short = 21 '/ Default FTP port
 	Const INTERNET_SERVICE_FTP As Short = 1

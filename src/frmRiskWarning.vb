@@ -54,7 +54,7 @@ Public Class frmRiskWarning
     Private Sub rtbRiskWarning_LinkClicked(sender As Object, e As System.Windows.Forms.LinkClickedEventArgs) Handles rtbRiskWarning.LinkClicked
 
         ' The shell opens the link text with its default handler.
-        Process.Start(e.LinkText)
+        WindowsShell.Open(e.LinkText)
 
     End Sub
 

@@ -364,7 +364,7 @@ Friend Class frmSplash
         ' folder to open.
         System.IO.Directory.CreateDirectory(g_sDBLocation)
 
-        System.Diagnostics.Process.Start(g_sDBLocation)
+        WindowsShell.Open(g_sDBLocation)
 
     End Sub
 
@@ -557,7 +557,7 @@ Friend Class frmSplash
         frmScanImporter.ShowDialog()
     End Sub
     Public Sub mmuInstallLocation_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mmuInstallLocation.Click
-        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath)
+        WindowsShell.Open(My.Application.Info.DirectoryPath)
     End Sub
 
     Public Sub mmuMM2Location_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mmuGPSLocation.Click
@@ -1224,7 +1224,7 @@ Friend Class frmSplash
 #End Region
 
     Private Sub lblLiteUpgrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblLiteUpgrade.Click
-        Process.Start("http://www.tradingvendor.example/au/contact")
+        WindowsShell.Open("http://www.tradingvendor.example/au/contact")
     End Sub
 
     Private Sub lblLiteUpgrade_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblLiteUpgrade.MouseHover

@@ -53,7 +53,6 @@ Partial Friend Class frmStatistics1
 
     Private Sub cmdApply_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdApply.Click
         Dim i As Integer
-        Dim frmProgressTime As New frmProgress
         ' Validation runs before ClosedInfo is touched, so a rejected Apply leaves the previous
         ' filter intact.
         If lstEntrySignals.SelectedItems.Count = 0 Then
@@ -148,7 +147,9 @@ Partial Friend Class frmStatistics1
                 m_nProcessType = EnumProcessType.eOpenClosed
             End If
         End If
-        ' The dialog is modal; ProgressBarComplete is read only after it closes.
+        ' The dialog is modal; ProgressBarComplete is read only after it closes. It is made only
+        ' now, as its timer starts the job as soon as it exists, whether shown or not.
+        Dim frmProgressTime As New frmProgress
         frmProgressTime.ShowDialog()
 
         ' Summary, lists and charts refresh only when the progress run reports completion.

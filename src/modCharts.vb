@@ -1156,7 +1156,7 @@ ErrorHandler:
         wFile1.Close()
 
         ' Opens the CSV with whatever program is associated with .csv files.
-        Process.Start(g_ALTALIXMyDocsFolder & "\RalsaVel\Temp\" & sParam & ".csv")
+        WindowsShell.Open(g_ALTALIXMyDocsFolder & "\RalsaVel\Temp\" & sParam & ".csv")
 
     End Sub
 

@@ -315,7 +315,7 @@ Partial Module modUtil
         ReDim tPSells(0)
         ' Day and month are both 01, so this date parses the same under either date order. With
         ' Today as the end, the range covers all buys up to now.
-        Call GetPartialSells(lCount, tPSells, tPDetails, fCosts, fInterest, CDate("01/01/1901"), Today, False)
+        Call GetPartialSells(lCount, tPSells, tPDetails, fCosts, fInterest, CDate("01/01/1901"), Today.Date, False)
 
         ' A UBound of 0 means no sell was added.
         If UBound(tPSells) = 0 Then Exit Sub

@@ -466,14 +466,14 @@ Partial Module modUtil
 
     Public Sub GetGALDEVIOHelp()
 
-        ' The help file is expected in the application's start folder. Process.Start opens it with
+        ' The help file is expected in the application's start folder. The shell opens it with
         ' the viewer associated with the file type.
         Dim sHelpFilename As String = Application.StartupPath & "\TradeMasterHelp.chm"
         If Not FileExists(sHelpFilename) Then
             MsgBox("Could not locate the GALDEVIO3 TradeMaster help file." & vbLf & vbLf & "Please reinstall the software to obtain the help file.", MsgBoxStyle.Information)
             Exit Sub
         Else
-            Process.Start(sHelpFilename)
+            WindowsShell.Open(sHelpFilename)
         End If
 
     End Sub

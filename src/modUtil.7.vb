@@ -38,8 +38,8 @@ Partial Module modUtil
         sBCWatchListPath = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\BeyondCharts\WatchLists\"
         If g_GPSFound = True And System.IO.Directory.Exists(sGPSWatchListPath) = False Then My.Computer.FileSystem.CreateDirectory(sGPSWatchListPath)
         If g_BCFound = True And System.IO.Directory.Exists(sBCWatchListPath) = False Then My.Computer.FileSystem.CreateDirectory(sBCWatchListPath)
-        If g_GPSFound = True And System.IO.Directory.Exists(g_GPSApplicationDataFolder & "\Watchlists\") = False Then My.Computer.FileSystem.CreateDirectory(g_GPSApplicationDataFolder & "\Watchlists\")
-        If g_BCFound = True And System.IO.Directory.Exists(g_BCApplicationDataFolder & "\Watchlists\") = False Then My.Computer.FileSystem.CreateDirectory(g_BCApplicationDataFolder & "\Watchlists\")
+        If g_GPSFound = True And System.IO.Directory.Exists(g_GPSApplicationDataFolder & "\WatchLists\") = False Then My.Computer.FileSystem.CreateDirectory(g_GPSApplicationDataFolder & "\WatchLists\")
+        If g_BCFound = True And System.IO.Directory.Exists(g_BCApplicationDataFolder & "\WatchLists\") = False Then My.Computer.FileSystem.CreateDirectory(g_BCApplicationDataFolder & "\WatchLists\")
 
         sGPSWatchList = sGPSWatchListPath & "SPATM - " & tPortSettings.SeriesName & ".watch"
         sBCWatchList = sBCWatchListPath & "SPATM - " & tPortSettings.SeriesName & ".watch"
@@ -136,8 +136,8 @@ Partial Module modUtil
         sBCWatchListPath = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\BeyondCharts\WatchLists\"
         If g_GPSFound = True And System.IO.Directory.Exists(sGPSWatchListPath) = False Then My.Computer.FileSystem.CreateDirectory(sGPSWatchListPath)
         If g_BCFound = True And System.IO.Directory.Exists(sBCWatchListPath) = False Then My.Computer.FileSystem.CreateDirectory(sBCWatchListPath)
-        If g_GPSFound = True And System.IO.Directory.Exists(g_GPSApplicationDataFolder & "\Watchlists\") = False Then My.Computer.FileSystem.CreateDirectory(g_GPSApplicationDataFolder & "\Watchlists\")
-        If g_BCFound = True And System.IO.Directory.Exists(g_BCApplicationDataFolder & "\Watchlists\") = False Then My.Computer.FileSystem.CreateDirectory(g_BCApplicationDataFolder & "\Watchlists\")
+        If g_GPSFound = True And System.IO.Directory.Exists(g_GPSApplicationDataFolder & "\WatchLists\") = False Then My.Computer.FileSystem.CreateDirectory(g_GPSApplicationDataFolder & "\WatchLists\")
+        If g_BCFound = True And System.IO.Directory.Exists(g_BCApplicationDataFolder & "\WatchLists\") = False Then My.Computer.FileSystem.CreateDirectory(g_BCApplicationDataFolder & "\WatchLists\")
 
         sGPSWatchList = sGPSWatchListPath & "SPATM - Prospects_" & ProspectType & ".watch"
         sBCWatchList = sBCWatchListPath & "SPATM - Prospects_" & ProspectType & ".watch"

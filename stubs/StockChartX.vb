@@ -391,7 +391,10 @@ Namespace AxSTOCKCHARTXLib
                 Using g As Graphics = Graphics.FromImage(bmp)
                     Draw(g)
                 End Using
-                bmp.Save(fileName, Imaging.ImageFormat.Bmp)
+                ' Written through a managed stream, which takes the program's backslash paths.
+                Using file As IO.Stream = IO.File.Create(fileName)
+                    bmp.Save(file, Imaging.ImageFormat.Bmp)
+                End Using
             End Using
         End Sub
 

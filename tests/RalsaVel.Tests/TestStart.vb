@@ -59,6 +59,35 @@ Public Module TestStart
     End Function
 
     ''' <summary>
+    ''' Creates a portfolio through File › New Portfolio (frmPortProfile, New_Entry): GALDEVIO3 on
+    ''' XASX with the first risk table, 1% risk, brokerage 20 or 0.1% above 20000. Returns its ID;
+    ''' it is left current with its settings loaded.
+    ''' </summary>
+    Public Function NewPortfolio(ByVal name As String) As Integer
+        Using answers As New MessageBoxAnswerer("No"), filler As New Timer With {.Interval = 50, .Enabled = True}
+            AddHandler filler.Tick,
+                Sub()
+                    Dim frm As frmPortProfile = Application.OpenForms.OfType(Of frmPortProfile)().FirstOrDefault()
+                    If frm Is Nothing OrElse frm.Timer1.Enabled Then Return
+                    filler.Stop()
+                    frm.txtPortName.Text = name
+                    frm.txtMMSeriesName.Text = name.Replace(" ", "")
+                    frm.cboSystem.SelectedItem = "GALDEVIO3"
+                    frm.cboExchange.SelectedItem = "XASX"
+                    frm.cboRiskTables.SelectedIndex = 0
+                    frm.txb_Pct_Risk.Text = "1"
+                    frm.txtRisk0.Text = "50" : frm.txtRisk1.Text = "50" : frm.txtRisk2.Text = "25"
+                    frm.txtMaxPosSize.Text = "20"
+                    frm.txb_atrve_low.Text = "1" : frm.txb_atrve_high.Text = "10" : frm.txtLiquidityMultiple.Text = "5"
+                    frm.txtBrokerage.Text = "20" : frm.txtBrokPer.Text = "0.1" : frm.txtBrokAbove.Text = "20000"
+                    frm.cmdOK.PerformClick()
+                End Sub
+            RalsaVel.My.MyProject.Forms.frmSplash.mmuFileNewPort_Click(Nothing, EventArgs.Empty)
+        End Using
+        Return tPortSettings.PortfolioID
+    End Function
+
+    ''' <summary>
     ''' One value read straight from the database file, for checking what a job left behind.
     ''' </summary>
     Public Function ReadValue(ByVal dbFile As String, ByVal sql As String) As Object
