@@ -87,7 +87,7 @@ Partial Friend Class frmPortfolioStatus
         'get the device context for the FormImage bitmap
         Dim dc2 As IntPtr = memoryGraphics.GetHdc
         'copy the form to the bitmap
-        BitBlt(dc2, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height, dc1, 0, 0, 13369376)
+        Me.DrawToBitmap(FormImage, Me.ClientRectangle)
         'release the form's device context
         frmGraphics.ReleaseHdc(dc1)
         'release the bitmap's device context.

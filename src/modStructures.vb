@@ -198,7 +198,7 @@ Module modStructures
         Dim arrPos As Integer
         Dim BuyID As Integer
         Dim HedgeCycle As Integer
-        Dim HedgeFactor As Integer
+        Dim HedgeFactor As Double
         Dim ShareName As String '      ASX Codes Project
     End Structure
     Public Structure UDTClosedTradeInfo

@@ -61,9 +61,9 @@ Public Module TestStart
     ''' <summary>
     ''' Creates a portfolio through File › New Portfolio (frmPortProfile, New_Entry): GALDEVIO3 on
     ''' XASX with the first risk table, 1% risk, brokerage 20 or 0.1% above 20000. Returns its ID;
-    ''' it is left current with its settings loaded.
+    ''' it is left current with its settings loaded. start, if given, opens the form another way.
     ''' </summary>
-    Public Function NewPortfolio(ByVal name As String) As Integer
+    Public Function NewPortfolio(ByVal name As String, Optional ByVal start As Action = Nothing) As Integer
         Using answers As New MessageBoxAnswerer("No"), filler As New Timer With {.Interval = 50, .Enabled = True}
             AddHandler filler.Tick,
                 Sub()
@@ -82,7 +82,8 @@ Public Module TestStart
                     frm.txtBrokerage.Text = "20" : frm.txtBrokPer.Text = "0.1" : frm.txtBrokAbove.Text = "20000"
                     frm.cmdOK.PerformClick()
                 End Sub
-            RalsaVel.My.MyProject.Forms.frmSplash.mmuFileNewPort_Click(Nothing, EventArgs.Empty)
+            If start Is Nothing Then start = Sub() RalsaVel.My.MyProject.Forms.frmSplash.mmuFileNewPort_Click(Nothing, EventArgs.Empty)
+            start()
         End Using
         Return tPortSettings.PortfolioID
     End Function

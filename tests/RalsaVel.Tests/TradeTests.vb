@@ -1,0 +1,335 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' Jobs 16, 22, 23, 25 to 30: buying, pyramiding, selling, prospects and signals, driven through the
+''' menus and forms the user clicks.
+''' </summary>
+<TestClass()> Public Class TradeTests
+
+    ''' <summary>
+    ''' Runs Act on the first form of type T once it has been shown (its Load done), from a timer, so
+    ''' a dialog the program opens with ShowDialog can be filled in; a form Act leaves open is closed.
+    ''' </summary>
+    Friend Shared Sub WhenShown(Of T As Form)(ByVal Act As Action(Of T))
+        Dim shown As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) CBool(shown.GetValue(f)))
+                                 If frm Is Nothing Then Return
+                                 tmr.Dispose()
+                                 Try
+                                     Act(frm)
+                                 Finally
+                                     If frm.Visible Then frm.Close()
+                                 End Try
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' A new portfolio (money management for shares, risk table 1, 1% risk) given $100,000 through
+    ''' Adjustments › New, with the entry signals WCB1 and WCB2 that the risk tables name (the
+    ''' blank database lists only 'Other' and the ETF signals).
+    ''' </summary>
+    Friend Shared Function StartTrading() As String
+        Dim dbFile As String = StartProgram()
+        NewPortfolio("Trades")
+        dbRalsaVel.Execute("INSERT INTO tblGALDEVIOEntrySignals (ID, Name) VALUES (20, 'WCB1')")
+        dbRalsaVel.Execute("INSERT INTO tblGALDEVIOEntrySignals (ID, Name) VALUES (30, 'WCB2')")
+        Using New MessageBoxAnswerer()
+            Dim adjust As New frmAdjust(0, -1, False)
+            adjust.Show()
+            adjust.txtInjectAmount.Text = "100000"
+            adjust.btnOK.PerformClick()
+        End Using
+        Return dbFile
+    End Function
+
+    Friend Shared Sub FillBuy(ByVal frm As frmBuy, ByVal code As String, ByVal signal As String, ByVal atrve As String, ByVal price As String, ByVal day As Date)
+        frm.DTPicker1.Value = day
+        frm.cmbShareCode.Text = code
+        frm.cmbEntryCode.SelectedItem = signal
+        frm.txtATRVE.Text = atrve
+        frm.txtPrice.Text = price
+    End Sub
+
+    ''' <summary>
+    ''' Transactions › New Buy, filled in and committed (or saved as a prospect); returns the
+    ''' quantity the form worked out.
+    ''' </summary>
+    Friend Shared Function NewBuy(ByVal code As String, ByVal signal As String, ByVal atrve As String, ByVal price As String, ByVal day As Date, Optional ByVal save As Boolean = False) As String
+        Dim quantity As String = ""
+        Using New MessageBoxAnswerer()
+            WhenShown(Of frmBuy)(Sub(frm)
+                                     FillBuy(frm, code, signal, atrve, price, day)
+                                     quantity = frm.txtQuantity.Text
+                                     If save Then frm.cmdSave.PerformClick() Else frm.cmdCommit.PerformClick()
+                                 End Sub)
+            RalsaVel.My.MyProject.Forms.frmSplash.mmuTransBuy_Click(Nothing, EventArgs.Empty)
+        End Using
+        Return quantity
+    End Function
+
+    ''' <summary>
+    ''' Sixteen tab-separated fields, as the signal tool copies one signal (dates and prices as the
+    ''' price lists hold them).
+    ''' </summary>
+    Friend Shared Function SignalLine(ByVal assetID As Integer, ByVal code As String, ByVal signal As String, ByVal price As String, ByVal atrve As String, ByVal liquidity As String) As String
+        Return String.Join(vbTab, {CStr(assetID), "0", "2026-12-10", code, code & " Ltd", "Banks", signal, price, "LOW", "LOW", atrve, "2000000000", liquidity, "0", "False", "0"}) & vbCr
+    End Function
+
+    ''' <summary>
+    ''' Job 26: New Buy sizes the position from the portfolio value, the signal's risk and the price,
+    ''' writes tblBuys and revalues the portfolio at the latest close.
+    ''' </summary>
+    <TestMethod()> Public Sub NewBuySizesAndCommitsTheBuy()
+        Dim dbFile As String = StartTrading()
+        ' 1% of $100,000 over a risk of |1.7554 - 6.7387 x 3 + 0.5548 x 9| % of $120 a share.
+        Assert.AreEqual("61", NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#))
+        Assert.AreEqual("FBK 61 120.0 20.0 1000.0", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity || ' ' || Price || ' ' || Brokerage || ' ' || DollarRisk FROM tblBuys"))
+        Assert.AreEqual(100000 - 61 * 120 - 20 + 61 * 116.85, g_fPortfolioValue, 0.001)
+    End Sub
+
+    ''' <summary>
+    ''' Job 26: Commit without a share code shows the program's message and writes nothing.
+    ''' </summary>
+    <TestMethod()> Public Sub NewBuyWithoutShareCodeIsRefused()
+        Dim dbFile As String = StartTrading()
+        Using answers As New MessageBoxAnswerer()
+            Dim frm As New frmBuy(TransactionType.New_Entry, 0)
+            frm.Show()
+            frm.cmdCommit.PerformClick()
+            Application.DoEvents()
+            CollectionAssert.Contains(answers.Texts, "You must select a Share Code")
+            Assert.IsTrue(frm.Visible)
+            frm.Close()
+        End Using
+        Assert.AreEqual(0L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblBuys"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 27: New Pyramid › Open Trades › Pyramid adds the planned 50% of the units held.
+    ''' </summary>
+    <TestMethod()> Public Sub PyramidAddsHalfTheHolding()
+        Dim dbFile As String = StartTrading()
+        NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#)
+        tPortSettings.MaxPyramids = 2
+        Dim quantity As String = ""
+        Using New MessageBoxAnswerer()
+            WhenShown(Of frmCurrHoldings)(Sub(hold)
+                                              WhenShown(Of frmPyramid)(Sub(pyr)
+                                                                           pyr.DTPicker1.Value = #12/8/2026#
+                                                                           pyr.cmbPyrCode.SelectedItem = "WCB2"
+                                                                           pyr.txtPrice.Text = "118"
+                                                                           quantity = pyr.txtQuantity.Text
+                                                                           pyr.cmdCommit.PerformClick()
+                                                                       End Sub)
+                                              hold.cmdPyramid.PerformClick()
+                                          End Sub)
+            RalsaVel.My.MyProject.Forms.frmSplash.mmuTransPyr_Click(Nothing, EventArgs.Empty)
+        End Using
+        Assert.AreEqual("30", quantity)
+        Assert.AreEqual("30 118.0 30", ReadValue(dbFile, "SELECT p.Quantity || ' ' || p.Price || ' ' || p.PyramidSignalID FROM tblPyramids p JOIN tblBuys b ON b.ID = p.BuyID"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 28: New Lighten sells 30 of 61 (a lighten), New Sell the rest, which closes the trade.
+    ''' </summary>
+    <TestMethod()> Public Sub LightenThenSellClosesTheTrade()
+        Dim dbFile As String = StartTrading()
+        NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#)
+        tPortSettings.MaxLightens = 1
+        For Each sale In {(#12/9/2026#, "30"), (#12/11/2026#, "")}
+            Dim day As Date = sale.Item1, quantity As String = sale.Item2
+            Using New MessageBoxAnswerer()
+                WhenShown(Of frmCurrHoldings)(Sub(hold)
+                                                  WhenShown(Of frmSell)(Sub(sell)
+                                                                            sell.DTPicker1.Value = day
+                                                                            sell.cmbExitSignal.SelectedItem = "TSL"
+                                                                            sell.txtPrice.Text = "117"
+                                                                            If quantity <> "" Then sell.txtQuantity.Text = quantity
+                                                                            sell.cmdCommit.PerformClick()
+                                                                        End Sub)
+                                                  hold.cmdSell.PerformClick()
+                                              End Sub)
+                If quantity <> "" Then
+                    RalsaVel.My.MyProject.Forms.frmSplash.mmuTransLight_Click(Nothing, EventArgs.Empty)
+                Else
+                    RalsaVel.My.MyProject.Forms.frmSplash.mmuTransSell_Click(Nothing, EventArgs.Empty)
+                End If
+            End Using
+        Next
+        Assert.AreEqual("30 -1, 31 0", ReadValue(dbFile, "SELECT group_concat(Quantity || ' ' || IsLighten, ', ') FROM (SELECT * FROM tblSells ORDER BY TransactionDate)"))
+        Assert.AreEqual(True, ReadValue(dbFile, "SELECT AllSold FROM tblBuys"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 29: Save on the buy form stores a buy prospect and no trade.
+    ''' </summary>
+    <TestMethod()> Public Sub SaveOnBuyFormStoresAProspect()
+        Dim dbFile As String = StartTrading()
+        NewBuy("NWT", "WCB2", "3", "3.3", #12/1/2026#, save:=True)
+        Assert.AreEqual("1003 2250 100 30", ReadValue(dbFile, "SELECT AssetID || ' ' || Quantity || ' ' || TradeType || ' ' || GALDEVIOEntryID FROM tblProspects"))
+        Assert.AreEqual(0L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblBuys"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 30: View &amp; Edit lists the buy, edits it through the buy form, steps to its pyramid
+    ''' with Next, and Delete takes the buy with its pyramid and sell.
+    ''' </summary>
+    <TestMethod()> Public Sub ViewEditNextAndDeleteTrades()
+        Dim dbFile As String = StartTrading()
+        NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#)
+        tPortSettings.MaxPyramids = 1
+        Dim buyID As Integer = CInt(ReadValue(dbFile, "SELECT ID FROM tblBuys"))
+        Using New MessageBoxAnswerer()
+            Dim pyr As New frmPyramid(buyID, TransactionType.Add, -1)
+            pyr.Show()
+            pyr.DTPicker1.Value = #12/8/2026#
+            pyr.cmbPyrCode.SelectedItem = "WCB2"
+            pyr.txtPrice.Text = "118"
+            pyr.cmdCommit.PerformClick()
+            Dim sell As New frmSell(TransactionType.Add, buyID, -1, -1)
+            sell.Show()
+            sell.DTPicker1.Value = #12/11/2026#
+            sell.cmbExitSignal.SelectedItem = "TSL"
+            sell.txtPrice.Text = "117"
+            sell.cmdCommit.PerformClick()
+        End Using
+        Dim listed As Integer, afterNext As Integer, afterDelete As Integer, edited As Object = Nothing
+        Using answers As New MessageBoxAnswerer()
+            WhenShown(Of frmAllTrades)(Sub(all)
+                                           all.cboPeriod.SelectedIndex = 0
+                                           all.cmdApply.PerformClick()
+                                           listed = all.lvBuys.Items.Count
+                                           all.lvBuys.Items(0).Selected = True
+                                           WhenShown(Of frmBuy)(Sub(buy)
+                                                                    buy.txtComments.Text = "edited"
+                                                                    buy.cmdCommit.PerformClick()
+                                                                End Sub)
+                                           all.cmdEdit.PerformClick()
+                                           edited = ReadValue(dbFile, "SELECT Comments FROM tblBuys")
+                                           all.cmdNext.PerformClick()
+                                           afterNext = all.TabControl1.SelectedIndex
+                                           all.TabControl1.SelectedIndex = 0
+                                           all.lvBuys.Items(0).Selected = True
+                                           all.cmdDelete.PerformClick()
+                                           afterDelete = all.lvBuys.Items.Count
+                                       End Sub)
+            RalsaVel.My.MyProject.Forms.frmSplash.mmuTransEdit_Click(Nothing, EventArgs.Empty)
+            Assert.AreEqual("Transaction deleted", answers.Texts.Last())
+        End Using
+        Assert.AreEqual(1, listed)
+        Assert.AreEqual("edited", edited)
+        Assert.AreEqual(1, afterNext, "Next goes to the pyramid tab")
+        Assert.AreEqual(0, afterDelete)
+        Assert.AreEqual("0 0 0", ReadValue(dbFile, "SELECT (SELECT COUNT(*) FROM tblBuys) || ' ' || (SELECT COUNT(*) FROM tblPyramids) || ' ' || (SELECT COUNT(*) FROM tblSells)"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 22: a buy signal on the clipboard opens New Buy filled in for the next trading day; Commit
+    ''' writes the buy.
+    ''' </summary>
+    <TestMethod()> Public Sub ActOnSignalOpensTheFilledBuy()
+        Dim dbFile As String = StartTrading()
+        Clipboard.SetText(SignalLine(1002, "FBK", "WCB2", "120", "3", "50000000"))
+        Dim shown As String = ""
+        Using New MessageBoxAnswerer()
+            WhenShown(Of frmBuy)(Sub(buy)
+                                     shown = String.Join(" ", buy.cmbShareCode.Text, buy.cmbEntryCode.Text, buy.DTPicker1.Value.ToString("yyyy-MM-dd"), buy.txtQuantity.Text)
+                                     buy.cmdCommit.PerformClick()
+                                 End Sub)
+            RalsaVel.My.MyProject.Forms.frmSplash.mmuActSignal_Click(Nothing, EventArgs.Empty)
+        End Using
+        Assert.AreEqual("FBK WCB2 2026-12-11 61", shown)
+        Assert.AreEqual("FBK 61 120.0", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity || ' ' || Price FROM tblBuys"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 23: scan results become sized prospects (a pyramid for the share held, buys for the
+    ''' others, NO TRADE sizing as 0); Act On commits one buy, Save stores another.
+    ''' </summary>
+    <TestMethod()> Public Sub ScanResultsAreSizedActedOnAndSaved()
+        Dim dbFile As String = StartTrading()
+        NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#)
+        Clipboard.SetText(SignalLine(1002, "FBK", "WCB2", "121", "3", "0") & vbLf & SignalLine(1003, "NWT", "WCB2", "3.3", "3", "0") & vbLf & SignalLine(1001, "CTM", "WCB2", "42", "12", "0"))
+        Dim sizes As String = ""
+        Using New MessageBoxAnswerer()
+            WhenShown(Of frmAllProspects)(Sub(scan)
+                                              sizes = String.Join(" ", scan.lvPyramids.Items.Cast(Of ListViewItem).Concat(scan.lvBuys.Items.Cast(Of ListViewItem)).Select(
+                                                  Function(i) DirectCast(i.Tag, ProspectInformation).ShareCode & "=" & DirectCast(i.Tag, ProspectInformation).Quantity))
+                                              scan.lvBuys.Items(0).Selected = True
+                                              WhenShown(Of frmBuy)(Sub(buy) buy.cmdCommit.PerformClick())
+                                              scan.cmdAct.PerformClick()
+                                              scan.lvBuys.Items(0).Selected = True
+                                              scan.cmdDelete.PerformClick()
+                                          End Sub)
+            RalsaVel.My.MyProject.Forms.frmSplash.mmuActResults_Click(Nothing, EventArgs.Empty)
+        End Using
+        ' PV 99,787.85 after the first buy: 1% over 13.4675% of $3.30; FBK pyramids half of 61.
+        Assert.AreEqual("FBK=30 NWT=2245 CTM=0", sizes)
+        Assert.AreEqual("NWT 2245", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity FROM tblBuys WHERE AssetID = 1003"))
+        Assert.AreEqual("1001 0 The ATRVE of 12 is outside the portfolio's range of 1 to 10", ReadValue(dbFile, "SELECT AssetID || ' ' || Quantity || ' ' || Comments FROM tblProspects"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 25: Saved Prospects › Act On commits the prospect as a buy and removes it; Delete removes
+    ''' another after confirmation.
+    ''' </summary>
+    <TestMethod()> Public Sub SavedProspectsActOnAndDelete()
+        Dim dbFile As String = StartTrading()
+        NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#, save:=True)
+        NewBuy("NWT", "WCB2", "3", "3.3", #12/1/2026#, save:=True)
+        Dim listed As Integer
+        Using answers As New MessageBoxAnswerer()
+            WhenShown(Of frmAllProspects)(Sub(saved)
+                                              listed = saved.lvBuys.Items.Count
+                                              saved.lvBuys.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text = "FBK").Selected = True
+                                              WhenShown(Of frmBuy)(Sub(buy) buy.cmdCommit.PerformClick())
+                                              saved.cmdAct.PerformClick()
+                                              saved.lvBuys.Items(0).Selected = True
+                                              saved.cmdDelete.PerformClick()
+                                          End Sub)
+            RalsaVel.My.MyProject.Forms.frmSplash.mmuActPros_Click(Nothing, EventArgs.Empty)
+            CollectionAssert.Contains(answers.Texts, "Please confirm your request to delete 1 prospects")
+        End Using
+        Assert.AreEqual(2, listed)
+        Assert.AreEqual("FBK 61", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity FROM tblBuys"))
+        Assert.AreEqual(0L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblProspects"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 16: with GPS installed, Create Watch List on the open trades and on the saved prospects
+    ''' writes the .watch files into the GPS watch-list folder.
+    ''' </summary>
+    <TestMethod()> Public Sub CreateWatchListsWritesWatchFiles()
+        Dim dbFile As String = StartTrading()
+        NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#)
+        NewBuy("NWT", "WCB2", "3", "3.3", #12/1/2026#, save:=True)
+        Dim config As String = Path.Combine(Path.GetDirectoryName(dbFile.Replace("\", "/")), "config")
+        Dim oldConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
+        g_GPSFound = True
+        Try
+            Using answers As New MessageBoxAnswerer()
+                Dim hold As New frmCurrHoldings
+                hold.Show()
+                hold.btnCreateSeries.PerformClick()
+                hold.Close()
+                Dim pros As New frmAllProspects(3)
+                pros.Show()
+                pros.lvBuys.Items(0).Selected = True
+                pros.cmdSeries.PerformClick()
+                pros.Close()
+                CollectionAssert.AreEqual({"A watch list called 'SPATM - Trades' has been created.", "A watch list called 'SPATM - Prospects_Buys' has been created."}, answers.Texts)
+            End Using
+        Finally
+            g_GPSFound = False
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", oldConfig)
+        End Try
+        CollectionAssert.AreEqual({"[SECURITIES]", "1002", "[SECTORS]"}, File.ReadAllLines(Path.Combine(config, "GPS", "WatchLists", "SPATM - Trades.watch")).Skip(1).Take(3).ToArray())
+        CollectionAssert.AreEqual({"[SECURITIES]", "1003", "[SECTORS]"}, File.ReadAllLines(Path.Combine(config, "GPS", "WatchLists", "SPATM - Prospects_Buys.watch")).Skip(1).Take(3).ToArray())
+    End Sub
+
+End Class
