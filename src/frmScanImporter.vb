@@ -213,7 +213,7 @@ Public Class frmScanImporter
             ElseIf ScanImporterLogic.IsExitSignal(trade.Signal, ListExitSignals) Then
                 ' Exit rows arriving with no open positions are ignored.
                 If ListOpenBuys.Count = 0 Then Continue For
-                Dim ListCurrentBuys As New List(Of Buys)
+                Dim ListCurrentBuys As List(Of Buys) = ListOpenBuys.FindAll(Function(b) b.AssetID = trade.SecurityId)
                 If ListCurrentBuys.Count = 0 Then Continue For
                 ScanImporterLogic.SetAllSoldFlag(ListBuyTransactions, ListCurrentBuys.Item(0))
                 For Each Buy As Buys In ListCurrentBuys
@@ -313,7 +313,7 @@ Public Class frmScanImporter
 
             If ScanImporterLogic.IsEntrySignal(trade.Signal, ListEntrySignals) Then
 
-                Dim ListCurrentBuys As New List(Of Buys)
+                Dim ListCurrentBuys As List(Of Buys) = ListOpenBuys.FindAll(Function(b) b.AssetID = trade.SecurityId)
                 If ListCurrentBuys.Count = 0 Then
                     ListBuyParameters = GenericMethods.GetBuyParameters(tPortSettings, PortfolioValue, _
                                                                          trade.MarketRisk, trade.SectorRisk, _
@@ -333,7 +333,7 @@ Public Class frmScanImporter
                         End If
                     End If
                 Else
-                    ListPyramidParameters = GenericMethods.GetPyramidParameters(tPortSettings, g_fPortfolioValue, _
+                    ListPyramidParameters = GenericMethods.GetPyramidParameters(tPortSettings, PortfolioValue, _
                                             ScanImporterLogic.GetCurrentQuantity(ListCurrentBuys.Item(0), ListPyramidTransactions, _
                                               ListSellTransactions), ScanImporterLogic.GetPyramidPercenrage(ListPyramidTransactions, _
                                               ListCurrentBuys.Item(0).BuyID), trade.ActionPrice, trade.Liquidity)
@@ -353,9 +353,9 @@ Public Class frmScanImporter
 
             ElseIf ScanImporterLogic.IsPyramidSignal(trade.Signal) Then
                 'Can take pyramid
-                Dim ListCurrentBuys As New List(Of Buys)
+                Dim ListCurrentBuys As List(Of Buys) = ListOpenBuys.FindAll(Function(b) b.AssetID = trade.SecurityId)
                 If ListCurrentBuys.Count = 0 Then Continue For
-                ListPyramidParameters = GenericMethods.GetPyramidParameters(tPortSettings, g_fPortfolioValue, _
+                ListPyramidParameters = GenericMethods.GetPyramidParameters(tPortSettings, PortfolioValue, _
                                            ScanImporterLogic.GetCurrentQuantity(ListCurrentBuys.Item(0), ListPyramidTransactions, _
                                              ListSellTransactions), ScanImporterLogic.GetPyramidPercenrage(ListPyramidTransactions, _
                                              ListCurrentBuys.Item(0).BuyID), trade.ActionPrice, trade.Liquidity)
@@ -371,7 +371,7 @@ Public Class frmScanImporter
                 End If
 
             ElseIf ScanImporterLogic.IsLightenSignal(trade.Signal) Then
-                Dim ListCurrentBuys As New List(Of Buys)
+                Dim ListCurrentBuys As List(Of Buys) = ListOpenBuys.FindAll(Function(b) b.AssetID = trade.SecurityId)
                 If ListCurrentBuys.Count = 0 Then Continue For
                 If ScanImporterLogic.CanTakeLighten(tPortSettings, ListPyramidTransactions, _
                         ListSellTransactions, ListCurrentBuys.Item(0), PositionSize, trade.Signal) Then
@@ -384,7 +384,7 @@ Public Class frmScanImporter
             ElseIf ScanImporterLogic.IsExitSignal(trade.Signal, ListExitSignals) Then
                 'Can take exit
                 If ListOpenBuys.Count = 0 Then Continue For
-                Dim ListCurrentBuys As New List(Of Buys)
+                Dim ListCurrentBuys As List(Of Buys) = ListOpenBuys.FindAll(Function(b) b.AssetID = trade.SecurityId)
                 If ListCurrentBuys.Count = 0 Then Continue For
                 ' An exit sells the whole current holding, which is the buy plus pyramids less
                 ' earlier sells. It marks the buy all sold and drops it from the open list.

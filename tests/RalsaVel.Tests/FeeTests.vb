@@ -1,0 +1,251 @@
+Imports System.Reflection
+
+''' <summary>
+''' Drives the dialogs the program shows modally: each step waits until a form of its type is shown,
+''' then runs on it (a step that opens a further dialog waits there while the next steps run).
+''' </summary>
+Public Class DialogSteps
+    Implements IDisposable
+
+    Private ReadOnly Steps As New Queue(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly Timers As New List(Of Timer)
+    ' Forms whose step is still running: their next step waits until it has returned.
+    Private ReadOnly Busy As New List(Of Form)
+    Public Failure As Exception
+
+    Public Sub New()
+        NextTimer()
+    End Sub
+
+    Public Function [Then](Of T As Form)(ByVal Act As Action(Of T)) As DialogSteps
+        Steps.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) Act(DirectCast(f, T))))
+        Return Me
+    End Function
+
+    Public ReadOnly Property Done As Boolean
+        Get
+            Return Steps.Count = 0 AndAlso Failure Is Nothing
+        End Get
+    End Property
+
+    ' Mono does not re-enter a timer's Tick, so each step runs on a timer of its own.
+    Private Sub NextTimer()
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, AddressOf Tick
+        Timers.Add(t)
+        t.Start()
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        If Steps.Count = 0 Then Exit Sub
+        Dim frm As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.GetType() Is Steps.Peek().Key AndAlso Not Busy.Contains(f))
+        If frm Is Nothing Then Exit Sub
+        DirectCast(sender, Timer).Stop()
+        NextTimer()
+        Busy.Add(frm)
+        Try
+            Steps.Dequeue().Value.Invoke(frm)
+        Catch ex As Exception
+            If Failure Is Nothing Then Failure = ex
+            frm.Close()
+        Finally
+            Busy.Remove(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Clicks a control or menu item as the user would (raises its Click through OnClick).
+    ''' </summary>
+    Public Shared Sub Click(ByVal Target As Object)
+        Target.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Timers.ForEach(Sub(t) t.Dispose())
+        If Failure IsNot Nothing Then Throw New AssertFailedException("dialog step failed: " & Failure.GetBaseException().ToString(), Failure)
+    End Sub
+End Class
+
+<TestClass()> Public Class FeeTests
+
+    Private Shared Sub SetTier(ByVal frm As frmFee, ByVal Row As Integer, ByVal ParamArray Cells() As String)
+        For i As Integer = 0 To Cells.Length - 1 Step 2
+            frm.gridFeeItems.Rows(Row).Cells(Cells(i)).Value = Cells(i + 1)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Job 3: File › Fee Groups adds a group, gives its default fee a tier, copies the fee and
+    ''' calculates the fee of a trade (both fees of the top table, raised to their minimum).
+    ''' </summary>
+    <TestMethod()> Public Sub FeeGroupWithTieredFeeCalculatesFee()
+        Dim dbFile As String = StartProgram()
+        Dim splash As New frmSplash
+        Using answers As New MessageBoxAnswerer(), steps As New DialogSteps()
+            steps.Then(Of frmFeeGroups)(Sub(f) DialogSteps.Click(f.picAddGroup)) _
+                .Then(Of frmFeeNameEditor)(Sub(f)
+                                               f.txtName.Text = "Broker"
+                                               DialogSteps.Click(f.btnOK)
+                                           End Sub) _
+                .Then(Of frmFeeGroups)(Sub(f) DialogSteps.Click(f.picEdit)) _
+                .Then(Of frmFee)(Sub(f)
+                                     f.txtFeeName.Text = "Brokerage"
+                                     DialogSteps.Click(f.picAdd)
+                                     SetTier(f, 0, "Min", "19.95", "Multiplier", "0.0011")
+                                     DialogSteps.Click(f.btnOK)
+                                 End Sub) _
+                .Then(Of frmFeeGroups)(Sub(f)
+                                           DialogSteps.Click(f.picCopy)
+                                           DialogSteps.Click(f.Button1)
+                                       End Sub) _
+                .Then(Of TestFees)(Sub(f)
+                                       f.txtTradeValue.Text = "10000"
+                                       DialogSteps.Click(f.btnCalc)
+                                   End Sub) _
+                .Then(Of frmFeeGroups)(Sub(f) DialogSteps.Click(f.btnClose))
+            splash.menuFeeGroups.PerformClick()
+            Assert.IsTrue(steps.Done)
+            CollectionAssert.AreEqual({"Total fees = $39.9"}, answers.Texts)
+        End Using
+        splash.Dispose()
+        Assert.AreEqual("Broker", ReadValue(dbFile, "SELECT FeeGroupName FROM tblFeeGroups"))
+        Assert.AreEqual(2L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblFeeGroupItems i JOIN tblFees f ON f.ID = i.FeeID WHERE i.InFeeTable1 AND f.FeeName LIKE 'Brokerage%' AND f.XMLFeeItems LIKE '%<FeeMultiplier>0.0011</FeeMultiplier>%'"))
+        Assert.AreEqual(1L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblFees WHERE FeeName = 'Brokerage - Copy #1'"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 47: each item of the Brokerage menu opens the TestFees dialog, which Calculate Fee closes.
+    ''' </summary>
+    <TestMethod()> Public Sub BrokerageMenuOpensTestFees()
+        StartProgram()
+        Dim splash As New frmSplash
+        For Each item As ToolStripMenuItem In splash.BrokerageToolStripMenuItem.DropDownItems
+            Using steps As New DialogSteps()
+                steps.Then(Of TestFees)(Sub(f) DialogSteps.Click(f.btnCalc))
+                item.PerformClick()
+                Assert.IsTrue(steps.Done, item.Text)
+            End Using
+        Next
+        Assert.AreEqual(0, Application.OpenForms.OfType(Of TestFees).Count)
+        splash.Dispose()
+    End Sub
+
+    Private Shared Sub NameGroup(ByVal steps As DialogSteps, ByVal Name As String, ByVal Errors As List(Of String))
+        steps.Then(Of frmFeeNameEditor)(Sub(f)
+                                            f.txtName.Text = Name
+                                            DialogSteps.Click(f.btnOK)
+                                            If f.Visible Then
+                                                Errors.Add(f.ErrorProvider1.GetError(f.txtName))
+                                                DialogSteps.Click(f.btnCancel)
+                                            End If
+                                        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Job 3, groups: an empty or taken name is refused with the editor's own error, a group is
+    ''' renamed, and deleting it (after Yes) removes it with its items.
+    ''' </summary>
+    <TestMethod()> Public Sub GroupNamesAreCheckedRenamedAndDeleted()
+        Dim dbFile As String = StartProgram()
+        Dim frm As New frmFeeGroups
+        Dim errors As New List(Of String)
+        frm.Show()
+        Using answers As New MessageBoxAnswerer("Yes", "OK"), steps As New DialogSteps()
+            NameGroup(steps, " ", errors)
+            DialogSteps.Click(frm.picAddGroup)
+            NameGroup(steps, "Alpha", errors)
+            DialogSteps.Click(frm.picAddGroup)
+            NameGroup(steps, " alpha ", errors)
+            DialogSteps.Click(frm.picAddGroup)
+            NameGroup(steps, "Beta", errors)
+            DialogSteps.Click(frm.picEditGroup)
+            Assert.IsTrue(steps.Done)
+            CollectionAssert.AreEqual({"Please enter a Fee Group", "Fee Group name already exists"}, errors)
+            Assert.AreEqual("Beta", frm.cboFeeGroup.Text)
+            Assert.AreEqual("Beta", ReadValue(dbFile, "SELECT group_concat(FeeGroupName) FROM tblFeeGroups"))
+            Assert.AreEqual(1L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblFeeGroupItems"))
+
+            DialogSteps.Click(frm.picDeleteGroup)
+            CollectionAssert.AreEqual({"This Fee group may be allocated to a portfolio. Do you wish to delete it perminately?", "Fee Group deleted"}, answers.Texts)
+        End Using
+        Assert.AreEqual(0L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblFeeGroups"))
+        Assert.AreEqual(0L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblFeeGroupItems"))
+        Assert.IsFalse(frm.picAdd.Enabled)
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Job 3, fee tiers: an empty fee name and overlapping or open-ended middle tiers are refused with
+    ''' the fee form's own messages; the corrected tiers are saved as the fee's XML.
+    ''' </summary>
+    <TestMethod()> Public Sub FeeTiersAreCheckedBeforeSaving()
+        Dim dbFile As String = StartProgram()
+        Dim frm As New frmFeeGroups
+        frm.Show()
+        Using answers As New MessageBoxAnswerer(), steps As New DialogSteps()
+            NameGroup(steps, "Broker", New List(Of String))
+            DialogSteps.Click(frm.picAddGroup)
+            steps.Then(Of frmFee)(Sub(f)
+                                      f.txtFeeName.Text = ""
+                                      DialogSteps.Click(f.btnOK)
+                                      f.txtFeeName.Text = "Tiered"
+                                      DialogSteps.Click(f.picAdd)
+                                      DialogSteps.Click(f.picAdd)
+                                      SetTier(f, 0, "Min", "10", "Multiplier", "0.002")
+                                      SetTier(f, 1, "From", "1000", "Multiplier", "0.001")
+                                      DialogSteps.Click(f.btnOK)
+                                      SetTier(f, 0, "To", "1000")
+                                      DialogSteps.Click(f.btnOK)
+                                      SetTier(f, 1, "From", "1000.01")
+                                      DialogSteps.Click(f.btnOK)
+                                  End Sub)
+            DialogSteps.Click(frm.picEdit)
+            Assert.IsTrue(steps.Done)
+            CollectionAssert.AreEqual({"Please enter a fee name", "Only the last row can have an empty 'To' value",
+                                       "Each 'From' value must be greater than the previous rows 'To' value"}, answers.Texts)
+        End Using
+        Dim xml As String = CStr(ReadValue(dbFile, "SELECT XMLFeeItems FROM tblFees WHERE FeeName = 'Tiered'"))
+        Assert.AreEqual(2, clsFees.DeserialiseFeeItems(xml).Count)
+        Assert.AreEqual("1000.01", clsFees.DeserialiseFeeItems(xml)(1).FeeFrom)
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Job 3, Calculate Fee: when the top table's fees come to nothing the bottom table's are used
+    ''' (here a per-unit fee on the quantity); Remove takes a fee out of the group only, Delete (after
+    ''' Yes) out of the database, and an emptied top table gets a new default fee.
+    ''' </summary>
+    <TestMethod()> Public Sub BottomTableCountsWhenTopIsZeroAndFeesAreRemovedOrDeleted()
+        Dim dbFile As String = StartProgram()
+        Dim frm As New frmFeeGroups
+        frm.Show()
+        Using answers As New MessageBoxAnswerer("OK", "Yes"), steps As New DialogSteps()
+            NameGroup(steps, "Broker", New List(Of String))
+            DialogSteps.Click(frm.picAddGroup)
+            DialogSteps.Click(frm.picAddBottom)
+            steps.Then(Of frmFee)(Sub(f)
+                                      f.cboFeeType.SelectedItem = "Units Traded - Per Unit"
+                                      DialogSteps.Click(f.picAdd)
+                                      SetTier(f, 0, "Multiplier", "0.01")
+                                      DialogSteps.Click(f.btnOK)
+                                  End Sub)
+            DialogSteps.Click(frm.picEditBottom)
+            steps.Then(Of TestFees)(Sub(f)
+                                        f.txtTradeValue.Text = "5000"
+                                        f.txtQuantity.Text = "1000"
+                                        f.txtStockPrice.Text = "5"
+                                        DialogSteps.Click(f.btnCalc)
+                                    End Sub)
+            DialogSteps.Click(frm.Button1)
+            Assert.IsTrue(steps.Done)
+
+            DialogSteps.Click(frm.picRemoveBottom)
+            DialogSteps.Click(frm.picDelete)
+            CollectionAssert.AreEqual({"Total fees = $10", "This Fee may be allocated to a number of Fee Groups. Do you wish to delete it perminately?"}, answers.Texts)
+        End Using
+        Assert.AreEqual("New Fee #2,New Fee #3", ReadValue(dbFile, "SELECT group_concat(FeeName) FROM (SELECT FeeName FROM tblFees ORDER BY ID)"))
+        Assert.AreEqual("New Fee #3", ReadValue(dbFile, "SELECT group_concat(f.FeeName) FROM tblFeeGroupItems i JOIN tblFees f ON f.ID = i.FeeID"))
+        frm.Close()
+    End Sub
+
+End Class
