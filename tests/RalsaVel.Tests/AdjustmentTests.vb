@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 <TestClass()> Public Class AdjustmentTests
 
@@ -16,27 +15,6 @@ Imports System.Reflection
     Private Shared Function NextExport() As String
         g_ALTALIXMyDocsFolder = g_sAppData & "\"
         Return g_sAppData & "\RalsaVel\Temp\exports1.csv"
-    End Function
-
-    ''' <summary>
-    ''' Runs act on the form of type T once the program has shown it (it opens its forms with
-    ''' ShowDialog; Mono's Form keeps whether Shown was raised) and closes it if act left it open;
-    ''' disposing the timer stops the wait.
-    ''' </summary>
-    Private Shared Function WhenShown(Of T As Form)(ByVal act As Action(Of T)) As IDisposable
-        Dim shown As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim waiter As New Timer With {.Interval = 50, .Enabled = True}
-        AddHandler waiter.Tick, Sub()
-                                    Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso CBool(shown.GetValue(f)))
-                                    If frm Is Nothing Then Return
-                                    waiter.Stop()
-                                    Try
-                                        act(frm)
-                                    Finally
-                                        If frm.Visible Then frm.Close()
-                                    End Try
-                                End Sub
-        Return waiter
     End Function
 
     ''' <summary>

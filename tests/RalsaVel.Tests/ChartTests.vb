@@ -54,23 +54,8 @@ Imports System.Reflection
         Return dbFile
     End Function
 
-    ''' <summary>
-    ''' Runs act on the next visible form that pick accepts, from a timer, so that a dialog the program
-    ''' opens with ShowDialog can be driven; a form act leaves open is closed.
-    ''' </summary>
-    Private Shared Sub WhenShown(ByVal pick As Func(Of Form, Boolean), ByVal act As Action(Of Form))
-        Dim waiter As New Timer With {.Interval = 50, .Enabled = True}
-        AddHandler waiter.Tick, Sub()
-            Dim frm As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso pick(f))
-            If frm Is Nothing Then Return
-            waiter.Dispose()
-            Try
-                act(frm)
-            Finally
-                If frm.Visible Then frm.Close()
-            End Try
-        End Sub
-    End Sub
+    ' The steps of the window opened last; the dialogs it opens are further steps.
+    Private Shared Steps As DialogSteps
 
     ''' <summary>
     ''' Portfolio › Chart, with act run on the chart window; the pointer is moved off the chart, whose
@@ -78,19 +63,23 @@ Imports System.Reflection
     ''' </summary>
     Private Shared Sub OpenChart(ByVal act As Action(Of frmCharts))
         Cursor.Position = Point.Empty
-        WhenShown(Function(f) TypeOf f Is frmCharts, Sub(f) act(CType(f, frmCharts)))
-        Splash.mmuCharts_Click(Nothing, EventArgs.Empty)
+        Using chart As DialogSteps = WhenShown(act)
+            Steps = chart
+            Splash.mmuCharts_Click(Nothing, EventArgs.Empty)
+        End Using
     End Sub
 
     ''' <summary>Portfolio › Closed Trades, with act run on the statistics window.</summary>
     Private Shared Sub OpenClosedTrades(ByVal act As Action(Of frmStatistics1))
-        WhenShown(Function(f) TypeOf f Is frmStatistics1, Sub(f) act(CType(f, frmStatistics1)))
-        Splash.mmuStatsAllComp_Click(Nothing, EventArgs.Empty)
+        Using stats As DialogSteps = WhenShown(act)
+            Steps = stats
+            Splash.mmuStatsAllComp_Click(Nothing, EventArgs.Empty)
+        End Using
     End Sub
 
     ''' <summary>Types text into the next InputBox (a plain Form under Mono) and presses OK.</summary>
     Private Shared Sub AnswerInputBox(ByVal text As String)
-        WhenShown(Function(f) f.GetType() Is GetType(Form), Sub(f)
+        Steps.Then(Of Form)(Sub(f)
             f.Controls.OfType(Of TextBox)().First().Text = text
             CType(f.AcceptButton, Button).PerformClick()
         End Sub)
@@ -98,8 +87,7 @@ Imports System.Reflection
 
     ''' <summary>Picks item in the next chart/index list (frmInsertChart) and presses OK.</summary>
     Private Shared Sub PickChart(ByVal item As String)
-        WhenShown(Function(f) TypeOf f Is frmInsertChart, Sub(f)
-            Dim frm As frmInsertChart = CType(f, frmInsertChart)
+        Steps.Then(Of frmInsertChart)(Sub(frm)
             frm.lvwChart.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = item).Selected = True
             frm.cmdOK.PerformClick()
         End Sub)
@@ -107,7 +95,7 @@ Imports System.Reflection
 
     ''' <summary>Picks colour in the next colour dialog and presses OK.</summary>
     Private Shared Sub PickColour(ByVal dialog As ColorDialog, ByVal colour As Color)
-        WhenShown(Function(f) f.GetType().Name = "DialogForm", Sub(f)
+        Steps.Then(Function(f) f.GetType().Name = "DialogForm", Sub(f)
             dialog.Color = colour
             f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
         End Sub)
@@ -282,8 +270,7 @@ Imports System.Reflection
     <TestMethod()> Public Sub NewThemeColoursTheChartAndIsSaved()
         Dim dbFile As String = Trading()
         OpenChart(Sub(chart)
-            WhenShown(Function(f) TypeOf f Is frmThemes, Sub(f)
-                Dim frm As frmThemes = CType(f, frmThemes)
+            Steps.Then(Of frmThemes)(Sub(frm)
                 AnswerInputBox("Dark")
                 frm.cmdNewTheme.PerformClick()
                 Assert.AreEqual("Dark", frm.lstThemes.Text)
@@ -307,8 +294,7 @@ Imports System.Reflection
         Dim dbFile As String = Trading()
         Using answers As New MessageBoxAnswerer("OK", "OK", "Yes")
             OpenChart(Sub(chart)
-                WhenShown(Function(f) TypeOf f Is frmThemes, Sub(f)
-                    Dim frm As frmThemes = CType(f, frmThemes)
+                Steps.Then(Of frmThemes)(Sub(frm)
                     AnswerInputBox("Default")
                     frm.cmdNewTheme.PerformClick()
                     AnswerInputBox("Old")

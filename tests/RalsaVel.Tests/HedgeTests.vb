@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 <TestClass()> Public Class HedgeTests
 
@@ -9,26 +8,6 @@ Imports System.Reflection
     <TestCleanup()> Public Sub RestoreDocumentsFolder()
         g_ALTALIXMyDocsFolder = MyDocs
     End Sub
-
-    ''' <summary>
-    ''' Runs act on the form of type T once the program has shown it (with ShowDialog; Mono's Form
-    ''' keeps whether Shown was raised) and closes it if act left it open; disposing stops the wait.
-    ''' </summary>
-    Private Shared Function WhenShown(Of T As Form)(ByVal act As Action(Of T)) As IDisposable
-        Dim shown As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim waiter As New Timer With {.Interval = 50, .Enabled = True}
-        AddHandler waiter.Tick, Sub()
-                                    Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) CBool(shown.GetValue(f)))
-                                    If frm Is Nothing Then Return
-                                    waiter.Stop()
-                                    Try
-                                        act(frm)
-                                    Finally
-                                        If Not frm.IsDisposed AndAlso frm.Visible Then frm.Close()
-                                    End Try
-                                End Sub
-        Return waiter
-    End Function
 
     ''' <summary>
     ''' A new portfolio with 100000 injected on the first day of the prices (Adjustments › New).

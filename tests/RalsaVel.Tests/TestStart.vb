@@ -135,4 +135,84 @@ Public Module TestStart
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Drives the dialogs the program shows modally: each step waits until a form it picks has been
+    ''' shown (Mono's Form keeps whether Shown was raised), then runs on it; a step that opens a further
+    ''' dialog waits there while the next steps run. A form its step left open is closed unless a later
+    ''' step is for it; a step that fails closes its form, and Dispose reports the failure.
+    ''' </summary>
+    Public Class DialogSteps
+        Implements IDisposable
+
+        Private Shared ReadOnly ShownRaised As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Private ReadOnly Steps As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+        Private ReadOnly Timers As New List(Of Timer)
+        ' Forms whose step is still running: their next step waits until it has returned.
+        Private ReadOnly Busy As New List(Of Form)
+        Public Failure As Exception
+
+        Public Sub New()
+            NextTimer()
+        End Sub
+
+        Public Function [Then](Of T As Form)(ByVal Act As Action(Of T)) As DialogSteps
+            Return [Then](Function(f) f.GetType() Is GetType(T), Sub(f) Act(DirectCast(f, T)))
+        End Function
+
+        Public Function [Then](ByVal Pick As Func(Of Form, Boolean), ByVal Act As Action(Of Form)) As DialogSteps
+            Steps.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Pick, Act))
+            Return Me
+        End Function
+
+        Public ReadOnly Property Done As Boolean
+            Get
+                Return Steps.Count = 0 AndAlso Failure Is Nothing
+            End Get
+        End Property
+
+        ' Mono does not re-enter a timer's Tick, so each step runs on a timer of its own.
+        Private Sub NextTimer()
+            Dim t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, AddressOf Tick
+            Timers.Add(t)
+            t.Start()
+        End Sub
+
+        Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+            If Steps.Count = 0 Then Exit Sub
+            Dim frm As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso CBool(ShownRaised.GetValue(f)) AndAlso Steps.Peek().Key(f) AndAlso Not Busy.Contains(f))
+            If frm Is Nothing Then Exit Sub
+            DirectCast(sender, Timer).Stop()
+            NextTimer()
+            Busy.Add(frm)
+            Try
+                Steps.Dequeue().Value.Invoke(frm)
+            Catch ex As Exception
+                If Failure Is Nothing Then Failure = ex
+            Finally
+                Busy.Remove(frm)
+                If Not frm.IsDisposed AndAlso frm.Visible AndAlso (Failure IsNot Nothing OrElse Not Steps.Any(Function(s) s.Key(frm))) Then frm.Close()
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' Clicks a control or menu item as the user would (raises its Click through OnClick).
+        ''' </summary>
+        Public Shared Sub Click(ByVal Target As Object)
+            Target.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Timers.ForEach(Sub(t) t.Dispose())
+            If Failure IsNot Nothing Then Throw New AssertFailedException("dialog step failed: " & Failure.GetBaseException().ToString(), Failure)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' One step: act runs on the form of type T once the program has shown it.
+    ''' </summary>
+    Public Function WhenShown(Of T As Form)(ByVal act As Action(Of T)) As DialogSteps
+        Return New DialogSteps().Then(Of T)(act)
+    End Function
+
 End Module

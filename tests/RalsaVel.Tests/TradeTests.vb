@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 ''' <summary>
 ''' Jobs 16, 22, 23, 25 to 30: buying, pyramiding, selling, prospects and signals, driven through the
@@ -8,24 +7,11 @@ Imports System.Reflection
 <TestClass()> Public Class TradeTests
 
     ''' <summary>
-    ''' Runs Act on the first form of type T once it has been shown (its Load done), from a timer, so
-    ''' a dialog the program opens with ShowDialog can be filled in; a form Act leaves open is closed.
+    ''' TestStart's WhenShown, by the name ReportTests.vb calls it.
     ''' </summary>
-    Friend Shared Sub WhenShown(Of T As Form)(ByVal Act As Action(Of T))
-        Dim shown As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) CBool(shown.GetValue(f)))
-                                 If frm Is Nothing Then Return
-                                 tmr.Dispose()
-                                 Try
-                                     Act(frm)
-                                 Finally
-                                     If frm.Visible Then frm.Close()
-                                 End Try
-                             End Sub
-        tmr.Start()
-    End Sub
+    Friend Shared Function WhenShown(Of T As Form)(ByVal Act As Action(Of T)) As DialogSteps
+        Return TestStart.WhenShown(Act)
+    End Function
 
     ''' <summary>
     ''' A new portfolio (money management for shares, risk table 1, 1% risk) given $100,000 through
@@ -61,12 +47,13 @@ Imports System.Reflection
     Friend Shared Function NewBuy(ByVal code As String, ByVal signal As String, ByVal atrve As String, ByVal price As String, ByVal day As Date, Optional ByVal save As Boolean = False) As String
         Dim quantity As String = ""
         Using New MessageBoxAnswerer()
-            WhenShown(Of frmBuy)(Sub(frm)
-                                     FillBuy(frm, code, signal, atrve, price, day)
-                                     quantity = frm.txtQuantity.Text
-                                     If save Then frm.cmdSave.PerformClick() Else frm.cmdCommit.PerformClick()
-                                 End Sub)
-            RalsaVel.My.MyProject.Forms.frmSplash.mmuTransBuy_Click(Nothing, EventArgs.Empty)
+            Using WhenShown(Of frmBuy)(Sub(frm)
+                                           FillBuy(frm, code, signal, atrve, price, day)
+                                           quantity = frm.txtQuantity.Text
+                                           If save Then frm.cmdSave.PerformClick() Else frm.cmdCommit.PerformClick()
+                                       End Sub)
+                RalsaVel.My.MyProject.Forms.frmSplash.mmuTransBuy_Click(Nothing, EventArgs.Empty)
+            End Using
         End Using
         Return quantity
     End Function
@@ -117,17 +104,19 @@ Imports System.Reflection
         tPortSettings.MaxPyramids = 2
         Dim quantity As String = ""
         Using New MessageBoxAnswerer()
-            WhenShown(Of frmCurrHoldings)(Sub(hold)
-                                              WhenShown(Of frmPyramid)(Sub(pyr)
-                                                                           pyr.DTPicker1.Value = #12/8/2026#
-                                                                           pyr.cmbPyrCode.SelectedItem = "WCB2"
-                                                                           pyr.txtPrice.Text = "118"
-                                                                           quantity = pyr.txtQuantity.Text
-                                                                           pyr.cmdCommit.PerformClick()
-                                                                       End Sub)
-                                              hold.cmdPyramid.PerformClick()
-                                          End Sub)
-            RalsaVel.My.MyProject.Forms.frmSplash.mmuTransPyr_Click(Nothing, EventArgs.Empty)
+            Using WhenShown(Of frmCurrHoldings)(Sub(hold)
+                                                    Using WhenShown(Of frmPyramid)(Sub(pyr)
+                                                                                       pyr.DTPicker1.Value = #12/8/2026#
+                                                                                       pyr.cmbPyrCode.SelectedItem = "WCB2"
+                                                                                       pyr.txtPrice.Text = "118"
+                                                                                       quantity = pyr.txtQuantity.Text
+                                                                                       pyr.cmdCommit.PerformClick()
+                                                                                   End Sub)
+                                                        hold.cmdPyramid.PerformClick()
+                                                    End Using
+                                                End Sub)
+                RalsaVel.My.MyProject.Forms.frmSplash.mmuTransPyr_Click(Nothing, EventArgs.Empty)
+            End Using
         End Using
         Assert.AreEqual("30", quantity)
         Assert.AreEqual("30 118.0 30", ReadValue(dbFile, "SELECT p.Quantity || ' ' || p.Price || ' ' || p.PyramidSignalID FROM tblPyramids p JOIN tblBuys b ON b.ID = p.BuyID"))
@@ -143,21 +132,23 @@ Imports System.Reflection
         For Each sale In {(#12/9/2026#, "30"), (#12/11/2026#, "")}
             Dim day As Date = sale.Item1, quantity As String = sale.Item2
             Using New MessageBoxAnswerer()
-                WhenShown(Of frmCurrHoldings)(Sub(hold)
-                                                  WhenShown(Of frmSell)(Sub(sell)
-                                                                            sell.DTPicker1.Value = day
-                                                                            sell.cmbExitSignal.SelectedItem = "TSL"
-                                                                            sell.txtPrice.Text = "117"
-                                                                            If quantity <> "" Then sell.txtQuantity.Text = quantity
-                                                                            sell.cmdCommit.PerformClick()
-                                                                        End Sub)
-                                                  hold.cmdSell.PerformClick()
-                                              End Sub)
-                If quantity <> "" Then
-                    RalsaVel.My.MyProject.Forms.frmSplash.mmuTransLight_Click(Nothing, EventArgs.Empty)
-                Else
-                    RalsaVel.My.MyProject.Forms.frmSplash.mmuTransSell_Click(Nothing, EventArgs.Empty)
-                End If
+                Using WhenShown(Of frmCurrHoldings)(Sub(hold)
+                                                        Using WhenShown(Of frmSell)(Sub(sell)
+                                                                                        sell.DTPicker1.Value = day
+                                                                                        sell.cmbExitSignal.SelectedItem = "TSL"
+                                                                                        sell.txtPrice.Text = "117"
+                                                                                        If quantity <> "" Then sell.txtQuantity.Text = quantity
+                                                                                        sell.cmdCommit.PerformClick()
+                                                                                    End Sub)
+                                                            hold.cmdSell.PerformClick()
+                                                        End Using
+                                                    End Sub)
+                    If quantity <> "" Then
+                        RalsaVel.My.MyProject.Forms.frmSplash.mmuTransLight_Click(Nothing, EventArgs.Empty)
+                    Else
+                        RalsaVel.My.MyProject.Forms.frmSplash.mmuTransSell_Click(Nothing, EventArgs.Empty)
+                    End If
+                End Using
             End Using
         Next
         Assert.AreEqual("30 -1, 31 0", ReadValue(dbFile, "SELECT group_concat(Quantity || ' ' || IsLighten, ', ') FROM (SELECT * FROM tblSells ORDER BY TransactionDate)"))
@@ -199,25 +190,27 @@ Imports System.Reflection
         End Using
         Dim listed As Integer, afterNext As Integer, afterDelete As Integer, edited As Object = Nothing
         Using answers As New MessageBoxAnswerer()
-            WhenShown(Of frmAllTrades)(Sub(all)
-                                           all.cboPeriod.SelectedIndex = 0
-                                           all.cmdApply.PerformClick()
-                                           listed = all.lvBuys.Items.Count
-                                           all.lvBuys.Items(0).Selected = True
-                                           WhenShown(Of frmBuy)(Sub(buy)
-                                                                    buy.txtComments.Text = "edited"
-                                                                    buy.cmdCommit.PerformClick()
-                                                                End Sub)
-                                           all.cmdEdit.PerformClick()
-                                           edited = ReadValue(dbFile, "SELECT Comments FROM tblBuys")
-                                           all.cmdNext.PerformClick()
-                                           afterNext = all.TabControl1.SelectedIndex
-                                           all.TabControl1.SelectedIndex = 0
-                                           all.lvBuys.Items(0).Selected = True
-                                           all.cmdDelete.PerformClick()
-                                           afterDelete = all.lvBuys.Items.Count
-                                       End Sub)
-            RalsaVel.My.MyProject.Forms.frmSplash.mmuTransEdit_Click(Nothing, EventArgs.Empty)
+            Using WhenShown(Of frmAllTrades)(Sub(all)
+                                                 all.cboPeriod.SelectedIndex = 0
+                                                 all.cmdApply.PerformClick()
+                                                 listed = all.lvBuys.Items.Count
+                                                 all.lvBuys.Items(0).Selected = True
+                                                 Using WhenShown(Of frmBuy)(Sub(buy)
+                                                                                buy.txtComments.Text = "edited"
+                                                                                buy.cmdCommit.PerformClick()
+                                                                            End Sub)
+                                                     all.cmdEdit.PerformClick()
+                                                 End Using
+                                                 edited = ReadValue(dbFile, "SELECT Comments FROM tblBuys")
+                                                 all.cmdNext.PerformClick()
+                                                 afterNext = all.TabControl1.SelectedIndex
+                                                 all.TabControl1.SelectedIndex = 0
+                                                 all.lvBuys.Items(0).Selected = True
+                                                 all.cmdDelete.PerformClick()
+                                                 afterDelete = all.lvBuys.Items.Count
+                                             End Sub)
+                RalsaVel.My.MyProject.Forms.frmSplash.mmuTransEdit_Click(Nothing, EventArgs.Empty)
+            End Using
             Assert.AreEqual("Transaction deleted", answers.Texts.Last())
         End Using
         Assert.AreEqual(1, listed)
@@ -236,11 +229,12 @@ Imports System.Reflection
         Clipboard.SetText(SignalLine(1002, "FBK", "WCB2", "120", "3", "50000000"))
         Dim shown As String = ""
         Using New MessageBoxAnswerer()
-            WhenShown(Of frmBuy)(Sub(buy)
-                                     shown = String.Join(" ", buy.cmbShareCode.Text, buy.cmbEntryCode.Text, buy.DTPicker1.Value.ToString("yyyy-MM-dd"), buy.txtQuantity.Text)
-                                     buy.cmdCommit.PerformClick()
-                                 End Sub)
-            RalsaVel.My.MyProject.Forms.frmSplash.mmuActSignal_Click(Nothing, EventArgs.Empty)
+            Using WhenShown(Of frmBuy)(Sub(buy)
+                                           shown = String.Join(" ", buy.cmbShareCode.Text, buy.cmbEntryCode.Text, buy.DTPicker1.Value.ToString("yyyy-MM-dd"), buy.txtQuantity.Text)
+                                           buy.cmdCommit.PerformClick()
+                                       End Sub)
+                RalsaVel.My.MyProject.Forms.frmSplash.mmuActSignal_Click(Nothing, EventArgs.Empty)
+            End Using
         End Using
         Assert.AreEqual("FBK WCB2 2026-12-11 61", shown)
         Assert.AreEqual("FBK 61 120.0", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity || ' ' || Price FROM tblBuys"))
@@ -256,16 +250,18 @@ Imports System.Reflection
         Clipboard.SetText(SignalLine(1002, "FBK", "WCB2", "121", "3", "0") & vbLf & SignalLine(1003, "NWT", "WCB2", "3.3", "3", "0") & vbLf & SignalLine(1001, "CTM", "WCB2", "42", "12", "0"))
         Dim sizes As String = ""
         Using New MessageBoxAnswerer()
-            WhenShown(Of frmAllProspects)(Sub(scan)
-                                              sizes = String.Join(" ", scan.lvPyramids.Items.Cast(Of ListViewItem).Concat(scan.lvBuys.Items.Cast(Of ListViewItem)).Select(
-                                                  Function(i) DirectCast(i.Tag, ProspectInformation).ShareCode & "=" & DirectCast(i.Tag, ProspectInformation).Quantity))
-                                              scan.lvBuys.Items(0).Selected = True
-                                              WhenShown(Of frmBuy)(Sub(buy) buy.cmdCommit.PerformClick())
-                                              scan.cmdAct.PerformClick()
-                                              scan.lvBuys.Items(0).Selected = True
-                                              scan.cmdDelete.PerformClick()
-                                          End Sub)
-            RalsaVel.My.MyProject.Forms.frmSplash.mmuActResults_Click(Nothing, EventArgs.Empty)
+            Using WhenShown(Of frmAllProspects)(Sub(scan)
+                                                    sizes = String.Join(" ", scan.lvPyramids.Items.Cast(Of ListViewItem).Concat(scan.lvBuys.Items.Cast(Of ListViewItem)).Select(
+                                                        Function(i) DirectCast(i.Tag, ProspectInformation).ShareCode & "=" & DirectCast(i.Tag, ProspectInformation).Quantity))
+                                                    scan.lvBuys.Items(0).Selected = True
+                                                    Using WhenShown(Of frmBuy)(Sub(buy) buy.cmdCommit.PerformClick())
+                                                        scan.cmdAct.PerformClick()
+                                                    End Using
+                                                    scan.lvBuys.Items(0).Selected = True
+                                                    scan.cmdDelete.PerformClick()
+                                                End Sub)
+                RalsaVel.My.MyProject.Forms.frmSplash.mmuActResults_Click(Nothing, EventArgs.Empty)
+            End Using
         End Using
         ' PV 99,787.85 after the first buy: 1% over 13.4675% of $3.30; FBK pyramids half of 61.
         Assert.AreEqual("FBK=30 NWT=2245 CTM=0", sizes)
@@ -283,15 +279,17 @@ Imports System.Reflection
         NewBuy("NWT", "WCB2", "3", "3.3", #12/1/2026#, save:=True)
         Dim listed As Integer
         Using answers As New MessageBoxAnswerer()
-            WhenShown(Of frmAllProspects)(Sub(saved)
-                                              listed = saved.lvBuys.Items.Count
-                                              saved.lvBuys.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text = "FBK").Selected = True
-                                              WhenShown(Of frmBuy)(Sub(buy) buy.cmdCommit.PerformClick())
-                                              saved.cmdAct.PerformClick()
-                                              saved.lvBuys.Items(0).Selected = True
-                                              saved.cmdDelete.PerformClick()
-                                          End Sub)
-            RalsaVel.My.MyProject.Forms.frmSplash.mmuActPros_Click(Nothing, EventArgs.Empty)
+            Using WhenShown(Of frmAllProspects)(Sub(saved)
+                                                    listed = saved.lvBuys.Items.Count
+                                                    saved.lvBuys.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text = "FBK").Selected = True
+                                                    Using WhenShown(Of frmBuy)(Sub(buy) buy.cmdCommit.PerformClick())
+                                                        saved.cmdAct.PerformClick()
+                                                    End Using
+                                                    saved.lvBuys.Items(0).Selected = True
+                                                    saved.cmdDelete.PerformClick()
+                                                End Sub)
+                RalsaVel.My.MyProject.Forms.frmSplash.mmuActPros_Click(Nothing, EventArgs.Empty)
+            End Using
             CollectionAssert.Contains(answers.Texts, "Please confirm your request to delete 1 prospects")
         End Using
         Assert.AreEqual(2, listed)
