@@ -87,7 +87,7 @@ Partial Friend Class frmPortfolioStatus
         'get the device context for the FormImage bitmap
         Dim dc2 As IntPtr = memoryGraphics.GetHdc
         'copy the form to the bitmap
-        Me.DrawToBitmap(FormImage, Me.ClientRectangle)
+        Graphics.FromImage(FormImage).CopyFromScreen(Me.PointToScreen(Point.Empty), Point.Empty, Me.ClientRectangle.Size)
         'release the form's device context
         frmGraphics.ReleaseHdc(dc1)
         'release the bitmap's device context.

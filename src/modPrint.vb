@@ -25,14 +25,19 @@ Module modPrint
     ''' Saves the whole form, or only its client area, to a file in the given format.
     ''' </summary>
     Public Sub SaveFormImage(ByVal frm As Form, ByVal FileName As String, ByVal Whole As Boolean, ByVal Format As Imaging.ImageFormat)
-        Using bmp As Bitmap = FormImage(frm, Whole)
-            bmp.Save(FileName, Format)
+        Using bmp As Bitmap = FormImage(frm, Whole), file As New IO.FileStream(FileName, IO.FileMode.Create)
+            bmp.Save(file, Format)
         End Using
     End Sub
 
     Private Function FormImage(ByVal frm As Form, ByVal Whole As Boolean) As Bitmap
         Dim bmp As New Bitmap(frm.Width, frm.Height)
-        frm.DrawToBitmap(bmp, New Rectangle(0, 0, frm.Width, frm.Height))
+        ' The copy is taken from the screen, so a dialog that has just closed over the form must be
+        ' painted over first.
+        Application.DoEvents()
+        Using g As Graphics = Graphics.FromImage(bmp)
+            g.CopyFromScreen(frm.Location, Point.Empty, frm.Size)
+        End Using
         If Whole Then Return bmp
         Dim client As Rectangle = frm.RectangleToScreen(frm.ClientRectangle)
         client.Offset(-frm.Left, -frm.Top)

@@ -7,13 +7,6 @@ Imports System.IO
 <TestClass()> Public Class TradeTests
 
     ''' <summary>
-    ''' TestStart's WhenShown, by the name ReportTests.vb calls it.
-    ''' </summary>
-    Friend Shared Function WhenShown(Of T As Form)(ByVal Act As Action(Of T)) As DialogSteps
-        Return TestStart.WhenShown(Act)
-    End Function
-
-    ''' <summary>
     ''' A new portfolio (money management for shares, risk table 1, 1% risk) given $100,000 through
     ''' Adjustments › New, with the entry signals WCB1 and WCB2 that the risk tables name (the
     ''' blank database lists only 'Other' and the ETF signals).
