@@ -19,22 +19,6 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Picks fileName in the program's file dialog once it is shown (Mono's dialog is a form).
-    ''' </summary>
-    Private Shared Sub ChooseFile(ByVal dlg As FileDialog, ByVal fileName As String)
-        Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim tmr As New Timer With {.Interval = 50, .Enabled = True}
-        AddHandler tmr.Tick,
-            Sub()
-                Dim frm As Form = CType(GetType(CommonDialog).GetField("form", Flags).GetValue(dlg), Form)
-                If frm Is Nothing OrElse Not frm.Visible Then Return
-                tmr.Dispose()
-                CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(dlg), ComboBox).Text = fileName
-                CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(dlg), Button).PerformClick()
-            End Sub
-    End Sub
-
-    ''' <summary>
     ''' File › Portfolio Tools with name selected; the user's documents folder is the database's
     ''' temporary folder.
     ''' </summary>

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 ''' <summary>
 ''' Jobs 12, 15, 17, 19, 20 and 31: the portfolio status, open trades, snapshot, financial statement,
@@ -55,21 +54,6 @@ Imports System.Reflection
         Return (From x In Enumerable.Range(0, img.Width \ 8) From y In Enumerable.Range(0, img.Height \ 8) Select img.GetPixel(x * 8, y * 8).ToArgb()).Distinct().Count()
     End Function
 
-    ''' <summary>
-    ''' Types fileName into the program's file dialog once it is shown (Mono's dialog is a form) and saves.
-    ''' </summary>
-    Private Shared Sub SaveAs(ByVal dlg As FileDialog, ByVal fileName As String)
-        Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim tmr As New Timer With {.Interval = 50, .Enabled = True}
-        AddHandler tmr.Tick, Sub()
-                                 Dim frm As Form = CType(GetType(CommonDialog).GetField("form", Flags).GetValue(dlg), Form)
-                                 If frm Is Nothing OrElse Not frm.Visible Then Return
-                                 tmr.Dispose()
-                                 CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(dlg), ComboBox).Text = fileName
-                                 CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(dlg), Button).PerformClick()
-                             End Sub
-    End Sub
-
     Private Shared Function ExportedLines() As String()
         Return File.ReadAllLines(g_sAppData.Replace("\", "/") & "/RalsaVel/Temp/exports1.csv")
     End Function
@@ -112,7 +96,7 @@ Imports System.Reflection
                                                          transactions = Rows(frm.lvTransactions, 1, 3, 4)
                                                          frm.TabControl1.SelectedIndex = 1
                                                          pie = frm.picBoxPieChart.Image
-                                                         SaveAs(frm.dlgCHartSAve, "pie.jpg")
+                                                         ChooseFile(frm.dlgCHartSAve, "pie.jpg")
                                                          frm.cmdSave.PerformClick()
                                                          frm.TabControl1.SelectedIndex = 0
                                                          frm.btnCopyToExcel.PerformClick()

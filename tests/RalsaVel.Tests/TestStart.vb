@@ -89,6 +89,22 @@ Public Module TestStart
     End Function
 
     ''' <summary>
+    ''' Picks fileName in the program's file dialog once it is shown (Mono's dialog is a form).
+    ''' </summary>
+    Public Sub ChooseFile(ByVal dlg As FileDialog, ByVal fileName As String)
+        Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim tmr As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler tmr.Tick,
+            Sub()
+                Dim frm As Form = CType(GetType(CommonDialog).GetField("form", Flags).GetValue(dlg), Form)
+                If frm Is Nothing OrElse Not frm.Visible Then Return
+                tmr.Dispose()
+                CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(dlg), ComboBox).Text = fileName
+                CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(dlg), Button).PerformClick()
+            End Sub
+    End Sub
+
+    ''' <summary>
     ''' One value read straight from the database file, for checking what a job left behind.
     ''' </summary>
     Public Function ReadValue(ByVal dbFile As String, ByVal sql As String) As Object
