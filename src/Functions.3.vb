@@ -38,9 +38,9 @@ Partial Module Functions
             dToday = Today
             ReDim tSells(0)
             Call GetPartialSells(lBuyID, tSells, tPyr, 0, 0, CDate("01/01/1901"), dToday, False)
-            'if the above does not return a buy, then the open trade costs are taken off the total
+            'if the above does not return a buy, then only the open trade costs are taken off the sells
             If lBuyID = 0 Then
-                fTotalPL = fTotalPL - fOpenTradeCosts
+                fTotalPL = fTotalSells - fOpenTradeCosts
             Else
                 fTotalBuys = 0
                 ' The loop stops at UBound - 1, so the last slot of tSells is not added into the

@@ -166,6 +166,8 @@ Partial Public Class frmAdjustView
             If dAdjustDate < FirstAdjustmentDate Then
 
                 FirstAdjustmentDate = dAdjustDate
+                ' Under "All" the From date follows the new first adjustment.
+                If cboPeriod.SelectedIndex = 0 Then cboPeriod_SelectedIndexChanged(cboPeriod, EventArgs.Empty)
 
             End If
 

@@ -216,6 +216,7 @@ Partial Friend Class frmBuy
 						positionSizeValueResponse = objLongEntry.CalculatePositionSize(Parameters)
 
 						If positionSizeValueResponse.Message = "" Then
+							If txtComments.Text = ToolTip1.GetToolTip(lblCARPositionSize) Then txtComments.Text = ""
 							ToolTip1.SetToolTip(lblCARPositionSize, "")
 							tPosSize.Quantity = positionSizeValueResponse.PositionSizeQuantity
 							tPosSize.PlannedPositionSize = tPosSize.Quantity * tPosSize.Price
@@ -331,6 +332,7 @@ Partial Friend Class frmBuy
                                                                                        tPosSize.Exposure)
 
 						If positionSizeValueResponse.Message = "" Then
+							If txtComments.Text = ToolTip1.GetToolTip(lblCARPositionSize) Then txtComments.Text = ""
 							ToolTip1.SetToolTip(lblCARPositionSize, "")
 							tPosSize.Quantity = positionSizeValueResponse.PositionSizeQuantity
 							tPosSize.PlannedPositionSize = tPosSize.Quantity * tPosSize.Price
@@ -501,7 +503,7 @@ Partial Friend Class frmBuy
 		tPosSize.EntryRisk = NO_TRADE
 		lblCARPositionSize.Text = tPosSize.EntryRisk
 		' The reason goes both to the tooltip on the position size label and into the comments
-		' box.
+		' box, which is emptied of it again when a later sizing passes.
 		ToolTip1.SetToolTip(lblCARPositionSize, ValidationFailedMessage)
 		txtComments.Text = ValidationFailedMessage
 	End Sub

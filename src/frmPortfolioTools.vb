@@ -45,7 +45,7 @@ Friend Class frmPortfolioTools
     End Sub
 
 	Private Sub cmdDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDelete.Click
-        Dim lPortID As Integer, sFile As String
+        Dim lPortID As Integer, sFile As String, lCurrPortID As Integer = tPortSettings.PortfolioID
         Dim rsInfo As DAO.Recordset
         Dim strSQL As String
 
@@ -70,8 +70,12 @@ Friend Class frmPortfolioTools
             strSQL = "SElECT MMSeriesName as SeriesName from tblPortfolios WHERE ID = " & lPortID
             rsInfo = dbRalsaVel.OpenRecordset(strSQL)
 
+            ' The watch list is built from tPortSettings, so the deleted portfolio's settings are
+            ' loaded for it and the current portfolio's put back.
             If rsInfo.EOF = False Then
+                GetAllPortfolioValues(lPortID)
                 CreateSeriesCurrentHoldings(False, True)
+                GetAllPortfolioValues(lCurrPortID)
             End If
 
             rsInfo.Close()

@@ -317,7 +317,9 @@ Friend Class frmPyramid
                 End If
                 txtPrice.Text = Format(tPosSize.Price, g_sFormatPrice7Dec)
                 txtQuantity.Text = CStr(tPosSize.Quantity)
+                tPosSize.DisableOnChange = True
                 txtBrokerage.Text = CStr(tPosSize.Brokerage)
+                tPosSize.DisableOnChange = bEventState
                 CalculateETFPositionSize()
 
             Case Is = 1
@@ -328,7 +330,9 @@ Friend Class frmPyramid
                 End If
                 txtPrice.Text = Format(tPosSize.Price, g_sFormatPrice7Dec)
                 txtQuantity.Text = CStr(tPosSize.Quantity)
+                tPosSize.DisableOnChange = True
                 txtBrokerage.Text = CStr(tPosSize.Brokerage)
+                tPosSize.DisableOnChange = bEventState
                 CalculateNewMMPositionSize()
         End Select
 

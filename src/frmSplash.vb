@@ -1162,6 +1162,8 @@ Friend Class frmSplash
 
     Private Sub bgwLoadData_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwLoadData.DoWork
 
+        g_EquitiesList.Clear()
+        g_IndicesList.Clear()
         LoadNorgateData(Me.bgwLoadData)
 
     End Sub

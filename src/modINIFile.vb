@@ -140,9 +140,10 @@ Module modINIFile
 
         nImp = Nothing
 
-        ' Cleared before the values of the imported portfolio are gathered again.
-        g_fPortfolioValue = 0
-        GetAllPortfolioValues(NewPortFolioID)
+        ' A new portfolio is made current with a value of 0; otherwise the current portfolio's
+        ' settings are gathered again, as the profile may have been loaded into it.
+        If NewPortfolio Then g_fPortfolioValue = 0
+        GetAllPortfolioValues(tPortSettings.PortfolioID)
 
         Completed = True
 

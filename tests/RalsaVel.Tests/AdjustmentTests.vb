@@ -203,7 +203,7 @@ Imports System.IO
         StartProgram()
         NewPortfolio("Adjust One")
         Dim lastYear As New Date(Today.Year - 1, 6, 30)
-        Dim byType As String = Nothing, byPeriod As String = Nothing, all As String = Nothing
+        Dim byType As String = Nothing, byPeriod As String = Nothing, all As String = Nothing, afterNew As String = Nothing
         Using answers As New MessageBoxAnswerer()
             NewAdjustment(Sub(f) f.txtInjectAmount.Text = "1000")
             Using WhenShown(Of frmAdjustView)(
@@ -216,6 +216,7 @@ Imports System.IO
                                                   End Sub)
                         v.cmdNew.PerformClick()
                     End Using
+                    afterNew = Rows(v.ListView1)
                     v.cboPeriod.SelectedIndex = 6
                     v.cmdApply.PerformClick()
                     byPeriod = Rows(v.ListView1)
@@ -236,6 +237,7 @@ Imports System.IO
         Dim injection As String = Format(Today, g_sDateFormat) & "|Inject||$1,000.00|$0.00|$0.00|"
         Dim fees As String = Format(lastYear, g_sDateFormat) & "|Fees||$9.00|$0.00|$0.00|"
         CollectionAssert.AreEquivalent({fees, injection}, all.Split(";"c))
+        Assert.AreEqual(all, afterNew, "under All, New lists the earlier adjustment")
         Assert.AreEqual(injection, byType)
         Assert.AreEqual(fees, byPeriod)
     End Sub

@@ -269,6 +269,29 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
+    ''' Job 7: deleting a portfolio that is not current, with GPS installed, writes the deleted
+    ''' portfolio's watch list (not the current one's).
+    ''' </summary>
+    <TestMethod()> Public Sub DeleteWritesTheDeletedPortfoliosWatchList()
+        Dim dbFile As String = StartProgram()
+        NewPortfolio("Growth One")
+        NewPortfolio("Income Two")
+        Dim config As String = Path.Combine(Path.GetDirectoryName(dbFile.Replace("\", "/")), "config")
+        Dim oldConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
+        g_GPSFound = True
+        Try
+            Using answers As New MessageBoxAnswerer("Yes"), tools As frmPortfolioTools = OpenTools("Growth One")
+                tools.cmdDelete.PerformClick()
+            End Using
+        Finally
+            g_GPSFound = False
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", oldConfig)
+        End Try
+        CollectionAssert.AreEqual({"SPATM - GrowthOne.watch"}, Directory.GetFiles(Path.Combine(config, "GPS", "WatchLists")).Select(Function(f) Path.GetFileName(f)).ToArray())
+    End Sub
+
+    ''' <summary>
     ''' Jobs 5-7 rule: a lock file in the database folder stops Import, Download and Delete.
     ''' </summary>
     <TestMethod()> Public Sub LockFileStopsImportAndDelete()
@@ -303,6 +326,29 @@ Imports System.Reflection
             Assert.AreEqual("Portfolio profile successfully loaded", answers.Texts(2))
         End Using
         Assert.AreEqual("Income Two|GrowthOne|30.0", ReadValue(dbFile, "SELECT Name || '|' || MMSeriesName || '|' || BROKERAGE FROM tblPortfolios WHERE ID = " & second))
+    End Sub
+
+    ''' <summary>
+    ''' Job 9: Load Profile into a portfolio that is not current leaves the current portfolio and
+    ''' its value in place.
+    ''' </summary>
+    <TestMethod()> Public Sub LoadProfileIntoAnotherPortfolioKeepsTheCurrentOne()
+        StartProgram()
+        NewPortfolio("Growth One")
+        Dim current As Integer = NewPortfolio("Income Two")
+        Using answers As New MessageBoxAnswerer("OK", "Yes"), tools As frmPortfolioTools = OpenTools("Income Two")
+            Dim adjust As New frmAdjust(0, -1, False)
+            adjust.Show()
+            adjust.txtInjectAmount.Text = "1000"
+            adjust.btnOK.PerformClick()
+            tools.cmdSave.PerformClick()
+            tools.List1.SelectedItem = "Growth One"
+            ChooseFile(tools.OpenFileDialog1, g_sDBLocation & "RalsaVel\Profiles\SPATM - Income Two.xml")
+            tools.cmdLoad.PerformClick()
+            Assert.AreEqual("Portfolio profile successfully loaded", answers.Texts.Last())
+        End Using
+        Assert.AreEqual(current, tPortSettings.PortfolioID)
+        Assert.AreEqual(1000.0, g_fPortfolioValue)
     End Sub
 
     ''' <summary>

@@ -319,6 +319,7 @@ Imports System.Reflection
             Assert.AreEqual("Data successfully reloaded", answers.Texts(0))
         End Using
         Assert.IsTrue(g_EquitiesList.Exists(Function(a) a.Code = "WWI"))
+        Assert.AreEqual(5, g_EquitiesList.Count, "the lists are read afresh, not appended to")
         Assert.IsTrue(Splash.File.Enabled)
         Assert.IsFalse(Splash.mmuPort.Enabled)
     End Sub

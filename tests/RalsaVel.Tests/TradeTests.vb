@@ -67,8 +67,22 @@ Imports System.IO
         Dim dbFile As String = StartTrading()
         ' 1% of $100,000 over a risk of |1.7554 - 6.7387 x 3 + 0.5548 x 9| % of $120 a share.
         Assert.AreEqual("61", NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#))
-        Assert.AreEqual("FBK 61 120.0 20.0 1000.0", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity || ' ' || Price || ' ' || Brokerage || ' ' || DollarRisk FROM tblBuys"))
+        Assert.AreEqual("FBK 61 120.0 20.0 1000.0 ", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity || ' ' || Price || ' ' || Brokerage || ' ' || DollarRisk || ' ' || Comments FROM tblBuys"))
         Assert.AreEqual(100000 - 61 * 120 - 20 + 61 * 116.85, g_fPortfolioValue, 0.001)
+    End Sub
+
+    ''' <summary>
+    ''' Jobs 26, 27: Available on New Buy is the portfolio value less the margin allocated to the
+    ''' open buy (its cost is taken off once).
+    ''' </summary>
+    <TestMethod()> Public Sub AvailableIsPortfolioValueLessMarginAllocated()
+        StartTrading()
+        NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#)
+        Dim available As String = ""
+        Using WhenShown(Of frmBuy)(Sub(buy) available = buy.lblMarginAvail.Text)
+            RalsaVel.My.MyProject.Forms.frmSplash.mmuTransBuy_Click(Nothing, EventArgs.Empty)
+        End Using
+        Assert.AreEqual(Format(g_fPortfolioValue - 61 * 120, g_sFormatCurrency), available)
     End Sub
 
     ''' <summary>
@@ -89,12 +103,14 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 27: New Pyramid › Open Trades › Pyramid adds the planned 50% of the units held.
+    ''' Job 27: New Pyramid › Open Trades › Pyramid adds the planned 50% of the units held, with its
+    ''' brokerage worked out (1% of 30 x $118 here).
     ''' </summary>
     <TestMethod()> Public Sub PyramidAddsHalfTheHolding()
         Dim dbFile As String = StartTrading()
         NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#)
         tPortSettings.MaxPyramids = 2
+        tPortSettings.BrokPer = 1
         Dim quantity As String = ""
         Using New MessageBoxAnswerer()
             Using WhenShown(Of frmCurrHoldings)(Sub(hold)
@@ -112,7 +128,7 @@ Imports System.IO
             End Using
         End Using
         Assert.AreEqual("30", quantity)
-        Assert.AreEqual("30 118.0 30", ReadValue(dbFile, "SELECT p.Quantity || ' ' || p.Price || ' ' || p.PyramidSignalID FROM tblPyramids p JOIN tblBuys b ON b.ID = p.BuyID"))
+        Assert.AreEqual("30 118.0 30 35.4", ReadValue(dbFile, "SELECT p.Quantity || ' ' || p.Price || ' ' || p.PyramidSignalID || ' ' || p.Brokerage FROM tblPyramids p JOIN tblBuys b ON b.ID = p.BuyID"))
     End Sub
 
     ''' <summary>
