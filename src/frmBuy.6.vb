@@ -548,6 +548,7 @@ Partial Friend Class frmBuy
 				validationResponse = objLongEntry.ValidateSignal(Parameters)
 
 				If validationResponse.ValidationPassed Then
+					If txtComments.Text = ToolTip1.GetToolTip(lblCARPositionSize) Then txtComments.Text = ""
 					ToolTip1.SetToolTip(lblCARPositionSize, "")
 					lblCARPositionSize.Text = Format(tPosSize.PlannedPositionSize, g_sFormatCurrency)
 				Else
@@ -557,6 +558,7 @@ Partial Friend Class frmBuy
 			Else
 				' With auto-calculated quantity, the planned size is shown again and trade value,
 				' exposure, margin and brokerage are recalculated.
+				If txtComments.Text = ToolTip1.GetToolTip(lblCARPositionSize) Then txtComments.Text = ""
 				ToolTip1.SetToolTip(lblCARPositionSize, "")
 				lblCARPositionSize.Text = Format(tPosSize.PlannedPositionSize, g_sFormatCurrency)
 
