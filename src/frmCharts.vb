@@ -227,7 +227,7 @@ Friend Class frmCharts
             For lCount = 0 To UBound(tCharts)
                 ' Saturdays and Sundays are skipped, as for every other series, so the records
                 ' line up.
-                If Weekday(tCharts(lCount).dDate, FirstDayOfWeek.Sunday) <> 7 And Weekday(tCharts(lCount).dDate, FirstDayOfWeek.Sunday) <> 1 Then StockChartX1.AppendValue(sStartKey & iNewChartKey & ":" & sIndex & ".close", GetJDate(tCharts(lCount).dDate, StockChartX1), tChartData(lCount))
+                If Weekday(tCharts(lCount).dDate, FirstDayOfWeek.Sunday) <> 7 And Weekday(tCharts(lCount).dDate, FirstDayOfWeek.Sunday) <> 1 Then StockChartX1.AppendValue(sStartKey & iNewChartKey & ":" & sIndex & ".close", GetJDate(tCharts(lCount).dDate, StockChartX1), tChartData(lCount + 1))
             Next
             StockChartX1.Update()
 

@@ -21,7 +21,7 @@ Friend Class frmHedgeClosed
 	
 	Private Sub btnPrintForm_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnPrintForm.Click
 		If TabControl1.SelectedIndex = 0 Then
-			'print form
+			PrintForm(Me, True)
 		ElseIf TabControl1.SelectedIndex = 1 Then
 			'print listview
 			If lvTrans.Items.Count = 0 Then

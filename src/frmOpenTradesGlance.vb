@@ -56,6 +56,7 @@ Friend Class frmOpenTradesGlance
         Dim lHeight As Integer
 
         CultureHelper.RegionalizeDatePicker(DTPicker1)
+        DTPicker1.Value = g_dPricesDate
 
         LoadCurrentHoldings(g_dPricesDate)
         ' Column 1 holds the buy date, so this opens the list in date order.

@@ -949,7 +949,7 @@ ErrorHandler:
 
     End Sub
 
-    Public Sub UpdateChartThemes(ByRef SCX As AxSTOCKCHARTXLib.AxStockChartX, ByVal iPreviousPanel As Integer, ByVal lCurrentPanel As Integer, ByVal sSeriesName As String, _
+    Public Sub UpdateChartThemes(ByRef SCX As AxSTOCKCHARTXLib.AxStockChartX, ByRef iPreviousPanel As Integer, ByVal lCurrentPanel As Integer, ByVal sSeriesName As String, _
     ByVal sIndices As String, ByRef iChartCount As Integer)
 
         'Updates the charts according to the User's settings

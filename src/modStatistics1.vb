@@ -1394,6 +1394,7 @@ Module modStatistics1
             ' A signal with no name leaves before counting, like an unknown risk ID.
             sSignal = GetGALDEVIOEntryName(lEntrySignalID)
             If sSignal = "" Then Exit Sub
+            If fLeverage = 0 Then fLeverage = 1
 
             ' Buckets are worked out from the decimal digits of the ID, which Option Strict Off
             ' converts to text. Below 135 the slot is the second digit. 135 gives second digit +

@@ -122,6 +122,12 @@ Imports System.Reflection
         Return String.Join(", ", names)
     End Function
 
+    ''' <summary>The colour a series is drawn in (the chart stand-in keeps it with the series).</summary>
+    Private Shared Function SeriesColour(ByVal chart As AxSTOCKCHARTXLib.AxStockChartX, ByVal name As String) As Integer
+        Dim series = CType(chart.GetType().GetField("m_Series", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(chart), IEnumerable).Cast(Of Object)().First(Function(o) CStr(o.GetType().GetField("Name").GetValue(o)) = name)
+        Return CType(series.GetType().GetField("Color").GetValue(series), Color).ToArgb()
+    End Function
+
     Private Const DefaultCharts As String = "0|1:Charts.close, 0|2:Collateral.close, 0|3:Allocated.close, 1|4:Invested %.close, 2|5:Open Trades.close"
 
     ''' <summary>
@@ -315,6 +321,52 @@ Imports System.Reflection
         End Using
         Assert.IsFalse(Directory.Exists(g_sDBLocation & "Themes\Old"))
         Assert.AreEqual("Default", ReadValue(dbFile, "SELECT Theme FROM tblPortfolios"))
+    End Sub
+
+    ''' <summary>
+    ''' Job 13: the index overlay and its exported values move with the index on the same day: on
+    ''' 11 Dec the deposit grown from the $XJO close of 14 Sep (8708.1) to that of 11 Dec (8635.3).
+    ''' </summary>
+    <TestMethod()> Public Sub OverlayFollowsTheIndexOnTheSameDay()
+        Trading()
+        OpenChart(Sub(frm)
+            frm.GetSeriesDetails("1:Charts.close")
+            PickChart("$XJO")
+            frm.mOverlayIndices.PerformClick()
+            ClickTool(frm.ToolStrip1, "export_excel")
+        End Sub)
+        Dim rows() As String = File.ReadAllLines(g_sAppData & "\RalsaVel\Temp\exports1.csv")
+        Dim column As Integer = Array.IndexOf(rows(0).Split(","c), "1:0:$XJO")
+        Assert.AreEqual(Format(100000 * 8635.3 / 8708.1, "0.00"), rows(65).Split(","c)(column))
+    End Sub
+
+    ''' <summary>
+    ''' Job 14: Apply again keeps each series in its colour (the portfolio line in the primary one).
+    ''' </summary>
+    <TestMethod()> Public Sub ApplyAgainKeepsTheSeriesColours()
+        Trading()
+        OpenChart(Sub(chart)
+            Steps.Then(Of frmThemes)(Sub(frm)
+                frm.cmdApply.PerformClick()
+                frm.cmdApply.PerformClick()
+                Assert.AreEqual(ColorTranslator.FromOle(CInt(tThemes.PrimaryColor)).ToArgb(), SeriesColour(chart.StockChartX1, "1:Charts.close"))
+                frm.cmdOK.PerformClick()
+            End Sub)
+            chart.mThemeManager.PerformClick()
+        End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Job 18: the analysis's position size of unleveraged trades (LevFactor 0) is their exposure.
+    ''' </summary>
+    <TestMethod()> Public Sub AnalysisPositionSizeOfUnleveragedTrades()
+        Dim dbFile As String = Trading()
+        Assert.AreEqual(0.0, ReadValue(dbFile, "SELECT MAX(LevFactor) FROM tblBuys"))
+        OpenClosedTrades(Sub(frm)
+            ' All, profit (FBK 61 x 118.53) and loss (CTM 176 x 42.18).
+            Assert.AreEqual(String.Join(" ", {(7230.33 + 7423.68) / 2, 7230.33, 7423.68}.Select(Function(v) Format(v, g_sFormatPrice))),
+                            String.Join(" ", {frm.lvAnAllTrades, frm.lvAnProfitTrades, frm.lvAnLossTrades}.Select(Function(lv) lv.Items(0).SubItems(7).Text)))
+        End Sub)
     End Sub
 
     ''' <summary>

@@ -204,6 +204,30 @@ Imports System.IO
     End Sub
 
     ''' <summary>
+    ''' Job 35: Print on the Summary tab (the button shows once a tab is picked) prints the form, as
+    ''' Print Form of the entry and exit forms does; there is no printer here.
+    ''' </summary>
+    <TestMethod()> Public Sub ClosedTradesPrintTheSummary()
+        FundedPortfolio()
+        NewHedge(1)
+        NewExit()
+        Dim printed As Exception = Nothing
+        Using WhenShown(Of frmHedgeClosed)(
+            Sub(f)
+                f.TabControl1.SelectedIndex = 1
+                f.TabControl1.SelectedIndex = 0
+                Try
+                    f.btnPrintForm.PerformClick()
+                Catch ex As Exception
+                    printed = ex
+                End Try
+            End Sub)
+            Splash.mmuHedgeClosed_Click(Nothing, EventArgs.Empty)
+        End Using
+        Assert.AreEqual("No printers are installed.", printed?.Message)
+    End Sub
+
+    ''' <summary>
     ''' Job 35 and 33/34 guards: the hedge menus say so when there is no hedge to show or close.
     ''' </summary>
     <TestMethod()> Public Sub HedgeMenusNeedTheirTrades()

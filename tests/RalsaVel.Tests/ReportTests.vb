@@ -166,6 +166,21 @@ Imports System.IO
     End Sub
 
     ''' <summary>
+    ''' Job 17: the snapshot opens at the prices' date, and the chosen trade's transactions go up to
+    ''' it (the FBK lighten of 9 Dec is one).
+    ''' </summary>
+    <TestMethod()> Public Sub SnapshotOpensAtThePricesDate()
+        StartWithTrades()
+        Dim shown As String = ""
+        Using New MessageBoxAnswerer()
+            Using WhenShown(Of frmOpenTradesGlance)(Sub(frm) shown = frm.DTPicker1.Value.ToShortDateString() & " " & Rows(frm.lvTransactions, 1, 3, 4))
+                Splash.mmuOpenTradesGlance.PerformClick()
+            End Using
+        End Using
+        Assert.AreEqual(CDate(#12/11/2026#).ToShortDateString() & " Buy 92 $120.00; Lighten 30 $117.00", shown)
+    End Sub
+
+    ''' <summary>
     ''' Job 19: the Financial Statement rebuilds tblTransactions and shows the statement from the
     ''' first injection to the last prices; Apply narrows the period (a From date after the To date
     ''' is refused); Export writes the summary and the lines.
