@@ -319,7 +319,7 @@
 		Me._lblGlance_14.Location = New System.Drawing.Point(194, 107)
 		Me._lblGlance_14.Name = "_lblGlance_14"
 		Me._lblGlance_14.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_14.Size = New System.Drawing.Size(82, 13)
+		Me._lblGlance_14.Size = New System.Drawing.Size(82, 14)
 		Me._lblGlance_14.TabIndex = 41
 		Me._lblGlance_14.Text = "Fees :"
 		Me._lblGlance_14.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -350,7 +350,7 @@
 		Me._lblGlance_13.Location = New System.Drawing.Point(15, 79)
 		Me._lblGlance_13.Name = "_lblGlance_13"
 		Me._lblGlance_13.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_13.Size = New System.Drawing.Size(83, 13)
+		Me._lblGlance_13.Size = New System.Drawing.Size(83, 28)
 		Me._lblGlance_13.TabIndex = 39
 		Me._lblGlance_13.Text = "Annual Return :"
 		Me._lblGlance_13.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -365,7 +365,7 @@
 		Me.lblTax.Location = New System.Drawing.Point(642, 107)
 		Me.lblTax.Name = "lblTax"
 		Me.lblTax.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.lblTax.Size = New System.Drawing.Size(87, 13)
+		Me.lblTax.Size = New System.Drawing.Size(87, 14)
 		Me.lblTax.TabIndex = 38
 		Me.lblTax.Text = "R 9,999,999.09"
 		Me.lblTax.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -380,7 +380,7 @@
 		Me._lblGlance_12.Location = New System.Drawing.Point(560, 107)
 		Me._lblGlance_12.Name = "_lblGlance_12"
 		Me._lblGlance_12.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_12.Size = New System.Drawing.Size(83, 13)
+		Me._lblGlance_12.Size = New System.Drawing.Size(83, 14)
 		Me._lblGlance_12.TabIndex = 37
 		Me._lblGlance_12.Text = "Tax Withheld :"
 		Me._lblGlance_12.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -395,7 +395,7 @@
 		Me._lblGlance_9.Location = New System.Drawing.Point(376, 107)
 		Me._lblGlance_9.Name = "_lblGlance_9"
 		Me._lblGlance_9.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_9.Size = New System.Drawing.Size(90, 13)
+		Me._lblGlance_9.Size = New System.Drawing.Size(90, 28)
 		Me._lblGlance_9.TabIndex = 16
 		Me._lblGlance_9.Text = "Franking Credits :"
 		Me._lblGlance_9.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -410,7 +410,7 @@
 		Me._lblGlance_8.Location = New System.Drawing.Point(380, 79)
 		Me._lblGlance_8.Name = "_lblGlance_8"
 		Me._lblGlance_8.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_8.Size = New System.Drawing.Size(86, 13)
+		Me._lblGlance_8.Size = New System.Drawing.Size(86, 14)
 		Me._lblGlance_8.TabIndex = 15
 		Me._lblGlance_8.Text = "Dividends :"
 		Me._lblGlance_8.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -425,7 +425,7 @@
 		Me._lblGlance_10.Location = New System.Drawing.Point(369, 51)
 		Me._lblGlance_10.Name = "_lblGlance_10"
 		Me._lblGlance_10.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_10.Size = New System.Drawing.Size(97, 13)
+		Me._lblGlance_10.Size = New System.Drawing.Size(97, 28)
 		Me._lblGlance_10.TabIndex = 17
 		Me._lblGlance_10.Text = "Interest Received :"
 		Me._lblGlance_10.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -440,7 +440,7 @@
 		Me._lblGlance_3.Location = New System.Drawing.Point(379, 22)
 		Me._lblGlance_3.Name = "_lblGlance_3"
 		Me._lblGlance_3.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_3.Size = New System.Drawing.Size(87, 13)
+		Me._lblGlance_3.Size = New System.Drawing.Size(87, 14)
 		Me._lblGlance_3.TabIndex = 12
 		Me._lblGlance_3.Text = "Injections :"
 		Me._lblGlance_3.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -455,7 +455,7 @@
 		Me._lblGlance_2.Location = New System.Drawing.Point(194, 79)
 		Me._lblGlance_2.Name = "_lblGlance_2"
 		Me._lblGlance_2.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_2.Size = New System.Drawing.Size(82, 13)
+		Me._lblGlance_2.Size = New System.Drawing.Size(82, 14)
 		Me._lblGlance_2.TabIndex = 11
 		Me._lblGlance_2.Text = "Portfolio P/L :"
 		Me._lblGlance_2.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -470,7 +470,7 @@
 		Me._lblGlance_11.Location = New System.Drawing.Point(571, 51)
 		Me._lblGlance_11.Name = "_lblGlance_11"
 		Me._lblGlance_11.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_11.Size = New System.Drawing.Size(72, 13)
+		Me._lblGlance_11.Size = New System.Drawing.Size(72, 28)
 		Me._lblGlance_11.TabIndex = 36
 		Me._lblGlance_11.Text = "Interest Paid :"
 		Me._lblGlance_11.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -485,7 +485,7 @@
 		Me.lblInterestPaid.Location = New System.Drawing.Point(640, 51)
 		Me.lblInterestPaid.Name = "lblInterestPaid"
 		Me.lblInterestPaid.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.lblInterestPaid.Size = New System.Drawing.Size(87, 13)
+		Me.lblInterestPaid.Size = New System.Drawing.Size(87, 14)
 		Me.lblInterestPaid.TabIndex = 35
 		Me.lblInterestPaid.Text = "R"
 		Me.lblInterestPaid.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -500,7 +500,7 @@
 		Me._lblGlance_5.Location = New System.Drawing.Point(194, 22)
 		Me._lblGlance_5.Name = "_lblGlance_5"
 		Me._lblGlance_5.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_5.Size = New System.Drawing.Size(82, 13)
+		Me._lblGlance_5.Size = New System.Drawing.Size(82, 28)
 		Me._lblGlance_5.TabIndex = 34
 		Me._lblGlance_5.Text = "Buys (Risked) :"
 		Me._lblGlance_5.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -563,7 +563,7 @@
 		Me.lblInterest.Location = New System.Drawing.Point(463, 51)
 		Me.lblInterest.Name = "lblInterest"
 		Me.lblInterest.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.lblInterest.Size = New System.Drawing.Size(87, 13)
+		Me.lblInterest.Size = New System.Drawing.Size(87, 14)
 		Me.lblInterest.TabIndex = 29
 		Me.lblInterest.Text = "R"
 		Me.lblInterest.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -578,7 +578,7 @@
 		Me.lblImputation.Location = New System.Drawing.Point(463, 107)
 		Me.lblImputation.Name = "lblImputation"
 		Me.lblImputation.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.lblImputation.Size = New System.Drawing.Size(87, 13)
+		Me.lblImputation.Size = New System.Drawing.Size(87, 14)
 		Me.lblImputation.TabIndex = 28
 		Me.lblImputation.Text = "R"
 		Me.lblImputation.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -593,7 +593,7 @@
 		Me.lblDividends.Location = New System.Drawing.Point(463, 79)
 		Me.lblDividends.Name = "lblDividends"
 		Me.lblDividends.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.lblDividends.Size = New System.Drawing.Size(87, 13)
+		Me.lblDividends.Size = New System.Drawing.Size(87, 14)
 		Me.lblDividends.TabIndex = 27
 		Me.lblDividends.Text = "R"
 		Me.lblDividends.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -608,7 +608,7 @@
 		Me.lblBrokerage.Location = New System.Drawing.Point(640, 79)
 		Me.lblBrokerage.Name = "lblBrokerage"
 		Me.lblBrokerage.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.lblBrokerage.Size = New System.Drawing.Size(87, 13)
+		Me.lblBrokerage.Size = New System.Drawing.Size(87, 14)
 		Me.lblBrokerage.TabIndex = 26
 		Me.lblBrokerage.Text = "$9,999,999,99"
 		Me.lblBrokerage.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -623,7 +623,7 @@
 		Me.lblWithdrawal.Location = New System.Drawing.Point(640, 22)
 		Me.lblWithdrawal.Name = "lblWithdrawal"
 		Me.lblWithdrawal.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.lblWithdrawal.Size = New System.Drawing.Size(87, 13)
+		Me.lblWithdrawal.Size = New System.Drawing.Size(87, 14)
 		Me.lblWithdrawal.TabIndex = 25
 		Me.lblWithdrawal.Text = "R"
 		Me.lblWithdrawal.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -702,7 +702,7 @@
 		Me.Label12.Location = New System.Drawing.Point(443, 143)
 		Me.Label12.Name = "Label12"
 		Me.Label12.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label12.Size = New System.Drawing.Size(46, 13)
+		Me.Label12.Size = New System.Drawing.Size(46, 14)
 		Me.Label12.TabIndex = 20
 		Me.Label12.Text = "Period :"
 		Me.Label12.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -717,7 +717,7 @@
 		Me.Label11.Location = New System.Drawing.Point(305, 143)
 		Me.Label11.Name = "Label11"
 		Me.Label11.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label11.Size = New System.Drawing.Size(27, 13)
+		Me.Label11.Size = New System.Drawing.Size(27, 14)
 		Me.Label11.TabIndex = 19
 		Me.Label11.Text = "To :"
 		Me.Label11.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -732,7 +732,7 @@
 		Me.Label10.Location = New System.Drawing.Point(154, 143)
 		Me.Label10.Name = "Label10"
 		Me.Label10.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label10.Size = New System.Drawing.Size(46, 13)
+		Me.Label10.Size = New System.Drawing.Size(46, 14)
 		Me.Label10.TabIndex = 18
 		Me.Label10.Text = "From :"
 		Me.Label10.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -747,7 +747,7 @@
 		Me._lblGlance_7.Location = New System.Drawing.Point(571, 79)
 		Me._lblGlance_7.Name = "_lblGlance_7"
 		Me._lblGlance_7.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_7.Size = New System.Drawing.Size(72, 13)
+		Me._lblGlance_7.Size = New System.Drawing.Size(72, 14)
 		Me._lblGlance_7.TabIndex = 14
 		Me._lblGlance_7.Text = "Brokerage :"
 		Me._lblGlance_7.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -762,7 +762,7 @@
 		Me._lblGlance_4.Location = New System.Drawing.Point(560, 22)
 		Me._lblGlance_4.Name = "_lblGlance_4"
 		Me._lblGlance_4.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_4.Size = New System.Drawing.Size(83, 13)
+		Me._lblGlance_4.Size = New System.Drawing.Size(83, 14)
 		Me._lblGlance_4.TabIndex = 13
 		Me._lblGlance_4.Text = "Withdrawals :"
 		Me._lblGlance_4.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -777,7 +777,7 @@
 		Me._lblGlance_1.Location = New System.Drawing.Point(3, 51)
 		Me._lblGlance_1.Name = "_lblGlance_1"
 		Me._lblGlance_1.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_1.Size = New System.Drawing.Size(95, 13)
+		Me._lblGlance_1.Size = New System.Drawing.Size(95, 28)
 		Me._lblGlance_1.TabIndex = 10
 		Me._lblGlance_1.Text = "Closing Balance :"
 		Me._lblGlance_1.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -792,7 +792,7 @@
 		Me._lblGlance_0.Location = New System.Drawing.Point(3, 22)
 		Me._lblGlance_0.Name = "_lblGlance_0"
 		Me._lblGlance_0.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._lblGlance_0.Size = New System.Drawing.Size(95, 13)
+		Me._lblGlance_0.Size = New System.Drawing.Size(95, 28)
 		Me._lblGlance_0.TabIndex = 9
 		Me._lblGlance_0.Text = "Opening Balance :"
 		Me._lblGlance_0.TextAlign = System.Drawing.ContentAlignment.TopRight

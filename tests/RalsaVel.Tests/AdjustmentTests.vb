@@ -300,18 +300,19 @@ Imports System.IO
 
     ''' <summary>
     ''' Job 24: Act On › Upcoming Dividends lists the dividends from two months before to four months
-    ''' after the prices' date, marks held shares (paid or still to pay), and Act On records the
+    ''' after the prices' date, marks held shares (paid and still to pay apart), and Act On records the
     ''' dividend on the shares held before the ex-date, with its franking credit.
     ''' </summary>
     <TestMethod()> Public Sub UpcomingDividendActOnRecordsTheDividend()
         Dim dbFile As String = FundedPortfolio()
-        Dim listed As String = Nothing, filled As String = Nothing
+        Dim listed As String = Nothing, filled As String = Nothing, marks() As Integer = Nothing
         Using answers As New MessageBoxAnswerer()
             Buy("FBK", New Date(2026, 9, 15), 100, 118)
             Buy("CTM", New Date(2026, 9, 15), 100, 42)
             Using WhenShown(Of frmUpDividends)(
                 Sub(u)
                     listed = String.Join(";", u.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.ImageIndex & String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))))
+                    marks = {0, 1}.Select(Function(i) CType(u.ListView1.SmallImageList.Images(i), Drawing.Bitmap).GetPixel(8, 8).ToArgb()).ToArray()
                     u.ListView1.Items(0).Selected = True
                     Using WhenShown(Of frmAdjust)(Sub(f)
                                                       filled = String.Join("|", f.TabControl1.SelectedIndex, f.cboDiviShares.Text, f.txtDiviAmount.Text, f.txtFranking.Text, f.dtpDividends.Value.ToString("yyyy-MM-dd"))
@@ -326,6 +327,7 @@ Imports System.IO
         End Using
         Assert.AreEqual("1|FBK|" & Format(#11/12/2026#, g_sDateFormat) & "|" & Format(#12/10/2026#, g_sDateFormat) & "|0.83|100.00;" &
                         "0|CTM|" & Format(#2/26/2027#, g_sDateFormat) & "|" & Format(#3/24/2027#, g_sDateFormat) & "|0.45|100.00", listed)
+        Assert.AreNotEqual(marks(0), marks(1), "held and paid dividends get the same mark")
         Assert.AreEqual("2|FBK|$83.00|$35.57|2026-12-10", filled)
         Assert.AreEqual("30|83|35.57|FBK|" & CLng(#12/10/2026#.ToOADate), ReadValue(dbFile, "SELECT TypeID || '|' || Amount || '|' || Imputation || '|' || [Share Code] || '|' || CAST([Date] AS INTEGER) FROM tblAdjustments WHERE TypeID = 30"))
     End Sub

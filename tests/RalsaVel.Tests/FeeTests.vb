@@ -46,6 +46,25 @@
     End Sub
 
     ''' <summary>
+    ''' Job 3: every picture button of File › Fee Groups shows an image, so the user can see it.
+    ''' </summary>
+    <TestMethod()> Public Sub FeeGroupButtonsShowAnImage()
+        StartProgram()
+        Dim splash As New frmSplash
+        Dim blank As String = Nothing
+        Using steps As New DialogSteps()
+            steps.Then(Of frmFeeGroups)(Sub(f)
+                                           blank = String.Join(",", f.Controls.OfType(Of PictureBox).Where(Function(p) p.Image Is Nothing).Select(Function(p) p.Name))
+                                           DialogSteps.Click(f.btnClose)
+                                       End Sub)
+            splash.menuFeeGroups.PerformClick()
+            Assert.IsTrue(steps.Done)
+        End Using
+        splash.Dispose()
+        Assert.AreEqual("", blank)
+    End Sub
+
+    ''' <summary>
     ''' Job 47: each item of the Brokerage menu opens the TestFees dialog, which Calculate Fee closes.
     ''' </summary>
     <TestMethod()> Public Sub BrokerageMenuOpensTestFees()
