@@ -76,12 +76,12 @@ Imports System.Reflection
 
     ''' <summary>
     ''' Job 21: Portfolio › Profile shows the saved settings and stores changed ones and another risk
-    ''' table; a Default button needs the exchange's defaults file.
+    ''' table; each Default button fills its section from the exchange's defaults file.
     ''' </summary>
     <TestMethod()> Public Sub ProfileEditIsSaved()
         Dim dbFile As String = StartProgram()
         Dim id As Integer = NewPortfolio("Growth One")
-        Using answers As New MessageBoxAnswerer()
+        Using answers As New MessageBoxAnswerer(), installed As New InstalledFiles("Profiles/Defaults_XASX_01.xml")
             OnDialog(Of frmPortProfile)(
                 Sub(frm)
                     Do While frm.Timer1.Enabled : Application.DoEvents() : Loop
@@ -89,13 +89,19 @@ Imports System.Reflection
                     Assert.AreEqual("Default XASX SIROC 21:08", frm.cboRiskTables.Text)
                     GetType(TreeView).GetMethod("OnNodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.TV1,
                         {New TreeNodeMouseClickEventArgs(frm.TV1.Nodes.Find("Pyramids", True)(0), MouseButtons.Left, 1, 0, 0)})
-                    frm.cmdDefaultPyr.PerformClick()
+                    frm.txtMaxPyramids.Text = "7" : frm.txtMaxLightens.Text = "7" : frm.txtCat2Low.Text = "7" : frm.txb_atrve_high.Text = "7"
+                    frm.chkForceLev1.Checked = True : frm.txtMaxPosSize.Text = "7"
+                    For Each b As Button In {frm.cmdDefaultPyr, frm.cmdDefaultLightens, frm.cmdDefaultCat, frm.cmdDefaultVol, frm.cmdDefaultMR, frm.cmdDefaultPosSize}
+                        DialogSteps.Click(b)
+                    Next
+                    Assert.AreEqual("0|1|100|500|20|10.00|5.0|False|50|20", String.Join("|", frm.txtMaxPyramids.Text, frm.txtMaxLightens.Text, frm.txtCat2Low.Text,
+                        frm.txtCat2High.Text, frm.txtNoTradeLimit.Text, frm.txb_atrve_high.Text, frm.txtLiquidityMultiple.Text, frm.chkForceLev1.Checked, frm.txtRisk0.Text, frm.txtMaxPosSize.Text))
                     frm.txtBrokerage.Text = "25"
                     frm.cboRiskTables.SelectedIndex = 1
                     frm.cmdOK.PerformClick()
                 End Sub)
             RalsaVel.My.MyProject.Forms.frmSplash.mmuPortProfile_Click(Nothing, EventArgs.Empty)
-            CollectionAssert.AreEqual({"Could not locate the default settings file for the XASX exchange"}, answers.Texts)
+            Assert.AreEqual(0, answers.Texts.Count)
         End Using
         Assert.AreEqual(25.0, ReadValue(dbFile, "SELECT BROKERAGE FROM tblPortfolios WHERE ID = " & id))
         Assert.AreEqual(2L, ReadValue(dbFile, "SELECT RiskTableID FROM tblPortfolios WHERE ID = " & id))

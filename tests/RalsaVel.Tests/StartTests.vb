@@ -347,20 +347,21 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 44: Help › Contents without the help file beside the program gives the program's message.
+    ''' Job 44: Help › Contents hands the help file shipped beside the program to the viewer.
     ''' </summary>
-    <TestMethod()> Public Sub HelpWithoutTheHelpFileSaysSo()
-        Using answers As New MessageBoxAnswerer()
+    <TestMethod()> Public Sub HelpContentsOpensTheHelpFile()
+        Dim note As String = NoteOpened()
+        Using New InstalledFiles("TradeMasterHelp.chm")
             Splash.mmuHelpCont_Click(Nothing, EventArgs.Empty)
-            StringAssert.StartsWith(answers.Texts.Single(), "Could not locate the GALDEVIO3 TradeMaster help file.")
+            Assert.AreEqual(Path.Combine(Application.StartupPath, "TradeMasterHelp.chm"), Opened(note).Single())
         End Using
     End Sub
 
     ''' <summary>
     ''' Job 45: a leveraged portfolio (from before the warning existed, so it is on) gets the CFD
     ''' risk warning menu item and is offered the warning; ticking "don't show again" is saved to
-    ''' tblPortfolios, so it is not offered again. Help › CFD Risk Warning shows it without the box,
-    ''' or the program's message when the file is missing.
+    ''' tblPortfolios, so it is not offered again. Help › CFD Risk Warning shows the warning shipped
+    ''' beside the program without the box, or the program's message when the file is missing.
     ''' </summary>
     <TestMethod()> Public Sub CFDRiskWarningIsShownAndCanBeTurnedOff()
         Dim dbFile As String = StartProgram()
@@ -370,16 +371,18 @@ Imports System.Reflection
         SetVariableMenuItems()
         Assert.IsTrue(Splash.menuRiskWarning.Available)
         Dim saved As String = constCFDRiskWarningFileName
+        Dim installed As New InstalledFiles("CFDRiskWarning.rtf")
         Try
             constCFDRiskWarningFileName = g_sDBLocation & "CFDRiskWarning.rtf"
             Using answers As New MessageBoxAnswerer()
                 Run(Splash, "menuRiskWarning_Click", Nothing, EventArgs.Empty)
                 Assert.AreEqual("Could not locate the Risk Warning file", answers.Texts.Single())
             End Using
-            File.WriteAllText(constCFDRiskWarningFileName, "{\rtf1\ansi Trading CFDs carries a high level of risk.\par}")
+            constCFDRiskWarningFileName = saved
             OnDialog(Of frmRiskWarning)(
                 Sub(frm)
-                    StringAssert.Contains(frm.rtbRiskWarning.Text, "carries a high level of risk")
+                    StringAssert.Contains(frm.rtbRiskWarning.Text, "losses can exceed the money deposited")
+                    StringAssert.Contains(frm.rtbRiskWarning.Text, "http://www.fabrikam.example/cfd-risks")
                     Assert.IsFalse(frm.chkDontShow.Visible)
                     frm.btnCancel.PerformClick()
                 End Sub)
@@ -398,6 +401,7 @@ Imports System.Reflection
             Assert.IsFalse(warning.ShowCFDRiskWarning(tPortSettings.Leveraged, tPortSettings.ShowCFDRiskWarning))
         Finally
             constCFDRiskWarningFileName = saved
+            installed.Dispose()
         End Try
     End Sub
 

@@ -105,6 +105,30 @@ Public Module TestStart
     End Sub
 
     ''' <summary>
+    ''' Puts files the build copies beside the program (paths under its output folder) beside the
+    ''' test host, which is Application.StartupPath here, as an installation does; Dispose removes them.
+    ''' </summary>
+    Public Class InstalledFiles
+        Implements IDisposable
+
+        Private ReadOnly Made As New List(Of String)
+
+        Public Sub New(ByVal ParamArray names() As String)
+            For Each name As String In names
+                Dim target As String = Path.Combine(Application.StartupPath, name)
+                If Not Directory.Exists(Path.GetDirectoryName(target)) Then Made.Add(Directory.CreateDirectory(Path.GetDirectoryName(target)).FullName)
+                If File.Exists(target) Then Continue For
+                File.Copy(Path.Combine(RalsaVel.My.Application.Info.DirectoryPath, name), target)
+                Made.Insert(0, target)
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Made.ForEach(Sub(f) If File.Exists(f) Then File.Delete(f) Else Directory.Delete(f))
+        End Sub
+    End Class
+
+    ''' <summary>
     ''' One value read straight from the database file, for checking what a job left behind.
     ''' </summary>
     Public Function ReadValue(ByVal dbFile As String, ByVal sql As String) As Object
