@@ -383,7 +383,39 @@ INSERT INTO tblMarkets (MarketID, MarketName, Currency, CurrencySymbol) VALUES (
 INSERT INTO tblHedgeEntrySignals (ID, EntryName) VALUES (100, 'OMI High Risk');
 INSERT INTO tblHedgeExitSignals  (ID, ExitName)  VALUES (100, 'OMI Low Risk');
 
+-- Entry signals. 110-250: the 16 standard signals, named as tblCoefficients
+-- and tblATRVERiskTables name them (CreateCoefficientsTable,
+-- CreateATRVERiskTables), in their order. Only IDs <= 250 (and 'Other') are
+-- offered by New Buy, taken by the scan importer and listed by the Analysis
+-- tab (AddAllEntrySignals), whose slots GetSignalAnalyis works out from the
+-- ID: 110 -> 1, 120 -> 2, 130 -> 3, 135 -> 4, 140 -> 5 ... 190 -> 10,
+-- 200 -> 11 ... 250 -> 16. 280/290: the DB pyramids (frmPyramid lists IDs
+-- 260-999; 280 is the fallback of a pyramid with no signal, shown as
+-- 'DB1 Pyramid'). AddBuyGenericSignal adds 'Other' 10 above the highest ID,
+-- so 300, which GetSignalAnalyis puts into slot 17.
+INSERT INTO tblGALDEVIOEntrySignals (ID, Name) VALUES
+    (110, 'VS+DB'), (120, 'WCB1'), (130, 'WCB1+RSC+DB'), (135, 'WCB2'),
+    (140, 'WCB2+RSC+DB'), (150, 'WCB3'), (160, 'WCB3+RSC+DB'), (170, 'WCB4'),
+    (180, 'WONB1+DB'), (190, 'WONB2+DB'), (200, 'WONB3+DB'), (210, 'WONB4+DB'),
+    (220, 'WONB4+RSC+DB'), (230, 'WONB5+DB'), (240, 'WONB5+RSC+DB'), (250, 'WCB1+RSC(1-4)'),
+    (280, 'DB1 Pyramid'), (290, 'DB2 Pyramid');
+
+-- Exit signals below those the startup steps add (311-313, 350-380, ETF from
+-- 1000): the sells of modAutoEntries.IsSellSignal; 230-280 the TTM exits
+-- (frmSell.TTMSignal; a third is sold, GetSellPercentage); 304, 307, 308 the
+-- risk exits (sizes from the portfolio's risk settings); 310 the lighten the
+-- signal tools store as 'High Risk + DS'; 320 the lighten the scan importer
+-- stores when the name is not found; 330 modImporter's fallback.
+INSERT INTO tblGALDEVIOExitSignals (ID, Name) VALUES
+    (90, 'WCS1.1'), (100, 'WCS1.2'), (110, 'WCS2'),
+    (120, 'WONS1+DS1.1'), (130, 'WONS1+DS1.2'), (140, 'WONS1+DS2'),
+    (150, 'WONS2+DS1.1'), (160, 'WONS2+DS1.2'), (170, 'WONS2+DS2'),
+    (180, 'WONS3+DS1.1'), (190, 'WONS3+DS1.2'), (200, 'WONS3+DS2'),
+    (210, 'VS1'), (220, 'VS2'),
+    (230, 'TTM1.1'), (240, 'TTM1.2'), (250, 'TTM1.3'), (260, 'TTM2.1'), (270, 'TTM2.2'), (280, 'TTM2.3'),
+    (304, 'Sector Risk'), (307, 'Market Risk'), (308, 'Market & Sector Risk'),
+    (310, 'High Risk + DS'), (320, 'DS Lighten'), (330, 'Statistical Analysis');
+
 -- Deliberately empty: tblPortfolios and tblMiscEntries (no row 10), so the
 -- program starts in its "blank database" mode and asks for a new portfolio;
--- tblGALDEVIOEntrySignals / tblGALDEVIOExitSignals (startup steps add 'Other',
--- the ETF signals, 311-313 and 350-380); all transaction and scratch tables.
+-- all transaction and scratch tables.

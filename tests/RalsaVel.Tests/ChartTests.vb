@@ -17,15 +17,14 @@ Imports System.Reflection
 
     ''' <summary>
     ''' A new portfolio given $100,000 on the first price day (or on startDay) through Adjustments ›
-    ''' New, with the entry signal WCB2 its risk table names; then buys and sells through the buy and
-    ''' sell forms. Exports and saved charts go to the test's own folder.
+    ''' New; then buys (FBK under the generic signal 'Other', the others under WCB2) and sells through
+    ''' the buy and sell forms. Exports and saved charts go to the test's own folder.
     ''' </summary>
     Private Shared Function Trading(Optional ByVal startDay As Date = #9/14/2026#, Optional ByVal trades As Boolean = True) As String
         Dim dbFile As String = StartProgram()
         g_ALTALIXMyDocsFolder = g_sAppData & "\"
         NewPortfolio("Charts")
         If Not trades Then Return dbFile
-        dbRalsaVel.Execute("INSERT INTO tblGALDEVIOEntrySignals (ID, Name) VALUES (120, 'WCB2')")
         Using New MessageBoxAnswerer()
             Dim adjust As New frmAdjust(0, -1, False)
             adjust.Show()
@@ -37,9 +36,10 @@ Imports System.Reflection
                 buy.Show()
                 buy.DTPicker1.Value = trade.Item2
                 buy.cmbShareCode.Text = trade.Item1
-                buy.cmbEntryCode.SelectedItem = "WCB2"
+                buy.cmbEntryCode.SelectedItem = If(trade.Item1 = "FBK", g_GenericEntrySignal, "WCB2")
                 buy.txtATRVE.Text = "3"
                 buy.txtPrice.Text = trade.Item3
+                If trade.Item1 = "FBK" Then buy.txtQuantity.Text = "61"
                 buy.cmdCommit.PerformClick()
             Next
             For Each trade In {(1, #10/20/2026#, "37.82"), (2, #11/10/2026#, "119.30")}
@@ -329,7 +329,7 @@ Imports System.Reflection
             Assert.AreEqual(Format(-807.36, g_sFormatPrice), frm.lvClosedTrades.Items(0).SubItems(11).Text)
             Assert.AreEqual(2, frm.lvTradeSeq.Items.Count, "the CTM buy and sell")
             Assert.AreEqual("1 1 " & Format(-800.39, g_sFormatPrice), frm.lblProfTradesNumber.Text & " " & frm.lblLossTradesNumber.Text & " " & frm.lblTotalTradesAmt.Text)
-            Assert.AreEqual("All Trades 2, WCB2 2", String.Join(", ", frm.lvAnAllTrades.Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(1).Text <> "0").Select(Function(i) i.Text & " " & i.SubItems(1).Text)))
+            Assert.AreEqual("All Trades 2, WCB2 1, Other 1", String.Join(", ", frm.lvAnAllTrades.Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(1).Text <> "0").Select(Function(i) i.Text & " " & i.SubItems(1).Text)))
             Assert.AreEqual(-800.39, frm.SCXByTime.GetValue("1:Closed Trade Profit.close", frm.SCXByTime.RecordCount), 0.001)
             Assert.AreEqual(16, frm.SCXByTime.RecordCount, "the weekdays from the first sell to the last")
             Assert.AreEqual(-800.39, frm.SCXByTrade.GetValue("1:Closed Trade Profit.close", 2), 0.001)

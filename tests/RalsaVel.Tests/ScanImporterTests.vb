@@ -19,13 +19,11 @@
     End Function
 
     ''' <summary>
-    ''' Starts with a portfolio "Main" and the entry signal WCB2 that the risk tables name (a blank
-    ''' database lists only 'Other' and the ETF signals).
+    ''' Starts with a portfolio "Main" on the blank database's shipped signals.
     ''' </summary>
     Private Shared Function StartWithMainPortfolio() As String
         Dim dbFile As String = StartProgram()
         NewPortfolio("Main")
-        dbRalsaVel.Execute("INSERT INTO tblGALDEVIOEntrySignals (ID, Name) VALUES (30, 'WCB2')")
         Return dbFile
     End Function
 
@@ -53,7 +51,8 @@
     ''' Job 42: Research › Scan Importer creates a test portfolio (Create, then Edit) and imports a
     ''' scan as a portfolio: two buys sized by the money-management rules, a pyramid on a repeated
     ''' entry held to the maximum position size, a lighten of a third and an exit of all units (on the
-    ''' IDs the buys got), and the capital as an injection two weeks before the first buy.
+    ''' IDs the buys got), and the capital as an injection two weeks before the first buy. View &amp;
+    ''' Edit and the Financial Statement list the lighten (no exit signal of its name: 320) and the exit.
     ''' </summary>
     <TestMethod()> Public Sub ImportScanAsPortfolio()
         Dim dbFile As String = StartWithMainPortfolio()
@@ -85,6 +84,21 @@
         Assert.AreEqual("CTM:151", Rows(dbFile, "SELECT b.ShareCode || ':' || p.Quantity AS r FROM tblPyramids p JOIN tblBuys b ON b.ID = p.BuyID" & portfolio))
         Assert.AreEqual("NWT:763:-1 ; CTM:484:0", Rows(dbFile, "SELECT b.ShareCode || ':' || s.Quantity || ':' || s.IsLighten AS r FROM tblSells s JOIN tblBuys b ON b.ID = s.BuyID" & portfolio & " ORDER BY s.ID"))
         Assert.AreEqual("10:100000:" & #9/1/2026#.ToOADate(), Rows(dbFile, "SELECT TypeID || ':' || Amount || ':' || Date AS r FROM tblAdjustments b" & portfolio))
+        Dim listed As String = ""
+        Using New MessageBoxAnswerer()
+            Using WhenShown(Of frmAllTrades)(Sub(all)
+                                                 all.TabControl1.SelectedIndex = 2
+                                                 all.TabControl1.SelectedIndex = 3
+                                                 listed = all.lvLightens.Items.Count & " " & all.lvSells.Items.Count
+                                             End Sub)
+                RalsaVel.My.MyProject.Forms.frmSplash.mmuTransEdit_Click(Nothing, EventArgs.Empty)
+            End Using
+            Using WhenShown(Of frmTransact)(Sub(frm) frm.Close())
+                RalsaVel.My.MyProject.Forms.frmSplash.mmuPortState.PerformClick()
+            End Using
+        End Using
+        Assert.AreEqual("1 1", listed)
+        Assert.AreEqual("Lighten NWT DS Lighten ; Sell CTM TSL", Rows(dbFile, "SELECT Type || ' ' || ShareCode || ' ' || GALDEVIOCode AS r FROM tblTransactions WHERE Type IN ('Sell', 'Lighten') ORDER BY Date"))
     End Sub
 
     ''' <summary>

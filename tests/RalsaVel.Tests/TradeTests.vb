@@ -8,14 +8,11 @@ Imports System.IO
 
     ''' <summary>
     ''' A new portfolio (money management for shares, risk table 1, 1% risk) given $100,000 through
-    ''' Adjustments › New, with the entry signals WCB1 and WCB2 that the risk tables name (the
-    ''' blank database lists only 'Other' and the ETF signals).
+    ''' Adjustments › New; the blank database ships the standard signals (WCB2 is ID 135).
     ''' </summary>
     Friend Shared Function StartTrading() As String
         Dim dbFile As String = StartProgram()
         NewPortfolio("Trades")
-        dbRalsaVel.Execute("INSERT INTO tblGALDEVIOEntrySignals (ID, Name) VALUES (20, 'WCB1')")
-        dbRalsaVel.Execute("INSERT INTO tblGALDEVIOEntrySignals (ID, Name) VALUES (30, 'WCB2')")
         Using New MessageBoxAnswerer()
             Dim adjust As New frmAdjust(0, -1, False)
             adjust.Show()
@@ -65,10 +62,10 @@ Imports System.IO
     ''' </summary>
     <TestMethod()> Public Sub NewBuySizesAndCommitsTheBuy()
         Dim dbFile As String = StartTrading()
-        ' 1% of $100,000 over a risk of |1.7554 - 6.7387 x 3 + 0.5548 x 9| % of $120 a share.
-        Assert.AreEqual("61", NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#))
-        Assert.AreEqual("FBK 61 120.0 20.0 1000.0", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity || ' ' || Price || ' ' || Brokerage || ' ' || DollarRisk FROM tblBuys"))
-        Assert.AreEqual(100000 - 61 * 120 - 20 + 61 * 116.85, g_fPortfolioValue, 0.001)
+        ' 1% of $100,000 over a risk of |-3.5364 - 3.7078 x 3 + 0.2019 x 9| % of $120 a share.
+        Assert.AreEqual("64", NewBuy("FBK", "WCB4", "3", "120", #12/1/2026#))
+        Assert.AreEqual("FBK 64 120.0 20.0 1000.0 170", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity || ' ' || Price || ' ' || Brokerage || ' ' || DollarRisk || ' ' || GALDEVIOEntryID FROM tblBuys"))
+        Assert.AreEqual(100000 - 64 * 120 - 20 + 64 * 116.85, g_fPortfolioValue, 0.001)
     End Sub
 
     ''' <summary>
@@ -89,18 +86,21 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 27: New Pyramid › Open Trades › Pyramid adds the planned 50% of the units held.
+    ''' Job 27: New Pyramid › Open Trades › Pyramid offers the DB pyramid signals (a portfolio taking
+    ''' DB pyramids only) and adds the planned 50% of the units held.
     ''' </summary>
     <TestMethod()> Public Sub PyramidAddsHalfTheHolding()
         Dim dbFile As String = StartTrading()
         NewBuy("FBK", "WCB2", "3", "120", #12/1/2026#)
         tPortSettings.MaxPyramids = 2
-        Dim quantity As String = ""
+        tPortSettings.DBPyrOnly = True
+        Dim quantity As String = "", offered As String = ""
         Using New MessageBoxAnswerer()
             Using WhenShown(Of frmCurrHoldings)(Sub(hold)
                                                     Using WhenShown(Of frmPyramid)(Sub(pyr)
                                                                                        pyr.DTPicker1.Value = #12/8/2026#
-                                                                                       pyr.cmbPyrCode.SelectedItem = "WCB2"
+                                                                                       offered = String.Join(",", pyr.cmbPyrCode.Items.Cast(Of String))
+                                                                                       pyr.cmbPyrCode.SelectedItem = "DB1 Pyramid"
                                                                                        pyr.txtPrice.Text = "118"
                                                                                        quantity = pyr.txtQuantity.Text
                                                                                        pyr.cmdCommit.PerformClick()
@@ -111,8 +111,9 @@ Imports System.IO
                 RalsaVel.My.MyProject.Forms.frmSplash.mmuTransPyr_Click(Nothing, EventArgs.Empty)
             End Using
         End Using
+        Assert.AreEqual("DB1 Pyramid,DB2 Pyramid,Other", offered)
         Assert.AreEqual("30", quantity)
-        Assert.AreEqual("30 118.0 30", ReadValue(dbFile, "SELECT p.Quantity || ' ' || p.Price || ' ' || p.PyramidSignalID FROM tblPyramids p JOIN tblBuys b ON b.ID = p.BuyID"))
+        Assert.AreEqual("30 118.0 280", ReadValue(dbFile, "SELECT p.Quantity || ' ' || p.Price || ' ' || p.PyramidSignalID FROM tblPyramids p JOIN tblBuys b ON b.ID = p.BuyID"))
     End Sub
 
     ''' <summary>
@@ -154,7 +155,7 @@ Imports System.IO
     <TestMethod()> Public Sub SaveOnBuyFormStoresAProspect()
         Dim dbFile As String = StartTrading()
         NewBuy("NWT", "WCB2", "3", "3.3", #12/1/2026#, save:=True)
-        Assert.AreEqual("1003 2250 100 30", ReadValue(dbFile, "SELECT AssetID || ' ' || Quantity || ' ' || TradeType || ' ' || GALDEVIOEntryID FROM tblProspects"))
+        Assert.AreEqual("1003 2250 100 135", ReadValue(dbFile, "SELECT AssetID || ' ' || Quantity || ' ' || TradeType || ' ' || GALDEVIOEntryID FROM tblProspects"))
         Assert.AreEqual(0L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblBuys"))
     End Sub
 
@@ -219,7 +220,7 @@ Imports System.IO
     ''' </summary>
     <TestMethod()> Public Sub ActOnSignalOpensTheFilledBuy()
         Dim dbFile As String = StartTrading()
-        Clipboard.SetText(SignalLine(1002, "FBK", "WCB2", "120", "3", "50000000"))
+        Clipboard.SetText(SignalLine(1002, "FBK", "WCB4", "120", "3", "50000000"))
         Dim shown As String = ""
         Using New MessageBoxAnswerer()
             Using WhenShown(Of frmBuy)(Sub(buy)
@@ -229,8 +230,8 @@ Imports System.IO
                 RalsaVel.My.MyProject.Forms.frmSplash.mmuActSignal_Click(Nothing, EventArgs.Empty)
             End Using
         End Using
-        Assert.AreEqual("FBK WCB2 2026-12-11 61", shown)
-        Assert.AreEqual("FBK 61 120.0", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity || ' ' || Price FROM tblBuys"))
+        Assert.AreEqual("FBK WCB4 2026-12-11 64", shown)
+        Assert.AreEqual("FBK 64 120.0", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity || ' ' || Price FROM tblBuys"))
     End Sub
 
     ''' <summary>
