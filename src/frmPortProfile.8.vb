@@ -243,6 +243,8 @@ Partial Friend Class frmPortProfile
     End Sub
 
     Private Sub LoadMMrulesFromDefaultsXML(ByVal DefaultSettings As PortfolioProfile)
+        txb_Pct_Risk.Text = Format(DefaultSettings.ListPortfolioSettings.Pct_Risk, "0.00")
+        txtPortfolioLeverage.Text = DefaultSettings.ListPortfolioSettings.PortfolioLev
     End Sub
 
     Private Sub rbSkipTradesHighMRSR_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbSkipTradesHighMRSR.CheckedChanged

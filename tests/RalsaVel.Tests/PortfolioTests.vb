@@ -55,23 +55,31 @@ Imports System.Reflection
 
     ''' <summary>
     ''' Job 1 rules: the name may not be empty nor repeat another portfolio's (in any case); the
-    ''' exchange offers its defaults.
+    ''' exchange's defaults, when taken, fill the profile (its % risk too), which then saves.
     ''' </summary>
     <TestMethod()> Public Sub NewPortfolioRefusesAnEmptyOrTakenName()
         Dim dbFile As String = StartProgram()
         NewPortfolio("Growth One")
-        Using answers As New MessageBoxAnswerer("OK", "No", "OK"), frm As New frmPortProfile(TransactionType.New_Entry)
+        Using answers As New MessageBoxAnswerer("OK", "Yes"), installed As New InstalledFiles("Profiles/Defaults_XASX_01.xml"),
+              frm As New frmPortProfile(TransactionType.New_Entry)
             frm.Show()
             Do While frm.Timer1.Enabled : Application.DoEvents() : Loop
             frm.cmdOK.PerformClick()
             frm.txtPortName.Text = "growth one"
             frm.cboSystem.SelectedItem = "GALDEVIO3"
             frm.cboExchange.SelectedItem = "XASX"
+            Assert.AreEqual("0.50", frm.txb_Pct_Risk.Text)
             frm.cmdOK.PerformClick()
             CollectionAssert.AreEqual({"Please enter a Portfolio Name", "Would you like to apply the defaults settings for the XASX exchange?",
+                "Default settings for XASX exchange successfully loaded",
                 "The portfolio with the name 'growth one' already exists." & vbLf & vbLf & "Please enter a new portfolio name."}, answers.Texts)
+            Assert.AreEqual(1L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblPortfolios"))
+            frm.txtPortName.Text = "Growth Two" : frm.txtMMSeriesName.Text = "GrowthTwo" : frm.cboRiskTables.SelectedIndex = 0
+            frm.txtBrokerage.Text = "20" : frm.txtBrokPer.Text = "0.1" : frm.txtBrokAbove.Text = "20000"
+            frm.cmdOK.PerformClick()
+            Assert.AreEqual(4, answers.Texts.Count, answers.Texts.Last())
         End Using
-        Assert.AreEqual(1L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblPortfolios"))
+        Assert.AreEqual(0.5, ReadValue(dbFile, "SELECT PCT_RISK FROM tblPortfolios WHERE Name = 'Growth Two'"))
     End Sub
 
     ''' <summary>
