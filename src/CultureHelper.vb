@@ -83,6 +83,7 @@ Public Class CultureHelper
             Return String.Empty
         End Try
 
+        If node Is Nothing Then Return String.Empty
         Return node.InnerText
     End Function
 
@@ -116,6 +117,7 @@ Public Class CultureHelper
             Return "en-AU"
         End Try
 
+        If node Is Nothing Then Return "en-AU"
         Return node.InnerText
     End Function
 
