@@ -25,7 +25,7 @@ Public Class ExportPortfolio
             System.IO.Directory.CreateDirectory(ExportsFolder)
         End If
 
-        '' Second Step: Check if the XML File Exist (and delete it if necessary):
+        '' Second Step: Check if the XML File Exist (and confirm replacing it if necessary):
         Dim filename = ExportsFolder & PortfolioName & ".xml"
 
         If FileExists(filename) Then
@@ -33,19 +33,20 @@ Public Class ExportPortfolio
                 If MsgBox("A file named " & filename & " already exists. " & vbNewLine & _
                           "If you continue, the existing file will be replaced by the new one." & vbNewLine & vbNewLine & _
                           "Do you wish to replace the existing file with the new one?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                    System.IO.File.Delete(filename)
+                    ' The existing file is replaced once the new one has been written.
                 Else
                     ' Declining leaves the existing file untouched. It returns before any
                     ' portfolio is loaded, so there is nothing to restore.
                     Exit Sub
                 End If
             Else
-                System.IO.File.Delete(filename)
+                ' The existing file is replaced once the new one has been written.
             End If
         End If
 
         '' Third Step: Keep a reference of the Current Portfolio before we export anything
         Dim CurrentPortfolioId = tPortSettings.PortfolioID
+        Try
         GetAllPortfolioValues(PortfolioID)
 
         '' Fourth Step: Gather all the information that we want to export:
@@ -70,14 +71,21 @@ Public Class ExportPortfolio
 
         '' Fifth Step: Serialize the XML File
         Dim Serializer As New XmlSerializer(GetType(EntityLayerTM.PortfolioExport))
-        Dim XMLWriter As TextWriter = New StreamWriter(filename)
+        Dim TempFilename = filename & ".tmp"
+        Dim XMLWriter As TextWriter = New StreamWriter(TempFilename)
         Serializer.Serialize(XMLWriter, ExportEntity)
         ' The file is flushed and closed before the original portfolio is reloaded below.
         XMLWriter.Flush()
         XMLWriter.Close()
+        If FileExists(filename) Then
+            System.IO.File.Delete(filename)
+        End If
+        System.IO.File.Move(TempFilename, filename)
 
+        Finally
         '' Sixth Step: Restore the original portfolio values:
         GetAllPortfolioValues(CurrentPortfolioId)
+        End Try
 
         '' Seventh Step (Final): Show info that everything worked as expected:
         If ShowMessage Then MsgBox("The Portfolio '" & PortfolioName & "' has been exported to:" & vbLf & vbLf & filename, MsgBoxStyle.Information)
