@@ -106,7 +106,7 @@ Partial Module Functions
             rsBuy.Close()
             rsBuy = Nothing
 
-            sSQL = "SELECT * FROM tblPyramids WHERE BuyID= " & lBuyNo & " AND Date <= " & dEndDate.ToOADate & " ORDER BY TransactionDate"
+            sSQL = "SELECT * FROM tblPyramids WHERE BuyID= " & lBuyNo & " AND TransactionDate <= " & dEndDate.ToOADate & " ORDER BY TransactionDate"
             rsSellOrPyramid = dbRalsaVel.OpenRecordset(sSQL)
             sSQL = "SELECT tblSells.TransactionDate AS SellDate, tblSells.Quantity AS Qty, tblSells.Brokerage AS Brokerage, tblSells.Price as Price, tblGALDEVIOExitSignals.Name AS ExitSignal, tblSells.ID as ID, tblSells.Comments As Comments" & _
                 " From tblSells, tblGALDEVIOExitSignals WHERE tblSells.GALDEVIOExitID=tblGALDEVIOExitSignals.ID And tblSells.BuyID = " & lBuyNo & " AND tblSells.TransactionDate <= " & dEndDate.ToOADate & " ORDER BY tblSells.TransactionDate"
@@ -140,8 +140,8 @@ Partial Module Functions
             ' and fTotalMargin when a sell's share is worked out.
             Do While Not rsSellOrPyramid.EOF Or Not rsSell.EOF
                 If Not rsSellOrPyramid.EOF Then
-                    ' A row is matched only when its date equals the current day exactly.
-                    Do While rsSellOrPyramid.Fields("TransactionDate").Value = dtDate
+                    ' A row is matched when its calendar day is the current day.
+                    Do While CType(rsSellOrPyramid.Fields("TransactionDate").Value, Date).Date = dtDate.Date
                         ' Pyramids reuse the buy's margin rate, not one of their own.
                         fPVal = (rsSellOrPyramid.Fields("Quantity").Value * rsSellOrPyramid.Fields("Price").Value) / (100 / fMargin)
                         fTotalMargin = fTotalMargin + fPVal
@@ -178,7 +178,7 @@ Partial Module Functions
                 End If
 
                 If Not rsSell.EOF Then
-                    Do While rsSell.Fields("SellDate").Value = dtDate
+                    Do While CType(rsSell.Fields("SellDate").Value, Date).Date = dtDate.Date
                         iCount = iCount + 1
                         ' Only the last sell within dEndDate carries the buy's interest; earlier
                         ' sells add nothing for interest.
@@ -236,6 +236,8 @@ Partial Module Functions
             rsSell = Nothing
             lvTransactions.Items(0).Selected = True
         Catch ex As Exception
+            If Not rsSellOrPyramid Is Nothing Then rsSellOrPyramid.Close()
+            If Not rsSell Is Nothing Then rsSell.Close()
             MsgBox("Error " & Err.Number & " (" & ex.Message & ") in procedure ShowLinkedTransactions of Module Functions" & vbLf & vbLf & "Please contact PrideTec with this error message", vbExclamation)
         End Try
     End Sub
