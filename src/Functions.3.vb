@@ -106,7 +106,7 @@ Partial Module Functions
 		rsCorresPyrs = dbRalsaVel.OpenRecordset("SELECT * FROM tblPyramids WHERE tblPyramids!BuyID= " & lBuyID & " ORDER BY tblPyramids!TransactionDate ")
 
 		'Get the 'sell' records which are linked to the specific Pyramid or Buy ID
-		sSQL = "SELECT tblSells.TransactionDate AS SellDate, tblSells.Quantity AS Qty, " & " tblSells.Brokerage AS Brokerage, tblSells.Price as Price" & " From tblSells WHERE tblSells.BuyID = " & lBuyID
+		sSQL = "SELECT tblSells.TransactionDate AS SellDate, tblSells.Quantity AS Qty, " & " tblSells.Brokerage AS Brokerage, tblSells.Price as Price" & " From tblSells WHERE tblSells.BuyID = " & lBuyID & " ORDER BY tblSells.TransactionDate"
 
 		rsTransactions = dbRalsaVel.OpenRecordset(sSQL)
 
@@ -126,11 +126,11 @@ Partial Module Functions
 			rsCorresPyrs.MoveFirst()
 		End If
 		' The walk goes forward one day at a time from the buy date. Pyramids and sells are
-		' matched only on exactly equal dates, so they must be dated on or after the buy date. On
+		' matched only on equal calendar days, so they must be dated on or after the buy date. On
 		' any one day, pyramids are added before sells are taken off.
 		Do While rsCorresPyrs.EOF = False Or rsTransactions.EOF = False
 			If rsCorresPyrs.EOF = False Then
-				Do While rsCorresPyrs.Fields("TransactionDate").Value = dTransactionDate
+				Do While CType(rsCorresPyrs.Fields("TransactionDate").Value, Date).Date = dTransactionDate.Date
 					lCommittedPyramids = lCommittedPyramids + rsCorresPyrs.Fields("Quantity").Value
 					fPyrTV = (rsCorresPyrs.Fields("Quantity").Value * rsCorresPyrs.Fields("Price").Value) / (100 / fBuyMVR)
 					fTradeValue = fTradeValue + fPyrTV
@@ -140,7 +140,7 @@ Partial Module Functions
 				Loop
 			End If
 			If rsTransactions.EOF = False Then
-				Do While rsTransactions.Fields("SellDate").Value = dTransactionDate
+				Do While CType(rsTransactions.Fields("SellDate").Value, Date).Date = dTransactionDate.Date
 					' A sell removes the same share of the remaining value as of the units held.
 					' For example, a value of 1250 on 1000 units with a sell of 400 removes 500,
 					' leaving 750 on 600 units.
