@@ -12,9 +12,10 @@ Partial Module Functions
     ''' </summary>
     Sub GetAllPortfolioValues(ByVal lPortfolioID As Integer)
 
+        Dim rs As DAO.Recordset = Nothing
+
         Try
 
-            Dim rs As DAO.Recordset
             Dim sSQL As String
 
             sSQL = "SELECT * FROM tblPortfolios WHERE ID = " & lPortfolioID
@@ -147,18 +148,20 @@ Partial Module Functions
             End If
 
 
-            tPortSettings.Skip_Trades_High_MR = rs.Fields("Skip_High_MR_Trades").Value
-            tPortSettings.Skip_Trades_High_SR = rs.Fields("Skip_High_SR_Trades").Value
-            tPortSettings.Skip_Trades_High_MRSR = rs.Fields("Skip_High_MRSR_Trades").Value
-            tPortSettings.LiquidityMultiple = rs.Fields("LiquidityMultiple").Value
-            tPortSettings.RiskTableID = rs.Fields("RiskTableID").Value
-            tPortSettings.PortfolioID = rs.Fields("ID").Value
-            tPortSettings.PortfolioName = rs.Fields("Name").Value
+            If Not (rs.EOF) Then
+                tPortSettings.Skip_Trades_High_MR = rs.Fields("Skip_High_MR_Trades").Value
+                tPortSettings.Skip_Trades_High_SR = rs.Fields("Skip_High_SR_Trades").Value
+                tPortSettings.Skip_Trades_High_MRSR = rs.Fields("Skip_High_MRSR_Trades").Value
+                tPortSettings.LiquidityMultiple = rs.Fields("LiquidityMultiple").Value
+                tPortSettings.RiskTableID = rs.Fields("RiskTableID").Value
+                tPortSettings.PortfolioID = rs.Fields("ID").Value
+                tPortSettings.PortfolioName = rs.Fields("Name").Value
 
-            If Not (IsDBNull(rs.Fields("MaxOpenPositions").Value)) Then
-                tPortSettings.MaxOpenPositions = rs.Fields("MaxOpenPositions").Value
-            Else
-                tPortSettings.MaxOpenPositions = 0
+                If Not (IsDBNull(rs.Fields("MaxOpenPositions").Value)) Then
+                    tPortSettings.MaxOpenPositions = rs.Fields("MaxOpenPositions").Value
+                Else
+                    tPortSettings.MaxOpenPositions = 0
+                End If
             End If
             rs.Close()
             rs = Nothing
@@ -168,6 +171,10 @@ Partial Module Functions
             AddMVRSourceFile()
 
         Catch ex As Exception
+            If rs IsNot Nothing Then
+                rs.Close()
+                rs = Nothing
+            End If
             MsgBox("Error " & Err.Number & " (" & ex.Message & ") in procedure GetAllPortfolioValues of Module Functions" & vbLf & vbLf &
                    "Please contact PrideTec with this error message.", MsgBoxStyle.Information)
         End Try
@@ -355,6 +362,9 @@ Partial Module Functions
             If Not (rsPyramids.EOF) Then
                 dMinDate = rsPyramids.Fields("TransactionDate").Value
                 bUseLighten = False
+            Else
+                dMinDate = CDate("01/01/2500")
+                bUseLighten = False
             End If
 
             If Not (rsSells.EOF) Then
@@ -383,8 +393,7 @@ Partial Module Functions
                     iCount = 0
                     If Not (rsPyramids.EOF) Then
                         rsPyramids.MoveNext()
-                    End If
-                    If Not (rsSells.EOF) Then
+                    ElseIf Not (rsSells.EOF) Then
                         rsSells.MoveNext()
                     End If
                 End If
