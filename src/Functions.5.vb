@@ -17,16 +17,13 @@ Partial Module Functions
         Dim qp As Integer
         Dim extDB As pdu.dataapi.Database
 
-        ReDim Preserve sBuyData(UBound(sBuyData) + 1)
-        sBuyData(UBound(sBuyData)) = dSellDate & "," & lSellQty & ",L"
-
         Sql = "SELECT * FROM tblBuys WHERE ID = " & lBuyID
         rsInterest = dbRalsaVel.OpenRecordset(Sql)
 
         qp = rsInterest.Fields("Quantity").Value
         dEarlierDate = rsInterest.Fields("TransactionDate").Value
         iID = rsInterest.Fields("AssetID").Value
-        extDB = ConvertNGDatabase(rsInterest.Fields("AssetID").Value)
+        extDB = ConvertNGDatabase(rsInterest.Fields("DB").Value)
         rsInterest.Close()
         rsInterest = Nothing
 
@@ -52,8 +49,21 @@ Partial Module Functions
         rsInterest.Close()
         rsInterest = Nothing
 
-        ' Index 0 is always empty. Entries are handled in array order: the closing sale, then the
-        ' added buys, then the partial sales, with no sorting by date.
+        ReDim Preserve sBuyData(UBound(sBuyData) + 1)
+        sBuyData(UBound(sBuyData)) = dSellDate & "," & lSellQty & ",L"
+
+        For iSort As Integer = 2 To UBound(sBuyData)
+            Dim sEntry As String = sBuyData(iSort)
+            Dim jSort As Integer = iSort - 1
+            Do While jSort >= 1 AndAlso CDate(Split(sBuyData(jSort), ",")(0)) > CDate(Split(sEntry, ",")(0))
+                sBuyData(jSort + 1) = sBuyData(jSort)
+                jSort -= 1
+            Loop
+            sBuyData(jSort + 1) = sEntry
+        Next iSort
+
+        ' Index 0 is always empty. Entries are handled in date order, with the closing sale
+        ' last among entries on the same date.
         For iCount = 1 To UBound(sBuyData)
             sPart = Split(sBuyData(iCount), ",")
 
