@@ -98,7 +98,7 @@ Partial Module Functions
                                                 NewMVR & "'," & "'" & _
                                                 Format(totalmoney, "0.00") & "'," & "'" & _
                                                 rs.Fields("BROKERAGE").Value & "'," & "'" & _
-                                                rs.Fields("Interest").Value & "'," & "'" & _
+                                                interest & "'," & "'" & _
                                                 "Buy" & "', " & _
                                                  rs.Fields("BuyID").Value & ", " & _
                                                   rs.Fields("EntryRiskID").Value & ", " & _
@@ -156,7 +156,7 @@ Partial Module Functions
 
                     ' Pyramids are handled before sells on the same day. A sell on that day then
                     ' shares out a cost and quantity that already include that day's top-ups.
-                    While rspyramid.Fields("TransactionDate").Value = bFirstTrade
+                    While CType(rspyramid.Fields("TransactionDate").Value, Date).Date = bFirstTrade.Date
 
                         'pyramid
                         totalmoney = (rspyramid.Fields("Quantity").Value * rspyramid.Fields("Price").Value) / (100 / NewMVR)
@@ -196,10 +196,9 @@ Partial Module Functions
 
                 If Not rssell.EOF Then
 
-                    ' The match is on exact equality with a day stepped from the buy date. Rows
-                    ' whose time of day differs from the buy date's never match and are never
-                    ' written.
-                    While rssell.Fields("TransactionDate").Value = bFirstTrade
+                    ' The match is on the calendar day stepped from the buy date. The time of day
+                    ' stored on a row does not stop it matching.
+                    While CType(rssell.Fields("TransactionDate").Value, Date).Date = bFirstTrade.Date
 
                         iSellsTotal += 1
 
@@ -330,10 +329,10 @@ Partial Module Functions
             sql = "SELECT * FROM tblHedgeSells WHERE BuyID = " & rs.Fields("BuyID").Value & " ORDER BY TRansDate ASC"
             rssell = dbRalsaVel.OpenRecordset(sql, Missing.Value, Missing.Value, Missing.Value)
 
-            ' Only the first hedge sell for a buy is written. Its amount is the buy's
+            ' Every hedge sell for a buy is written. Its amount is the buy's
             ' margin-adjusted total times the sold fraction. For example, a 2000 total with 30 of
             ' 100 units sold gives -600.
-            If Not rssell.EOF Then
+            While Not rssell.EOF
                 'sell
                 BuyQuantityAdjust = rssell.Fields("Quantity").Value / rs.Fields("Quantity").Value
                 BuyQuantityAdjust = totalmoney * BuyQuantityAdjust
@@ -347,7 +346,8 @@ Partial Module Functions
                                                rs.Fields("Asset_ID").Value & ", " & rs.Fields("Asset_DB").Value & ", True)"
 
                 dbRalsaVel.Execute(sql, Missing.Value)
-            End If
+                rssell.MoveNext()
+            End While
 
             rssell.Close()
             rs.MoveNext()
