@@ -38,7 +38,7 @@ Partial Module Functions
                 If IsDBNull(rsRecords.Fields("EntryRisk").Value) = False Then tTransactions(lCount).lEntryRiskID = rsRecords.Fields("EntryRisk").Value
 
                 ' Exposure is the position value; for example, 1000 at 2.50 gives 2500.
-                tTransactions(lCount).fExposure = rsRecords.Fields("Qty").Value * rsRecords.Fields("Price").Value
+                tTransactions(lCount).fExposure = tTransactions(lCount).lQty * tTransactions(lCount).fPrice
                 If IsDBNull(rsRecords.Fields("Interest").Value) = False Then tTransactions(lCount).fInterest = rsRecords.Fields("Interest").Value
                 tTransactions(lCount).sTransType = rsRecords.Fields("TransType").Value
 
@@ -172,10 +172,10 @@ Partial Module Functions
         sFileName = sFileName & NextTempFile()
 
         ' Maximum is the last row index, so pb.Value = i stays in range for every row.
-        pb.Maximum = lv.Items.Count - 1
+        pb.Maximum = Math.Max(0, lv.Items.Count - 1)
 
         'Export our file....
-        Dim sw As New System.IO.StreamWriter(g_ALTALIXMyDocsFolder & "\RalsaVel\Temp\" & sFileName & ".csv")
+        Using sw As New System.IO.StreamWriter(g_ALTALIXMyDocsFolder & "\RalsaVel\Temp\" & sFileName & ".csv")
 
         'Export the chart summary if it exists
         If sSummary(0) <> "" Then
@@ -253,6 +253,7 @@ Partial Module Functions
         Next i
 
         sw.Close()
+        End Using
         ' The file opens in whatever program Windows associates with .csv.
         WindowsShell.Open(g_ALTALIXMyDocsFolder & "\RalsaVel\Temp\" & sFileName & ".csv")
 
@@ -294,6 +295,7 @@ Partial Module Functions
     Public Function OpenAppDatabase(ByRef bOnStartup As Boolean, ByRef sDBLocation As String) As Boolean
         Dim bHold As Boolean
         Dim bThisUserWasOpen As Boolean
+        Dim bNewOpened As Boolean
 
         Dim objDB As DAO.DBEngine
         objDB = New DAO.DBEngine
@@ -324,6 +326,7 @@ Partial Module Functions
 
             ' Select the chosen database 
             dbRalsaVel = objDB.OpenDatabase(sDBLocation, False, False)
+            bNewOpened = True
 
             ' Update the database if required 
             Dim bUpdateDB As New ModifyTables
@@ -371,6 +374,7 @@ Partial Module Functions
             End If
 
             If bThisUserWasOpen = True Then
+                If bNewOpened = True Then dbRalsaVel.Close()
                 ' This reopens the previous database from the folder and name that CheckDBIsOK
                 ' stored after its last successful open.
                 dbRalsaVel = objDB.OpenDatabase(g_sDBLocation & g_sDBName, True)
