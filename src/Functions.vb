@@ -141,7 +141,7 @@ Partial Module Functions
 
         If (Weekday(CurrentDate) + 1) = vbSaturday Then
             NextDate = DateAdd(DateInterval.Day, 3, CurrentDate)
-        ElseIf (Weekday(CurrentDate) + 1) = vbSunday Then
+        ElseIf Weekday(CurrentDate) = vbSaturday Then
             NextDate = DateAdd(DateInterval.Day, 2, CurrentDate)
         Else
 
@@ -163,7 +163,7 @@ Partial Module Functions
         If (Weekday(CurrentDate) + 1) = vbSaturday Then
             NextDate = DateAdd(DateInterval.Day, 3, CurrentDate)
             Counter = Counter + 3
-        ElseIf (Weekday(CurrentDate) + 1) = vbSunday Then
+        ElseIf Weekday(CurrentDate) = vbSaturday Then
             NextDate = DateAdd(DateInterval.Day, 2, CurrentDate)
             Counter = Counter + 2
         Else
