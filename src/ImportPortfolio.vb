@@ -69,11 +69,12 @@ Public Class ImportPortfolio
         Try
             ' Deserialize XML file
             Dim objXMLSerialiser As New XmlSerializer(GetType(EntityLayerTM.PortfolioExport))
-            Dim objTextReader As TextReader = New StreamReader(FileName)
+            Using objTextReader As TextReader = New StreamReader(FileName)
             ' Any failure while opening or parsing the file ends up in the single warning below,
             ' and the function returns False.
             tmpPortfoloExport = CType(objXMLSerialiser.Deserialize(objTextReader), EntityLayerTM.PortfolioExport)
             objTextReader.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("There was an error reading the selected portfolio file. Please try again or select another portfolio file.", "Portfolio Profile", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
@@ -133,7 +134,7 @@ Public Class ImportPortfolio
         If SPARS.EOF = False Then
 
             ' ask if user if they wan to overwrite existing portfolio, if no then return!
-            If MsgBox("The Portfolio name '" & PortSettings.PortfolioName & "' already exists." & vbNewLine & vbNewLine & "Do you wish to overwrite this portfolio with the portfolio being imported?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Function
+            If MsgBox("The Portfolio name '" & PortSettings.PortfolioName & "' already exists." & vbNewLine & vbNewLine & "Do you wish to overwrite this portfolio with the portfolio being imported?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then SPARS.Close() : Exit Function
 
             ' This runs only after the user answers Yes. A No exits the function with the default
             ' return of 0, which ImportPortfolioFromXML treats as cancelled.
@@ -141,6 +142,8 @@ Public Class ImportPortfolio
 
         End If
 
+
+        SPARS.Close()
 
         ' open recordset
         SPARS = SPADB.OpenRecordset("tblPortfolios")
