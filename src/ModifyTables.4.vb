@@ -216,6 +216,7 @@ Partial Public Class ModifyTables
             dbRalsaVel.Execute("INSERT INTO tblMarkets Values('50','XNAS','USD$','$', '50000')")
         End If
 
+        Rst.Close()
         'Check first if the NYSE market exists
         sSQL = "SELECT * FROM tblMarkets WHERE MarketName ='XNYS'"
 
@@ -225,6 +226,7 @@ Partial Public Class ModifyTables
             dbRalsaVel.Execute("INSERT INTO tblMarkets Values('60','XNYS','USD$','$', '50000')")
         End If
 
+        Rst.Close()
         'Check first if the NYSE MKT market exists
         sSQL = "SELECT * FROM tblMarkets WHERE MarketName ='XASE'"
 
@@ -234,6 +236,7 @@ Partial Public Class ModifyTables
             dbRalsaVel.Execute("INSERT INTO tblMarkets Values('70','XASE','USD$','$', '50000')")
         End If
 
+        Rst.Close()
         'Check first if the NYSE Arca market exists
         sSQL = "SELECT * FROM tblMarkets WHERE MarketName ='ARCX'"
 
@@ -243,6 +246,7 @@ Partial Public Class ModifyTables
             dbRalsaVel.Execute("INSERT INTO tblMarkets Values('80','ARCX','USD$','$', '50000')")
         End If
 
+        Rst.Close()
         'Check first if the USA market exists
         sSQL = "SELECT * FROM tblMarkets WHERE MarketName ='USA'"
         Rst = dbRalsaVel.OpenRecordset(sSQL)
