@@ -153,5 +153,7 @@ Public Class OrientedTextLabel
         Dim clr As System.Drawing.Color = System.Drawing.Color.Black
         ' The border colour is always black, whatever ForeColor is set to.
         System.Windows.Forms.ControlPaint.DrawBorder(e.Graphics, Me.DisplayRectangle, clr, m_BorderWidthLeft, ButtonBorderStyle.Solid, clr, m_BorderWidthTop, ButtonBorderStyle.Solid, clr, m_BorderWidthRight, ButtonBorderStyle.Solid, clr, m_BorderWidthBottom, ButtonBorderStyle.Solid)
+        brush.Dispose()
+        sf.Dispose()
     End Sub
 End Class
