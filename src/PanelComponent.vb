@@ -57,6 +57,7 @@ Public Class PanelComponent
     End Property
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        MyBase.OnPaint(e)
         Dim BorderColor As Color = Color.Black
 
         ' The border follows DisplayRectangle, which excludes Padding, so any padding moves the
