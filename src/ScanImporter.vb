@@ -88,8 +88,11 @@ Public Class ScanImporter
         Dim FieldsCount As Integer = 0
         Dim i As Integer
 
-        HeaderFields = sr.ReadLine.Split(",")
-        sr.Close()
+        Try
+            HeaderFields = sr.ReadLine.Split(",")
+        Finally
+            sr.Close()
+        End Try
 
         ArrayLength = HeaderFields.Length - 1
 
