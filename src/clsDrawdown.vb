@@ -123,7 +123,7 @@ Public Class clsDrawdown
                 ' A full exit (IsLighten False) gives 1, and a lightening sell gives 0.
                 .TradeComplete = If(rs.Fields("IsLighten").Value = False, 1, 0)
                 .IsHedgeTrade = False
-                .Interest = rs.Fields("Interest").Value
+                If Not IsDBNull(rs.Fields("Interest").Value) Then .Interest = rs.Fields("Interest").Value
                 .MVR = rs.Fields("MVR").Value
             End With
 
