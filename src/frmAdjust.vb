@@ -118,8 +118,8 @@ Friend Class frmAdjust
                     Exit Function
                 End If
             End If
-            If CodeSelected() = False Then Exit Function
         End If
+        If CodeSelected() = False Then Exit Function
         Return True
 
     End Function
