@@ -106,7 +106,7 @@ Friend Class frmAllProspects
 
                 Dim tHedge As New HedgeCalculations
                 tHedge.DBName = g_sDBLocation & g_sDBName
-                bHedgeTrade = tHedge.IsHedgeTrade(prospect.GALDEVIOEntryName)
+                bHedgeTrade = tHedge.IsHedgeTrade(lv.Items(selectedIndex).SubItems(5).Text)
                 If bHedgeTrade Then
                     If Not tHedge.CurrentOpenHedgeTrade(lNewID) Then
                         Exit Sub
@@ -527,6 +527,7 @@ Friend Class frmAllProspects
                 lblWarning.Text = "There are no buy prospects saved for this portfolio."
 
             End If
+            rdo.Close()
 
 
             HideColumnsForNewMoneyManagementRules()
@@ -625,6 +626,7 @@ Friend Class frmAllProspects
                 End If
 
             End If
+            rdo.Close()
 
         Catch exp As Exception
             MsgBox("Error " & CStr(Err.Number) & " (" & exp.Message & ") in procedure GetBuyProspects of Form frmAllProspects" & vbLf & vbLf & "Please contact BrideMex Systems with this error message", MsgBoxStyle.Exclamation)
@@ -684,6 +686,7 @@ Friend Class frmAllProspects
 
             btnCancel.TabIndex = 0
         End If
+        rdo.Close()
 
     End Sub
 
@@ -742,6 +745,7 @@ Friend Class frmAllProspects
 
                 btnCancel.TabIndex = 0
             End If
+            rdo.Close()
             Exit Sub
 
         Catch exp As Exception
@@ -810,6 +814,7 @@ Friend Class frmAllProspects
                     btnCancel.TabIndex = 0
                 End If
             End If
+            rdo.Close()
         Catch exp As Exception
             MsgBox("Error " & CStr(Err.Number) & " (" & exp.Message & ") in procedure GetSellHedgeProspects of" & " Form frmAllProspects" & vbLf & vbLf & "Please contact BrideMex Systems with this error message", MsgBoxStyle.Exclamation)
             Exit Sub
@@ -1004,10 +1009,10 @@ Friend Class frmAllProspects
                 itmX.SubItems.Add("Unknown")
 
                 itmX.SubItems.Add("0.000")
-                itmX.SubItems.Add("1")
-                itmX.SubItems.Add(Prospect.EntryRisk)
                 itmX.SubItems.Add(Format(Prospect.Liquidity, g_sFormatCurrNoDecimals))
                 itmX.SubItems.Add(Prospect.ZeroVolumeDays)
+                itmX.SubItems.Add("1")
+                itmX.SubItems.Add(Prospect.EntryRisk)
 
                 If ExchangeEnabledForLeverage(tPortSettings.MarketID) And tPortSettings.Leveraged Then
                     itmX.SubItems.Add(Prospect.MVR)
@@ -1111,9 +1116,9 @@ Friend Class frmAllProspects
                 End Select
             End If
             itmX.SubItems.Add(Format(Prospect.Brokerage, g_sFormatCurrency))
-            ' Trade value deducts the portfolio's minimum brokerage, not Prospect.Brokerage, e.g.
+            ' Trade value deducts Prospect.Brokerage, the value shown in Costs, e.g.
             ' 330 × 4.00 − 20 = 1,300.
-            dblSellTotal = (Prospect.Quantity * Prospect.Price) - tPortSettings.MinBrokerage
+            dblSellTotal = (Prospect.Quantity * Prospect.Price) - Prospect.Brokerage
             itmX.SubItems.Add(Format(dblSellTotal, g_sFormatCurrency))
 
             ' Any signal name containing "High Risk" (ignoring case) is checked for remaining
@@ -1570,19 +1575,19 @@ Friend Class frmAllProspects
         End If
 
         result.ATRVE = lv.Items(SelectedIndex).SubItems(8).Text
-        result.Comments = lv.Items(SelectedIndex).SubItems(15 + iIndex).Text
+        result.Comments = lv.Items(SelectedIndex).SubItems(17 + iIndex).Text
         result.GALDEVIOEntryName = lv.Items(SelectedIndex).SubItems(5).Text
-        result.MarketCap = CnvtTextToDouble(lv.Items(SelectedIndex).SubItems(16 + iIndex).Text)
+        result.MarketCap = CnvtTextToDouble(lv.Items(SelectedIndex).SubItems(18 + iIndex).Text)
         result.MarketRiskHigh = If(ConvertRisk(lv.Items(SelectedIndex).SubItems(6).Text) = 0, False, True)
         result.SectorName = lv.Items(SelectedIndex).SubItems(4).Text
         result.SectorRiskHigh = If(ConvertRisk(lv.Items(SelectedIndex).SubItems(7).Text) = 0, False, True)
         ' This undoes the +1 applied for display, e.g. "3" becomes 2.
-        result.ShareCapCategory = CInt(lv.Items(SelectedIndex).SubItems(9).Text) - 1
+        result.ShareCapCategory = CInt(lv.Items(SelectedIndex).SubItems(11).Text) - 1
         result.ShareCode = lv.Items(SelectedIndex).SubItems(2).Text
         result.ShareName = lv.Items(SelectedIndex).SubItems(3).Text
         result.SignalDate = CDate(lv.Items(SelectedIndex).SubItems(1).Text)
-        result.Price = CnvtTextToDouble(lv.Items(SelectedIndex).SubItems(11 + iIndex).Text)
-        result.Quantity = CInt(lv.Items(SelectedIndex).SubItems(12 + iIndex).Text)
+        result.Price = CnvtTextToDouble(lv.Items(SelectedIndex).SubItems(13 + iIndex).Text)
+        result.Quantity = CInt(lv.Items(SelectedIndex).SubItems(14 + iIndex).Text)
 
         Return result
 
