@@ -59,8 +59,8 @@ Friend Class frmAllTrades
         Select Case cboPeriod.SelectedIndex
             Case 0      'All trades
                 ' All trades starts at the earliest buy date found during load. If FirstTransDate
-                ' still holds 01/01/1901, it starts today.
-                If FirstTransDate = "01/01/1901" Then dtStartDate = CDate(Date.Today) Else dtStartDate = FirstTransDate
+                ' still holds 01/01/2500, it starts today.
+                If FirstTransDate = "01/01/2500" Then dtStartDate = CDate(Date.Today) Else dtStartDate = FirstTransDate
                 dtEndDate = CDate(Date.Today)
             Case 2      'Current Financial Year
                 SetPeriodRangeFinancialYear(tPortSettings.Exchange, dtStartDate, dtEndDate, PeriodType.CurrentYear)
@@ -91,6 +91,7 @@ Friend Class frmAllTrades
         '---------------------------------------------------------------------------------------------------------
 
         ValidDate()
+        If DTPFrom.Value > DTPTo.Value Then Exit Sub
 
         ' All four lists are marked for reload so that other tabs pick up the new dates when
         ' visited. Only the visible tab reloads now.
@@ -508,6 +509,7 @@ Friend Class frmAllTrades
             lblWarning.Text = "There are no BUY transactions for the period specified."
         End If
 
+        objRs.Close()
         lvBuys.EndUpdate()
         lvBuys.ResumeLayout(True)
 
@@ -596,6 +598,7 @@ Friend Class frmAllTrades
             fmWarning.Visible = True
             lblWarning.Text = "There are no PYRAMID transactions for the period specified."
         End If
+        objRs.Close()
 
         HideEntryRiskColumn()
 
@@ -698,6 +701,7 @@ Friend Class frmAllTrades
                     LoadData.LoadSells = False
                 End If
             End If
+            objRs.Close()
 
             ' The flag is cleared only after a successful load. If an exception is thrown, it
             ' stays set and the next visit tries again.
@@ -951,6 +955,7 @@ Friend Class frmAllTrades
                 Exit For
             End If
         Next
+        rsX.Close()
 
     End Sub
     Public Sub CheckPreviousPyramid(ByRef lBuyID As Integer, ByRef SelectedStockDate As Date)
@@ -979,6 +984,7 @@ Friend Class frmAllTrades
                 Exit For
             End If
         Next
+        rsX.Close()
 
     End Sub
 
@@ -1014,6 +1020,7 @@ Friend Class frmAllTrades
                 Exit For
             End If
         Next
+        rsX.Close()
 
     End Sub
 
@@ -1040,6 +1047,7 @@ Friend Class frmAllTrades
                 Exit For
             End If
         Next
+        rsX.Close()
 
     End Sub
 
