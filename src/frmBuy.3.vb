@@ -331,6 +331,10 @@ Partial Friend Class frmBuy
                 '***************** New MM Panel
             Case EntityLayerTM.Enumerators.MoneyManagementRules.NewMM
                 ShowHideBuyDetails(True)
+                If cmbEntryCode.Text = g_GenericEntrySignal Then
+                    lbl_StockRisk_label.Visible = False
+                    lbl_StockRisk.Visible = False
+                End If
         End Select
 
         Me.Cursor = Cursors.Default
@@ -512,12 +516,16 @@ Partial Friend Class frmBuy
 
                             tdfTemp = dbRalsaVel.OpenRecordset(sSQL)
 
-                            ' With no matching row, the previous EntryRisk, EntryRiskID and label
-                            ' are left as they were.
+                            ' With no matching row, EntryRisk, EntryRiskID and label are cleared,
+                            ' except for the generic signal, whose risk is the user's choice.
                             If tdfTemp.EOF = False Then
                                 tPosSize.EntryRisk = tdfTemp.Fields("EntryRisk").Value
                                 tPosSize.EntryRiskID = GetRiskID(tPosSize.EntryRisk)
                                 lblEntryRisk.Text = tPosSize.EntryRisk
+                            ElseIf tPosSize.EntrySignal <> g_GenericEntrySignal Then
+                                tPosSize.EntryRisk = ""
+                                tPosSize.EntryRiskID = 0
+                                lblEntryRisk.Text = ""
                             End If
 
                             tdfTemp.Close()
@@ -632,7 +640,11 @@ Partial Friend Class frmBuy
 
     Public Sub cmbShareCode_TextChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmbShareCode.TextChanged
         ' Share codes are kept uppercase whatever case is typed.
-        cmbShareCode.Text = UCase(cmbShareCode.Text)
+        If cmbShareCode.Text <> UCase(cmbShareCode.Text) Then
+            Dim iCaret As Integer = cmbShareCode.SelectionStart
+            cmbShareCode.Text = UCase(cmbShareCode.Text)
+            cmbShareCode.SelectionStart = iCaret
+        End If
         tPosSize.ShareCode = UCase(cmbShareCode.Text)
         UpdateShareName()
     End Sub
