@@ -113,9 +113,9 @@ Partial Friend Class frmBuy
             ' example, "1.234" gives 5 - 2 = 3, so a fourth decimal is refused. Backspace (8) is
             ' always let through.
             X = InStr(1, txtATRVE.Text, ".")
-            ' SelectionStart is 0-based, so the limit only applies when the caret is past the
-            ' first decimal digit. Typing before the point is never limited.
-            If X > 0 And Not (KeyAscii = 8) And txtATRVE.SelectionStart > X Then
+            ' SelectionStart is 0-based, so the limit only applies when the caret is after the
+            ' point. Typing before the point is never limited.
+            If X > 0 And Not (KeyAscii = 8) And txtATRVE.SelectionStart >= X Then
                 If Len(txtATRVE.Text) - X >= 3 Then
                     MsgBox("A maximum of 3 decimal places is allowed for the ATRVE.", MsgBoxStyle.Information)
                     KeyAscii = 0
@@ -161,7 +161,7 @@ Partial Friend Class frmBuy
             ' Same counting as ATRVE with a limit of 7. For example, "0.1234567" gives 9 - 2 = 7,
             ' so an eighth decimal is refused.
             X = InStr(1, txtPrice.Text, ".")
-            If X > 0 And Not (KeyAscii = 8) And txtPrice.SelectionStart > X Then
+            If X > 0 And Not (KeyAscii = 8) And txtPrice.SelectionStart >= X Then
                 If Len(txtPrice.Text) - X >= 7 Then
                     MsgBox("A maximum of 7 decimal places is allowed for the buy price.", MsgBoxStyle.Information)
                     KeyAscii = 0
@@ -237,7 +237,7 @@ Partial Friend Class frmBuy
         ' Commas are stripped first because the box may show a formatted number. Then
         ' "1,000,000,000" is compared as 1000000000.
         TempNumber = Replace(txtQuantity.Text, ",", "")
-        If Trim(TempNumber) <> "" Then
+        If Trim(TempNumber) <> "" And IsNumeric(TempNumber) Then
             If CDbl(TempNumber) > CInt("999999999") Then
                 MsgBox("You can not enter a quantity greater than 999,999,999", MsgBoxStyle.Exclamation)
                 ' The last character is dropped, not the one just typed. This assignment raises
