@@ -11,7 +11,8 @@ Partial Friend Class frmBuy
     Inherits System.Windows.Forms.Form
 
 #Region "Data Members"
-
+    Private m_bReopenOnSave As Boolean
+    Private m_bAllSoldOnSave As Boolean
 #End Region
 
 
@@ -24,6 +25,8 @@ Partial Friend Class frmBuy
         'DO NOT ADD ANY CODE BEFORE 'bCommitPressed
         '*****************************************************************************
         bCommitPressed = True           'Set Flag To indicate commit pressed
+        m_bReopenOnSave = False
+        m_bAllSoldOnSave = False
 
         ' Validate_Renamed runs before ValidateTransaction. Both rely on bCommitPressed already
         ' being True.
@@ -38,6 +41,15 @@ Partial Friend Class frmBuy
                     If MsgBox("The Trade Value is based on the Available amount and not the Position Size value. Do you wish to continue?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                         Exit Sub
                     End If
+                End If
+
+                If m_bReopenOnSave Then
+                    dbRalsaVel.Execute("UPDATE tblBuys SET AllSold = False WHERE ID = " & m_BuyID & " AND Interest = 0")
+                    dbRalsaVel.Execute("UPDATE tblSells SET IsLighten = True WHERE BuyID = " & m_BuyID)
+                End If
+                If m_bAllSoldOnSave Then
+                    dbRalsaVel.Execute("UPDATE tblBuys SET AllSold = True WHERE ID = " & m_BuyID)
+                    CheckAllSells(m_BuyID, True)
                 End If
 
                 Save_Buy()
@@ -94,8 +106,8 @@ Partial Friend Class frmBuy
         End If
 
         If TransactionType = Enumerators.TransactionType.CURRENT_HOLDING_EDIT Then
-            ' This runs before the remaining checks and can already write AllSold and IsLighten
-            ' changes to tblBuys and tblSells.
+            ' This runs before the remaining checks. Any AllSold and IsLighten changes it finds
+            ' are written to tblBuys and tblSells only when the buy is saved.
             If Not CheckEditQty() Then
                 txtQuantity.Focus()
                 Validate_Renamed = False
@@ -221,15 +233,12 @@ Partial Friend Class frmBuy
                 If lReturn = MsgBoxResult.Yes Then
                     ' Only a row with Interest = 0 is reopened. Otherwise nothing is updated, but
                     ' True is still returned.
-                    sSQL = "UPDATE tblBuys SET AllSold = False WHERE ID = " & m_BuyID & " AND Interest = 0"
-                    dbRalsaVel.Execute(sSQL)
+                    m_bReopenOnSave = True
 
                     'Make sure that the LOSE and THIRD RULE (if set) for ALL the sell trades is disabled if the buy trade entry is updated
                     'with additional shares after having been closed. Also set the 'isLighten' flag to SAVE the CURRENT AutoSell settings
                     'so the trade reverts to the original settings when the settings are changed from ZERO BREAKEVEN.
 
-                    sSQL = "UPDATE tblSells SET IsLighten = True WHERE BuyID = " & m_BuyID
-                    dbRalsaVel.Execute(sSQL)
                     Return True
                 Else
                     Return False
@@ -272,9 +281,7 @@ Partial Friend Class frmBuy
                             & vbCrLf & "as " & lSoldSellQty & " shares have already been sold.", MsgBoxStyle.Information)
                 Return False
             ElseIf lSoldSellQty = (iNewQty + lSoldPyrmidQty) Then
-                sSQL = "UPDATE tblBuys SET AllSold = True WHERE ID = " & m_BuyID
-                dbRalsaVel.Execute(sSQL)
-                CheckAllSells(m_BuyID, True)
+                m_bAllSoldOnSave = True
             Else
                 'At this point the number of shares sold < the total quantity purchased so all is OK, just return true
             End If
