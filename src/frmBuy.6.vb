@@ -606,6 +606,14 @@ Partial Friend Class frmBuy
 															 ListATRVEAndSignals,
 															 Liquidity)
 				validationResponse = objLongEntry.ValidateSignal()
+
+				If validationResponse.ValidationPassed Then
+					ToolTip1.SetToolTip(lblCARPositionSize, "")
+					lblCARPositionSize.Text = Format(tPosSize.PlannedPositionSize, g_sFormatCurrency)
+				Else
+					ToolTip1.SetToolTip(lblCARPositionSize, validationResponse.ValidationFailedMessage)
+					lblCARPositionSize.Text = NO_TRADE
+				End If
 			Else
 				' update trade value (including brokerage) when liquidity changes 
 				' Trade Value = Quantity * Price
