@@ -11,6 +11,7 @@ Partial Friend Class frmCompact
 		' Show the form before compacting so the wait message is painted, since compacting blocks
 		' the thread until done.
 		Me.Show()
+		Me.Refresh()
 		CompactDatabase()
 		Me.Close()
 	End Sub
