@@ -75,6 +75,7 @@ Friend Class frmCurrHoldings
 			End If
 		Next k
 		
+		If k = lvTransactions.Items.Count Then Exit Sub
 		If lvTransactions.Items(k).SubItems(1).Text = "Buy" Then
 			Dim Prop As frmBuy
 			
@@ -340,6 +341,7 @@ Friend Class frmCurrHoldings
             '                 allocated cash no longer after the max allowable loss
             '                 occurs at 2% and not -100% at MVR>to 100
             If tPortSettings.Leveraged And bLeverageExchange Then
+                fAvgCostPerc = 0
                 If fMarginAmount <> 0 Then
                     fAvgCostPerc = fMarginValue / fMarginAmount 'this is the allocated cash +/- movement
                 End If
@@ -559,6 +561,7 @@ Friend Class frmCurrHoldings
 			End If
 		Next i
 		Dim dtDateX As Date
+		If i = lvTradeDetails.Items.Count Then Exit Sub
 		' The selection is moved one row by hand and the transactions list is refreshed for the
 		' new row.
 		If e.KeyCode = Keys.Down And i <> lvTradeDetails.Items.Count - 1 Then 
@@ -643,6 +646,7 @@ Friend Class frmCurrHoldings
 	Private Sub OptMarginAllocated_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OptMarginAllocated.CheckedChanged
 		Call TitleSetting()
 		Call GetChartType()
+        If OptMarginAllocated.Checked Then iUsingType = 1
         If DevelopPieChartData(m_tPieData, m_nPieChartType, m_fCashPerc, 1, CashAvailable, TotalMarketValue) Then
             Call DrawPieChart(1)
         End If
@@ -653,6 +657,7 @@ Friend Class frmCurrHoldings
 		
 		Call TitleSetting()
 		Call GetChartType()
+		If optMarketAllocated.Checked Then iUsingType = 2
 		If Not FormLoad Then
 			If DevelopPieChartData(m_tPieData, m_nPieChartType, m_fCashPerc, 2, CashAvailable, TotalMarketValue) Then
 				Call DrawPieChart(2)
