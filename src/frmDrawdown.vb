@@ -326,6 +326,11 @@ SkipTrade:
 
   Private Sub bgDrawdown_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgDrawdown.RunWorkerCompleted
     Me.pbDrawdown.Visible = False
+    If e.Error IsNot Nothing Then
+      Me.Cursor = Cursors.Default
+      MessageBox.Show("Unable to calculate drawdown: " & e.Error.Message, "Drawdown", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Exit Sub
+    End If
     'Portfolio drawdown
     lblPortfolioMaxDDValue.Text = DDInfo.PortfolioMaxDrawDownValue.ToString("P2")
     lblPortfolioMaxDDDate.Text = DDInfo.PortfolioMaxDrawDownDate
@@ -418,6 +423,7 @@ SkipTrade:
       End If
 
     Catch ex As Exception
+      Throw
     End Try
   End Sub
 
