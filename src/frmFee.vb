@@ -368,7 +368,7 @@ Public Class frmFee
 
         ' Names match ignoring case and surrounding spaces. " Brokerage " clashes with "brokerage"
         ' unless that is this record's loaded name.
-        If Not findFeeName Is Nothing And (Not theFeeName.ToLower.Trim = OriginalFeeName.ToLower.Trim) Then
+        If Not findFeeName Is Nothing AndAlso (OriginalFeeName Is Nothing OrElse Not theFeeName.ToLower.Trim = OriginalFeeName.ToLower.Trim) Then
             ErrorProvider1.SetError(txtFeeName, "The Fee name already exists")
             Return False
         End If
