@@ -561,8 +561,8 @@ Public Class frmFeeGroups
         If Not Fee Is Nothing Then
             Dim FeeGroupID As Integer = GetFeeGroupID(cboFeeGroup.Text)
             'Delete Fee from selected Fee group
-            dbRalsaVel.Execute("DELETE FROM tblFeeGroupItems WHERE FeeID = " _
-                                     & Fee.ID & " AND FeeGroupID = " & FeeGroupID)
+            dbRalsaVel.Execute("DELETE FROM tblFeeGroupItems WHERE ID = " _
+                                     & CType(row.Cells(GROUP_FEE_ITEM_ID_COLUMN).Value, Integer) & " AND FeeGroupID = " & FeeGroupID)
         End If
 
         'Delete fee from table
@@ -646,7 +646,7 @@ Public Class frmFeeGroups
         Dim CurrentRow As Integer = grid.CurrentCell.RowIndex
         Dim FeeID As String = row.Cells(FEE_ID_COLUMN).Value
 
-        Dim frm As New frmFee(FeeID)
+        Using frm As New frmFee(FeeID)
 
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
@@ -654,6 +654,7 @@ Public Class frmFeeGroups
             grid.CurrentCell = grid(0, CurrentRow)
 
         End If
+        End Using
 
     End Sub
 
@@ -673,7 +674,7 @@ Public Class frmFeeGroups
         AddRemovePictureBoxBorder(DirectCast(sender, PictureBox), BorderStyle.None)
 
         'Create a new fee group name
-        Dim frm As New frmFeeNameEditor(FORM_TITLE_NEW, _
+        Using frm As New frmFeeNameEditor(FORM_TITLE_NEW, _
                                         CONTROL_TITLE_NEW, _
                                         Enumerators.OperationType.AddNewFeeGroup, _
                                         ERROR_TEXT, "")
@@ -683,6 +684,7 @@ Public Class frmFeeGroups
         ' Reloads the groups and selects the entered name. If that name is not in the reloaded
         ' list, the first group is selected.
         LoadFeeGroups(frm.txtName.Text)
+        End Using
 
     End Sub
 
@@ -691,7 +693,7 @@ Public Class frmFeeGroups
         AddRemovePictureBoxBorder(DirectCast(sender, PictureBox), BorderStyle.None)
 
         'Edit fee group name
-        Dim frm As New frmFeeNameEditor(FORM_TITLE_RENAME, _
+        Using frm As New frmFeeNameEditor(FORM_TITLE_RENAME, _
                                         CONTROL_TITLE_RENAME, _
                                         Enumerators.OperationType.EditExistingFeeGroup, _
                                         ERROR_TEXT, cboFeeGroup.Text)
@@ -699,6 +701,7 @@ Public Class frmFeeGroups
         If frm.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
         LoadFeeGroups(frm.txtName.Text)
+        End Using
 
     End Sub
 
@@ -901,6 +904,7 @@ Public Class frmFeeGroups
             TotalFeeAmount = CalculateFee(gridFeeTable2, TradeValue, Quantity, StockPrice)
         End If
 
+        TestFees.Dispose()
         TestFees = Nothing
 
         ' The total is shown unrounded with a dollar sign in front.
