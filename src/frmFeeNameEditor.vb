@@ -136,6 +136,7 @@ Public Class frmFeeNameEditor
     Private Sub frmFeeNameEditor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If AllowFormClose = False Then
             e.Cancel = True
+            AllowFormClose = True
         End If
     End Sub
 
