@@ -229,8 +229,13 @@ Friend Class frmHedgeClosed
 			Me.lblLossTradesAmtAve.Text = Format(0#, g_sFormatPrice)
 		End If
 		
-		Me.lblTotalTradesAmtAve.Text = Format((tClosedTrades.fTotalProfit + tClosedTrades.fTotalLoss) / tClosedTrades.lTotalTrades, g_sFormatPrice)
-		Me.lblTotalTradesAmtAve.ForeColor = GetLabelColour((tClosedTrades.fTotalProfit + tClosedTrades.fTotalLoss) / tClosedTrades.lTotalTrades)
+		If tClosedTrades.lTotalTrades <> 0 Then
+			Me.lblTotalTradesAmtAve.Text = Format((tClosedTrades.fTotalProfit + tClosedTrades.fTotalLoss) / tClosedTrades.lTotalTrades, g_sFormatPrice)
+			Me.lblTotalTradesAmtAve.ForeColor = GetLabelColour((tClosedTrades.fTotalProfit + tClosedTrades.fTotalLoss) / tClosedTrades.lTotalTrades)
+		Else
+			Me.lblTotalTradesAmtAve.Text = Format(0#, g_sFormatPrice)
+			Me.lblTotalTradesAmtAve.ForeColor = GetLabelColour(0#)
+		End If
 		
 		If tClosedTrades.fExposureProfit <> 0 Then
 			' The "percent" named format gives two decimals, which matches the "0.00%" fallback
@@ -246,8 +251,13 @@ Friend Class frmHedgeClosed
 			Me.lblLossTradesAmtPerc.Text = "0.00%"
 		End If
 		
-		Me.lblTotalTradesAmtPerc.Text = Format((tClosedTrades.fTotalProfit + tClosedTrades.fTotalLoss) / tClosedTrades.fExposureTotal, "percent")
-		Me.lblTotalTradesAmtPerc.ForeColor = GetLabelColour((tClosedTrades.fTotalProfit + tClosedTrades.fTotalLoss) / tClosedTrades.fExposureTotal)
+		If tClosedTrades.fExposureTotal <> 0 Then
+			Me.lblTotalTradesAmtPerc.Text = Format((tClosedTrades.fTotalProfit + tClosedTrades.fTotalLoss) / tClosedTrades.fExposureTotal, "percent")
+			Me.lblTotalTradesAmtPerc.ForeColor = GetLabelColour((tClosedTrades.fTotalProfit + tClosedTrades.fTotalLoss) / tClosedTrades.fExposureTotal)
+		Else
+			Me.lblTotalTradesAmtPerc.Text = "0.00%"
+			Me.lblTotalTradesAmtPerc.ForeColor = GetLabelColour(0#)
+		End If
 		
 		If tClosedTrades.lProfitTrades <> 0 Then
 			Me.lblProfTradesAveHold.Text = CnvtTextToInteger(CStr(tClosedTrades.lHoldProfit / tClosedTrades.lProfitTrades))
@@ -264,7 +274,11 @@ Friend Class frmHedgeClosed
 		' Declared as Double so the hold-day sum divides as floating point. The same variable is
 		' reused for the profit ratio below.
 		Dim nSum As Double = tClosedTrades.lHoldProfit + tClosedTrades.lHoldLoss
-		Me.lblTotalTradesAveHold.Text = CnvtTextToInteger(CStr(nSum / tClosedTrades.lTotalTrades))
+		If tClosedTrades.lTotalTrades <> 0 Then
+			Me.lblTotalTradesAveHold.Text = CnvtTextToInteger(CStr(nSum / tClosedTrades.lTotalTrades))
+		Else
+			Me.lblTotalTradesAveHold.Text = CStr(0)
+		End If
 		
 		If tClosedTrades.lProfitTrades <> 0 Then
 			Me.lblProfTradesAvePosition.Text = Format(tClosedTrades.fExposureProfit / tClosedTrades.lProfitTrades, g_sFormatPrice)
@@ -278,11 +292,19 @@ Friend Class frmHedgeClosed
 			Me.lblLossTradesAvePosition.Text = Format(0#, g_sFormatPrice)
 		End If
 		
-		Me.lblTotalTradesAvePosition.Text = Format((tClosedTrades.fExposureProfit + tClosedTrades.fExposureLoss) / _
-			tClosedTrades.lTotalTrades, g_sFormatPrice)
+		If tClosedTrades.lTotalTrades <> 0 Then
+			Me.lblTotalTradesAvePosition.Text = Format((tClosedTrades.fExposureProfit + tClosedTrades.fExposureLoss) / _
+				tClosedTrades.lTotalTrades, g_sFormatPrice)
+		Else
+			Me.lblTotalTradesAvePosition.Text = Format(0#, g_sFormatPrice)
+		End If
 		
 		'now profit ratios, excluding costs etc
-		Me.lblProfitToTolalTrades.Text = Format(tClosedTrades.lProfitTrades / tClosedTrades.lTotalTrades, "percent")
+		If tClosedTrades.lTotalTrades <> 0 Then
+			Me.lblProfitToTolalTrades.Text = Format(tClosedTrades.lProfitTrades / tClosedTrades.lTotalTrades, "percent")
+		Else
+			Me.lblProfitToTolalTrades.Text = "0.00%"
+		End If
 		
 		' With no losing trades the ratio is shown as 1.000. With losing trades but a zero loss
 		' amount it is shown as 0.000.
