@@ -27,6 +27,7 @@ Friend Class frmHedgeOpenTrade
 
         ' The Tag holds the BuyID set in ShowCurrentHoldings, and only the first row is used, so a
         ' row must already be listed.
+        If lvTransaction.Items.Count = 0 Then Exit Sub
         iHedgeBuyID = lvTransaction.Items(0).Tag
         Dim aHedgeSell As New frmHedgeBuy(Enumerators.TransactionType.Buy, iHedgeBuyID)
         aHedgeSell.ShowDialog()
@@ -39,6 +40,7 @@ Friend Class frmHedgeOpenTrade
         Dim iHedgeBuyID As Integer
 
         ' The Tag holds the BuyID of the single listed trade.
+        If lvTransaction.Items.Count = 0 Then Exit Sub
         iHedgeBuyID = lvTransaction.Items(0).Tag
         Dim aHedgeSell As New frmHedgeSell(Enumerators.TransactionType.Sell, iHedgeBuyID, -1, False)
         aHedgeSell.ShowDialog()
@@ -216,6 +218,8 @@ Friend Class frmHedgeOpenTrade
             lblProfitLoss.ForeColor = GetLabelColour(fProfitLoss)
             lblProfitLossPerc.Text = Format(fProfitLoss / (recHoldings.Fields("buy_price").Value * recHoldings.Fields("contracts").Value), "Percent")
             lblProfitLossPerc.ForeColor = GetLabelColour(fProfitLoss)
+
+            recHoldings.Close()
 
         End If
 
