@@ -364,7 +364,7 @@ Friend Class frmHedgeSell
                 ' With text "1.1234567" the point is at position 2 and the length is 9, so 9 - 2 =
                 ' 7 decimals are already present. The check counts the whole text, not the caret
                 ' position.
-                If Len(txtPrice.Text) - iPos >= 7 And bAddPrice = True Then
+                If Len(txtPrice.Text) - iPos >= 7 Then
                     MsgBox("A maximum of 7 decimal places is allowed for the sell price.", MsgBoxStyle.Information)
                     KeyCode = 0
                     bAddPrice = False
@@ -419,7 +419,7 @@ EventExitSub:
         End If
 
         ' A partial exit, meaning less than the available quantity, is always allowed.
-        If Val(txtQuantity.Text) < lAvailQty Then Return True
+        If CnvtTextToInteger(txtQuantity.Text) < lAvailQty Then Return True
 
 
         ' Can not sell all if equals or less than date of a pyramid after this date
