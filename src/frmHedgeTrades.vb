@@ -47,7 +47,7 @@ Friend Class frmHedgeTrades
             Case Is = 0
                 ' FirstTransDate is set at load. It starts at 01/01/2500 and drops to the earliest
                 ' entry date found while bOnLoad is True.
-                If FirstTransDate = CDate("01/01/1901") Then
+                If FirstTransDate = CDate("01/01/2500") Then
                     dFrom = Today
                 Else
                     dFrom = FirstTransDate
@@ -408,6 +408,8 @@ Friend Class frmHedgeTrades
         End If
 
 
+        rsTrans.Close()
+
         lvEntry.EndUpdate()
 
         Application.DoEvents()
@@ -417,8 +419,9 @@ Friend Class frmHedgeTrades
 
         ' Unlike GetBuyRecords, failures here are caught and shown in a message instead of
         ' reaching the caller.
+        Dim rsTrans As DAO.Recordset = Nothing
+        lvExit.BeginUpdate()
         Try
-            Dim rsTrans As DAO.Recordset
             Dim strSQL As String
             Dim dInterest As Double
             Dim dBrokerage As Double
@@ -438,7 +441,6 @@ Friend Class frmHedgeTrades
             rsTrans = dbRalsaVel.OpenRecordset(strSQL)
 
             lvExit.Items.Clear()
-            lvExit.BeginUpdate()
 
             If rsTrans.EOF = False Then
 
@@ -487,11 +489,11 @@ Friend Class frmHedgeTrades
             End If
 
 
-            lvExit.EndUpdate()
-
-
         Catch ex As Exception
             MsgBox("Error " & Err.Number & " (" & ex.Message & ") in procedure GetSellRecords of Form frmAllTrades" & vbLf & vbLf & "Please contact PrideTec with this error message", MsgBoxStyle.Exclamation)
+        Finally
+            lvExit.EndUpdate()
+            If rsTrans IsNot Nothing Then rsTrans.Close()
         End Try
 
     End Sub
@@ -637,6 +639,8 @@ Friend Class frmHedgeTrades
 
         Next N
 
+        rsSell.Close()
+
     End Sub
     Sub CheckPreviousBuy(lBuyID As Integer)
 
@@ -665,6 +669,8 @@ Friend Class frmHedgeTrades
             End If
 
         Next N
+
+        rsBuy.Close()
 
     End Sub
     Sub ReselectTrade(lBuyID As Integer, lv As ListView)
@@ -703,7 +709,7 @@ Friend Class frmHedgeTrades
         NextSell = CDate("01/01/2099")
         NextPyramid = CDate("01/01/2099")
 
-        strSQL = "SELECT * FROM tblPyramids WHERE BuyID = " & lBuyID & "AND Date > " & CLng(dDate.ToOADate) & " ORDER BY TransactionDate ASC"
+        strSQL = "SELECT * FROM tblPyramids WHERE BuyID = " & lBuyID & " AND TransactionDate > " & CLng(dDate.ToOADate) & " ORDER BY TransactionDate ASC"
 
         rsNextPyramid = dbRalsaVel.OpenRecordset(strSQL)
 
@@ -714,12 +720,12 @@ Friend Class frmHedgeTrades
         rsNextPyramid.Close()
         rsNextPyramid = Nothing
 
-        strSQL = "SELECT * FROM tblHedgeSells WHERE BuyID = " & lBuyID & "AND Date > " & CLng(dDate.ToOADate) & " ORDER BY TransactionDate ASC"
+        strSQL = "SELECT * FROM tblHedgeSells WHERE BuyID = " & lBuyID & " AND TransDate > " & CLng(dDate.ToOADate) & " ORDER BY TransDate ASC"
 
         rsNextSell = dbRalsaVel.OpenRecordset(strSQL)
 
         If rsNextSell.EOF = False Then
-            NextSell = CDate(rsNextSell.Fields("Date").Value)
+            NextSell = CDate(rsNextSell.Fields("TransDate").Value)
         End If
 
         rsNextSell.Close()
