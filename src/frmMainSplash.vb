@@ -49,7 +49,11 @@ Friend Class frmMainSplash
 
             lblVersion.Text = newFullVersion
 
-            If bIsAbout Then Exit Sub
+            If bIsAbout Then
+                Me.ToolTip1.SetToolTip(Picture1, "Click to close. " & lblVersion.Text)
+                Me.ToolTip1.SetToolTip(pbAbout, "Click to close" & lblVersion.Text)
+                Exit Sub
+            End If
 
             pbUpdater.Left = 0
             pbUpdater.Width = Me.Width
@@ -183,8 +187,6 @@ Friend Class frmMainSplash
         End If
 
         Me.lblWebsite.Text = "www.fabrikam.example"
-        Me.ToolTip1.SetToolTip(Picture1, "Click to close. " & lblVersion.Text)
-        Me.ToolTip1.SetToolTip(pbAbout, "Click to close" & lblVersion.Text)
         lblCompany.Text = Chr(169) & " Fabrikam Research."
         Me.ShowDialog()
     End Sub
