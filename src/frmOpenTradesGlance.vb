@@ -125,6 +125,8 @@ Friend Class frmOpenTradesGlance
             rsBuys.MoveNext()
         Loop
         lvTrades.EndUpdate()
+        rsBuys.Close()
+        rsBuys = Nothing
 
         'Output results
         lblProfitLoss.Text = VB.Format(fTotalPL, g_sFormatPrice)
