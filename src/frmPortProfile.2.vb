@@ -16,7 +16,7 @@ Partial Friend Class frmPortProfile
 
         ' Exits and leaves the above-value field as it was when the percentage field is blank or
         ' the percentage is zero or negative. This stops the division below from dividing by zero.
-        If (Trim(dCFDBrokerage) = "") Or (Not IsNumeric(dCFDBrokerage)) Or (Trim(txtCFDBrokPer.Text) = "") Or (Not IsNumeric(dCFDBrokPer)) Or dCFDBrokPer <= 0 Then Exit Sub
+        If (Trim(txtCFDBrokerage.Text) = "") Or (Not IsNumeric(dCFDBrokerage)) Or (Trim(txtCFDBrokPer.Text) = "") Or (Not IsNumeric(dCFDBrokPer)) Or dCFDBrokPer <= 0 Then Exit Sub
 
         ' The result is the trade value at which the percentage charge equals the flat brokerage.
         ' For example, a brokerage of 20 at 0.1 percent gives 20 / 0.001 = 20000.
