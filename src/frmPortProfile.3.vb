@@ -127,7 +127,7 @@ Partial Friend Class frmPortProfile
 					
 			End If
 				
-		   If CnvtTextToDouble(txtATRVEValue.Text) < 0 Or CnvtTextToDouble(txtATRVEValue.Text) > 99 Then
+		   If CnvtTextToDouble(txtATRVEValue.Text) < 1 Or CnvtTextToDouble(txtATRVEValue.Text) > 99 Then
 
             MsgBox("Please enter an ATRVE value between 1 and 99", MsgBoxStyle.Information)
             ' The out-of-range value is cleared so the user must type a new one.
@@ -182,7 +182,7 @@ Partial Friend Class frmPortProfile
    Public Function ValidateBrokerage() As Boolean
 
       'Code to validate the brokerage screen
-		If VB.Trim(txtBrokerage.Text) = vbNullString Or IsNumeric(CnvtTextToDouble(txtBrokerage.Text)) = False Then
+		If VB.Trim(txtBrokerage.Text) = vbNullString Or IsNumeric(Replace(Replace(txtBrokerage.Text, "$", ""), "R", "")) = False Then
 
             MsgBox("Please enter the Minimum equities brokerage", MsgBoxStyle.Information)
 			Exit Function
