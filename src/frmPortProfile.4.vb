@@ -90,7 +90,7 @@ Partial Friend Class frmPortProfile
                         MsgBox("Please enter a value in The Number of Open Trades", MsgBoxStyle.Exclamation, Nothing)
                         Exit Function
                     End If
-                    If CnvtTextToDouble(Trim(tbxPct.Text)) < 0 And CnvtTextToInteger(Trim(tbxCnt.Text)) > 1 Then
+                    If CnvtTextToDouble(Trim(tbxPct.Text)) <= 0 And CnvtTextToInteger(Trim(tbxCnt.Text)) >= 1 Then
                         MsgBox("Please enter a value in % Portfolio", MsgBoxStyle.Exclamation, Nothing)
                         Exit Function
                     End If
@@ -109,8 +109,8 @@ Partial Friend Class frmPortProfile
                     For iRiskType = 0 To 2
                         Select Case iRiskType
                             Case 0 : tbxCnt = txtRiskDistribution0
-                            Case 1 : tbxCnt = txtRiskDistribution0
-                            Case 2 : tbxCnt = txtRiskDistribution0
+                            Case 1 : tbxCnt = txtRiskDistribution1
+                            Case 2 : tbxCnt = txtRiskDistribution2
                         End Select
 
                         If (CnvtTextToDouble(tbxCnt.Text) < 0 Or CnvtTextToDouble(tbxCnt.Text) > 100) Or Trim(tbxCnt.Text) = "" Then
@@ -225,8 +225,8 @@ InvalidChars:
         ' If ValidateGeneral fails, NodeTag is left as that call set it.
         If Not Me.ValidateGeneral(NodeTag) Then
         Else
-            ' ValidateCapAllocation runs only under FixedFractionalMM.
-            If tmpMoneyManagement = EntityLayerTM.Enumerators.MoneyManagementRules.FixedFractionalMM Then If Not ValidateCapAllocation(NodeTag) Then Exit Function
+            ' ValidateCapAllocation runs only under FixedFractionalMM or CapitalAllocationMM.
+            If tmpMoneyManagement = EntityLayerTM.Enumerators.MoneyManagementRules.FixedFractionalMM OrElse tmpMoneyManagement = EntityLayerTM.Enumerators.MoneyManagementRules.CapitalAllocationMM Then If Not ValidateCapAllocation(NodeTag) Then Exit Function
             If tmpMoneyManagement = EntityLayerTM.Enumerators.MoneyManagementRules.FixedFractionalMM Then If Not Me.ValidateCatAndATRVE(NodeTag) Then Exit Function
             If tmpMoneyManagement = EntityLayerTM.Enumerators.MoneyManagementRules.FixedFractionalMM Then
                 ' ValidateRiskTables takes no NodeTag, so the section is named here. The same
