@@ -109,10 +109,10 @@ Partial Friend Class frmPortProfile
 
             ' CheckState is stored as its integer value: 0 unchecked, 1 checked, 2 indeterminate.
             rs.Fields("DBPyramidsOnly").Value = chkDBPyramids.CheckState
-            ' Convert.ToInt32 throws on empty or non-numeric text. The same applies to MaxLightens
-            ' and MaxOpenPositions. The pending AddNew or Edit is then never updated.
-            rs.Fields("MaxPyramids").Value = Convert.ToInt32(txtMaxPyramids.Text)
-            rs.Fields("MaxLightens").Value = Convert.ToInt32(txtMaxLightens.Text)
+            ' MaxPyramids, MaxLightens and MaxOpenPositions are read with CnvtTextToInteger, as are
+            ' the position counts above.
+            rs.Fields("MaxPyramids").Value = CnvtTextToInteger(txtMaxPyramids.Text)
+            rs.Fields("MaxLightens").Value = CnvtTextToInteger(txtMaxLightens.Text)
             rs.Fields("interestcharged").Value = chkInterestCharged.CheckState
             ' Stores 0 when the first interest option is chosen, otherwise 1.
             rs.Fields("Interesttype").Value = IIf(optInterestType0.Checked, 0, 1)
@@ -140,7 +140,7 @@ Partial Friend Class frmPortProfile
             rs.Fields("Skip_High_MRSR_Trades").Value = rbSkipTradesHighMRSR.Checked
             rs.Fields("LiquidityMultiple").Value = CnvtTextToDouble(txtLiquidityMultiple.Text)
             rs.Fields("RiskTableID").Value = GetRiskTableID(cboRiskTables.Text)
-            rs.Fields("MaxOpenPositions").Value = Convert.ToInt32(txtMaxOpenPositions.Text)
+            rs.Fields("MaxOpenPositions").Value = CnvtTextToInteger(txtMaxOpenPositions.Text)
 
             ' Update must come before Close. Closing with a pending AddNew or Edit discards the
             ' changes.
@@ -186,6 +186,7 @@ Partial Friend Class frmPortProfile
                 Dim f As New frmRiskWarning(cfdWrObj.FileName, True)
                 ' A new form is built each time, so no state carries over from an earlier showing.
                 f.ShowDialog() 'Only want NEW copy per portfolio
+                f.Dispose()
             End If
         End If
         ' *** CFD rISK WARNING END
@@ -238,6 +239,7 @@ Partial Friend Class frmPortProfile
             ' with -1, and low-volatility rows with 0.
             iHighVolatility = True
         Next iLoop
+        rs.Close()
 
     End Sub
 
