@@ -72,11 +72,8 @@ Partial Friend Class frmPortProfile
             txtBrokerage.Text = Format(tPortSettings.MinBrokerage, sFormatPrice)
             txtBrokPer.Text = Format(tPortSettings.BrokPer, "0.00####")
             txtBrokAbove.Text = Format(tPortSettings.BrokPerThreshold, sFormatCurrNoDecimals)
-            ' This only ever checks the box. When HedgeBrokerage is False the box keeps its
-            ' current state.
-            If tPortSettings.HedgeBrokerage Then
-                chkHedgeBrokerage.Checked = True
-            End If
+            ' The box follows HedgeBrokerage, so it is cleared when HedgeBrokerage is False.
+            chkHedgeBrokerage.Checked = tPortSettings.HedgeBrokerage
             txtCFDBrokerage.Text = Format(tPortSettings.MinBrokerageCFD, sFormatPrice)
             txtCFDBrokPer.Text = Format(tPortSettings.BrokPerCFD, "0.00####")
             txtCFDBrokAbove.Text = Format(tPortSettings.BrokPerThresholdCFD, sFormatCurrNoDecimals)
@@ -589,9 +586,9 @@ Partial Friend Class frmPortProfile
     End Sub
 
     Private Sub TV1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TV1.AfterSelect
-        ' The flag is lowered while the click handler is called from here and raised again
+        ' The flag is raised while the click handler is called from here and stays raised
         ' afterwards.
-        m_SelectNode = False
+        m_SelectNode = True
         TV1_NodeMouseClick(TV1.SelectedNode, New System.Windows.Forms.TreeNodeMouseClickEventArgs(TV1.SelectedNode, Windows.Forms.MouseButtons.None, 0, 0, 0))
         m_SelectNode = True
     End Sub
