@@ -119,9 +119,8 @@ Partial Friend Class frmPortProfile
                         HidePyramidText(False)
                         If m_ProfileType = Enumerators.TransactionType.PORTFOLIO Then
                             ' A zero count becomes 99 under VOLATILITY once a system is chosen.
-                            ' And does not short-circuit, so CDbl runs even with no system chosen,
-                            ' and blank or non-numeric text raises an exception here.
-                            If CDbl(txtMaxPyramids.Text.Trim) = 0 And cboSystem.SelectedIndex <> -1 Then
+                            ' Val reads blank or non-numeric text as zero.
+                            If Val(txtMaxPyramids.Text.Trim) = 0 And cboSystem.SelectedIndex <> -1 Then
                                 txtMaxPyramids.Text = 99
                             End If
                         End If
@@ -129,7 +128,7 @@ Partial Friend Class frmPortProfile
                         HidePyramidText(True)
                         If m_ProfileType = Enumerators.TransactionType.PORTFOLIO Then
                             ' Under PORTFOLIO_PER a zero count stays zero, written back as "0".
-                            If CDbl(txtMaxPyramids.Text.Trim) = 0 And cboSystem.SelectedIndex <> -1 Then
+                            If Val(txtMaxPyramids.Text.Trim) = 0 And cboSystem.SelectedIndex <> -1 Then
                                 txtMaxPyramids.Text = 0
                             End If
                         End If
@@ -396,6 +395,7 @@ Partial Friend Class frmPortProfile
             If Len(txt.Text) - checkdecimal >= 2 And m_AddNumber = True Then
                 MsgBox("A maximum of 2 decimal places is allowed for the Average MVR", MsgBoxStyle.Information)
                 KeyAscii = 0
+                e.Handled = True
                 Exit Sub
             End If
 
@@ -405,7 +405,7 @@ Partial Friend Class frmPortProfile
         m_AddNumber = True
 
     End Sub
-    Private Sub txtAvgMVR0_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAvgMVR0.TabIndexChanged, txtAvgMVR1.TabIndexChanged, txtAvgMVR2.TabIndexChanged
+    Private Sub txtAvgMVR0_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAvgMVR0.Leave, txtAvgMVR1.Leave, txtAvgMVR2.Leave
         'this is to recalculate risk and margin when the user chooses not to enter the portfolio % from the risk pts.
         If m_FormLoad = False And bLoadProfile = False Then
             UpdateMarginReq()
@@ -447,6 +447,7 @@ Partial Friend Class frmPortProfile
             If Len(txt.Text) - checkdecimal >= 2 And m_AddNumber = True Then
                 MsgBox("A maximum of 2 decimal places is allowed for the Portfolio %", MsgBoxStyle.Information)
                 KeyAscii = 0
+                e.Handled = True
                 Exit Sub
             End If
         End If
@@ -513,6 +514,7 @@ Partial Friend Class frmPortProfile
             If Len(txt.Text) - checkdecimal >= 2 And m_AddNumber = True Then
                 MsgBox("A maximum of 2 decimal places is allowed for the Risk Distribution", MsgBoxStyle.Information)
                 KeyAscii = 0
+                e.Handled = True
                 Exit Sub
             End If
         End If
