@@ -144,7 +144,7 @@ Partial Friend Class frmPortProfile
     Private Function ReadDefaultSettingsXMLFile(ByVal FileName As String, ByRef DefaultSettings As PortfolioProfile) As Boolean
         Try
             Dim oXmlSerializer As XmlSerializer = New XmlSerializer(GetType(PortfolioProfile))
-            Dim oTextReader As TextReader = New StreamReader(FileName)
+            Using oTextReader As TextReader = New StreamReader(FileName)
             Dim oReaderSettings As New XmlReaderSettings()
             ' With DTDs prohibited, a file containing a DOCTYPE fails to read and lands in the
             ' catch below. With no resolver, nothing outside the file is fetched.
@@ -154,6 +154,7 @@ Partial Friend Class frmPortProfile
             'Deserialize text file to a new object.
             DefaultSettings = DirectCast(oXmlSerializer.Deserialize(oXmlReader), PortfolioProfile)
             oTextReader.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("There was an error reading the selected defaults file. Please try again.", "Portfolio Defaults", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
