@@ -92,6 +92,8 @@ Partial Friend Class frmPortfolioStatus
         frmGraphics.ReleaseHdc(dc1)
         'release the bitmap's device context.
         memoryGraphics.ReleaseHdc(dc2)
+        memoryGraphics.Dispose()
+        frmGraphics.Dispose()
 
         FormImage.Save(My.Computer.FileSystem.GetTempFileName)
 
@@ -124,6 +126,8 @@ Partial Friend Class frmPortfolioStatus
         Try
             ' img must be set before Print, because Print raises PrintPage, and PrintPage reads
             ' img.
+            If img IsNot Nothing Then img.Dispose()
+            If pd IsNot Nothing Then pd.Dispose()
             img = CaptureForm()
             pd = New PrintDocument
             ' Landscape is set both on the document's page settings and on the printer's default
