@@ -256,7 +256,11 @@ Partial Class frmPortfolioStatus
             ' For example, 600 / (1800 + 200) = 30%.
             fRiskAvailable_All = PosSizes.CollateralAvailable + CnvtTextToDouble(lblPLAvail_All.Text)
 
-            lblPercInvested.Text = Format(CnvtTextToDouble(lblMarginAllTotal.Text) / fRiskAvailable_All, "percent")
+            If fRiskAvailable_All <> 0 Then
+                lblPercInvested.Text = Format(CnvtTextToDouble(lblMarginAllTotal.Text) / fRiskAvailable_All, "percent")
+            Else
+                lblPercInvested.Text = "0.00%"
+            End If
         Else
             lblPercInvested.Text = "0.00%"
         End If
