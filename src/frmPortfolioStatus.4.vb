@@ -322,8 +322,8 @@ Partial Class frmPortfolioStatus
         lblHedgeOPenPLPerc.ForeColor = GetLabelColour(tHedgeOpenTradeInfo.Risked - tHedgeOpenTradeInfo.Received)
 
         tTotals.MarginAllocated = tTotals.MarginAllocated + tHedgeOpenTradeInfo.MarginAllocated
-        tTotals.Risked = tTotals.Risked + tHedgeOpenTradeInfo.Risked
-        tTotals.Received = tTotals.Received + tHedgeOpenTradeInfo.Received
+        tTotals.Risked = tTotals.Risked + tHedgeOpenTradeInfo.Received
+        tTotals.Received = tTotals.Received + tHedgeOpenTradeInfo.Risked
         tTotals.PL = tTotals.PL + tHedgeOpenTradeInfo.Risked - tHedgeOpenTradeInfo.Received
         tTotals.CVal = tTotals.CVal + tHedgeOpenTradeInfo.Costs
     End Sub
