@@ -211,6 +211,7 @@ Friend Class frmPortfolioTools
             orig_pid = tPortSettings.PortfolioID
 
 
+            Try
             '*** Get the portfolio settings for the selected portfolio
             GetAllPortfolioValues((GetPortfolioID(List1.Text)))
 
@@ -225,9 +226,11 @@ Friend Class frmPortfolioTools
             tw = New StreamWriter(sFileNameOut)
             ser.Serialize(tw, profile)
             tw.Flush()
-            tw.Close()
+            Finally
+                If tw IsNot Nothing Then tw.Close()
 
-            GetAllPortfolioValues(orig_pid)
+                GetAllPortfolioValues(orig_pid)
+            End Try
 
             Me.Cursor = Cursors.Default
             MsgBox("Portfolio profile has been saved to:" & vbLf & vbLf & sFileNameOut, MsgBoxStyle.OkOnly + MsgBoxStyle.Information)
@@ -259,6 +262,7 @@ Friend Class frmPortfolioTools
         PortfolioIn = ListPortfolios.Find(Function(x) x.PortfolioName = cboPortfolioToDownload.Text)
 
         If PortfolioIn Is Nothing Then
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -358,6 +362,7 @@ Friend Class frmPortfolioTools
 
         If hFtpSession = 0 Then
             MsgBox("Could not connect to website. Please try again", MsgBoxStyle.Information)
+            InternetCloseHandle(hInternet)
             Return False
         End If
 
@@ -370,18 +375,20 @@ Friend Class frmPortfolioTools
 
         If FileExists(g_sDBLocation & "\Exports\JSX GALDEVIO3 Public Portfolio.tm") = False Then
             MsgBox("Could not locate the JSX portfolio file 'JSX GALDEVIO3 Public Portfolio.tm' so can not continue", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+            InternetCloseHandle(hFtpSession)
+            InternetCloseHandle(hInternet)
             Return False
         End If
 
         sNewRemoteFile = "JSX GALDEVIO3 Public Portfolio.tm"
 
-        ret = FtpPutFile(hFtpSession, g_sDBLocation & "\Exports\JSX GALDEVIO3 Public Portfolio.tm", sNewRemoteFile, FTP_TRANSFER_TYPE_UNKNOWN, 0)
+        If ret <> 0 Then ret = FtpPutFile(hFtpSession, g_sDBLocation & "\Exports\JSX GALDEVIO3 Public Portfolio.tm", sNewRemoteFile, FTP_TRANSFER_TYPE_UNKNOWN, 0)
 
         InternetCloseHandle(hFtpSession)
         InternetCloseHandle(hInternet)
 
 
-        Return True
+        Return ret <> 0
     End Function
 
     Private Function UnzipPortfolioFile(FileToUnzip As String, UnzipPath As String) As Boolean
