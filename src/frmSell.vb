@@ -725,8 +725,8 @@ Friend Class frmSell
                 ' The decimal limit is checked only when the caret is right of an existing point.
                 ' Backspace is never blocked. Example: seven digits after the point is the most
                 ' accepted.
-                If txtPrice.SelectionStart > lDecPlace Then
-                    If Len(txtPrice.Text) - lDecPlace >= 7 And bAddPrice = True Then
+                If txtPrice.SelectionStart >= lDecPlace Then
+                    If Len(txtPrice.Text) - lDecPlace >= 7 Then
                         MsgBox("A maximum of 7 decimal places is allowed for the sell price.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
                         KeyAscii = 0
                         bAddPrice = False
@@ -821,11 +821,11 @@ EventExitSub:
         If tPosSize.DisableOnChange = False Then
             ctrlControl = txtBrokerage
             tPosSize.Brokerage = CnvtTextToDouble(txtBrokerage.Text)
-            UpdateSellFields(ctrlControl)
             ' Any change not made by the form itself marks brokerage as manual, so
             ' UpdateSellFields stops turning automatic brokerage back on until picFull is clicked.
             tPosSize.AutoCalcBrok = False
             bManualBrok = True
+            UpdateSellFields(ctrlControl)
             ctrlControl = Nothing
         End If
     End Sub
@@ -911,7 +911,7 @@ EventExitSub:
 
         ' The check applies only to an edit of an open buy that sells at least lAvailQty. Every
         ' other case passes.
-        If TransactionType <> Enumerators.TransactionType.Edit Or tBuyDetails.bAllSold Or (Val(txtQuantity.Text) < lAvailQty) Then
+        If TransactionType <> Enumerators.TransactionType.Edit Or tBuyDetails.bAllSold Or (CnvtTextToInteger(txtQuantity.Text) < lAvailQty) Then
             Return True
         End If
 
