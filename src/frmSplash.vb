@@ -659,6 +659,7 @@ Friend Class frmSplash
             rsBuyTrades.Close()
             Exit Sub
         Else
+            rsBuyTrades.Close()
 
             m_nProcessType = 1000
             Cursor = Cursors.WaitCursor
@@ -1179,7 +1180,11 @@ Friend Class frmSplash
         'SetCaption needs to be reset at this point
         SetCaption()
 
-        MessageBox.Show("Data successfully reloaded", "Data Reloaded", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If e.Error IsNot Nothing Then
+            MessageBox.Show("The data could not be reloaded." & vbNewLine & vbNewLine & e.Error.Message, "Data Not Reloaded", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Else
+            MessageBox.Show("Data successfully reloaded", "Data Reloaded", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
 
     End Sub
 
