@@ -191,7 +191,7 @@ Partial Friend Class frmStatistics1
         Next
 
         ' Selecting items in code does not raise Click, so the handler is called directly.
-        lvClosedTrades_Click(lvClosedTrades.Items(0), New System.EventArgs())
+        If lvClosedTrades.Items.Count > 0 Then lvClosedTrades_Click(lvClosedTrades.Items(0), New System.EventArgs())
 
         Me.Cursor = Cursors.Default
         frmProgress.Close()
