@@ -58,8 +58,8 @@ Partial Friend Class frmStatistics1
         ' 0.6, shown as "60.00%".
         lblProfitToTolalTrades.Text = Format(tSummary.lProfitTrades / (tSummary.lProfitTrades + tSummary.lLossTrades), "percent")
         ' For example, an average profit of 300 and an average loss of -150 give 2.000. When
-        ' fAvgLoss is zero the label is not touched and keeps its earlier text.
-        If tSummary.fAvgLoss <> 0 Then lblProfitRatio.Text = Format(Math.Abs(tSummary.fAvgProft / tSummary.fAvgLoss), "0.000")
+        ' fAvgLoss is zero the label is left empty.
+        If tSummary.fAvgLoss <> 0 Then lblProfitRatio.Text = Format(Math.Abs(tSummary.fAvgProft / tSummary.fAvgLoss), "0.000") Else lblProfitRatio.Text = ""
         lblPessRR.Text = ""
 
         lblTotalBrok.Text = Format(tCosts.fTotalBrokerage, g_sFormatPrice)
