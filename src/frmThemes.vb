@@ -63,14 +63,14 @@ Partial Friend Class frmThemes
         End If
 
         ' The folder is created first so the write has a target even if it was removed.
-        System.IO.Directory.CreateDirectory(g_sDBLocation & "Themes\" & tPortSettings.Theme & "\")
+        System.IO.Directory.CreateDirectory(g_sDBLocation & "Themes\Default\")
 
-        sFileName = g_sDBLocation & "Themes\" & tPortSettings.Theme & "\Themes.xml"
+        sFileName = g_sDBLocation & "Themes\Default\Themes.xml"
 
         ' Create an XML Document
         Call WriteThemesToXML(sFileName, True)
 
-        ' Reloads the preview from the file just rewritten.
+        ' Reloads the preview from the selected theme's file, which is the one just rewritten when Default is selected.
         Call lstThemes_SelectedIndexChanged(lstThemes, New System.EventArgs())
 
         Call UpdateChartTheme(SCX)
@@ -131,7 +131,7 @@ Partial Friend Class frmThemes
                         Call UpdateChartTheme(SCX)
 
                         ' Keeps Cancel from restoring the theme that was just deleted.
-                        sInitialTheme = lstThemes.Text
+                        If sTheme = sInitialTheme Then sInitialTheme = lstThemes.Text
 
                         MsgBox(sTheme & " theme deleted", MsgBoxStyle.Information)
 
@@ -217,6 +217,9 @@ Partial Friend Class frmThemes
         ' The points fit the 476x104 preview. Only the last segment stretches to the full width.
         g.DrawLine(myPen, 355, 25, picPreview.Width, 25)
 
+        myPen.Dispose()
+        g.Dispose()
+        If picPreview.Image IsNot Nothing Then picPreview.Image.Dispose()
         picPreview.Image = myPic
 
     End Sub
