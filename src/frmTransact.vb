@@ -211,7 +211,9 @@ Friend Class frmTransact
 			Else
 				
 				fwhsPL = CnvtTextToDouble(lblClosing.Text) - CnvtTextToDouble(lblOpening.Text)
-				If CnvtTextToDouble(lblOpening.Text) = 0 Then
+				If CnvtTextToDouble(lblOpening.Text) = 0 And tAtAGlance.fInjection + tAtAGlance.fWithdrawal = 0 Then
+					lblReturn.Text = "N/A"
+				ElseIf CnvtTextToDouble(lblOpening.Text) = 0 Then
 					lblReturn.Text = Format(fwhsPL / (tAtAGlance.fInjection + tAtAGlance.fWithdrawal), "percent")
 				Else
 					lblReturn.Text = Format(fwhsPL / CnvtTextToDouble(lblOpening.Text), "percent")
@@ -303,8 +305,8 @@ Friend Class frmTransact
 		
 		If Not IsDBNull(rs.Fields("Total").Value) Then
 			tAtAGlance.fDividends = rs.Fields("Total").Value
-			tAtAGlance.fTax = rs.Fields("TotalTax").Value
-			tAtAGlance.fImputation = rs.Fields("TotalImputation").Value
+			If Not IsDBNull(rs.Fields("TotalTax").Value) Then tAtAGlance.fTax = rs.Fields("TotalTax").Value
+			If Not IsDBNull(rs.Fields("TotalImputation").Value) Then tAtAGlance.fImputation = rs.Fields("TotalImputation").Value
 		End If
 		
 		rs.Close()
@@ -331,7 +333,7 @@ Friend Class frmTransact
 		rs = dbRalsaVel.OpenRecordset(strSQL)
 		
 		If Not IsDBNull(rs.Fields("Total").Value) Then
-			tAtAGlance.fInterestPaid = rs.Fields("Total").Value
+			tAtAGlance.fInterestPaid = tAtAGlance.fInterestPaid + rs.Fields("Total").Value
 		End If
 		
 		rs.Close()
@@ -751,7 +753,7 @@ Friend Class frmTransact
 
                 End If
 
-                itmX.SubItems(itmX.SubItems.Count - 1).ForeColor = GetFontColour(rs.Fields("Type").Value)
+                If rs.Fields("Type").Value <> "Hedge" Then itmX.SubItems(itmX.SubItems.Count - 1).ForeColor = GetFontColour(rs.Fields("Type").Value)
 
 
             End If
@@ -811,6 +813,8 @@ Friend Class frmTransact
 			rs.MoveNext()
 			
 		Loop 
+		
+		rs.Close()
 		
 		'Add balancing item when using form load for financial statement
 		If m_FormLoad = True Then
