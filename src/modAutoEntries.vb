@@ -490,7 +490,7 @@ Module modAutoEntries
                     sRiskRtn = CStr(rsRisk.Fields("EntryRisk").Value) 'Risk required for this Buy trade
                 End If
                 ' Either the table itself says NO TRADE or the market cap is under NoTradeLimit.
-                If (sRiskRtn = "NO TRADE") Or (fMarketCap < tPortSettings.NoTradeLimit) Then
+                If (sRiskRtn = "NO TRADE") Or (fMarketCap < tPortSettings.NoTradeLimit * 1000000) Then
                     lQtyRtn = 0
                     sCommentsRtn = "This is a 'NO TRADE' Trade!"
                     rsRisk.Close()
@@ -610,8 +610,11 @@ Module modAutoEntries
                 Return True
             End If
 
-            ' Only the comment changes here; the quantity below still starts from fTradeCash.
-            If fTradeCash > fAvailCash Then sCommentsRtn = "Quantity adjusted for Total Cash Available"
+            ' Trade cash is cut back to the cash available, and the comment says so.
+            If fTradeCash > fAvailCash Then
+                sCommentsRtn = "Quantity adjusted for Total Cash Available"
+                fTradeCash = fAvailCash
+            End If
 
             ' A zero price, or trade cash at or below minimum brokerage, gives quantity 0.
             If fPrice > 0 And fTradeCash > tPortSettings.MinBrokerage Then
@@ -696,7 +699,7 @@ Module modAutoEntries
             If rsBPS.EOF = False Or rsSells.EOF = False Then
                 Do While rsBPS.EOF = False Or rsSells.EOF = False
                     If rsBPS.EOF = False Then
-                        If CDate(rsBPS.Fields("TransactionDate").Value) > iLastTransaction Then
+                        If CDate(rsBPS.Fields("TransactionDate").Value) >= iLastTransaction Then
                             'Yes it is
                             If rsSells.EOF = False Then
                                 If CDate(rsSells.Fields("TransactionDate").Value) < CDate(rsBPS.Fields("TransactionDate").Value) Then
