@@ -102,6 +102,7 @@ Module modCHPieChart
                 End If
             Else
                 MsgBox("Error Geting tblBuy!ID", vbCritical)
+                rs.Close()
                 Exit Function
             End If
             rs.Close()
@@ -132,7 +133,7 @@ Module modCHPieChart
                     tPieData(j).fValue += fCurrVal
 
                     tPieData(j).fMarketValue = tPieData(j).fMarketValue + fSumMarketValue
-                    tPieData(j).fMarginRequired = tPieData(j).fMarginRequired + fSumMarginRequired
+                    tPieData(j).fMarginRequired = tPieData(j).fMarginRequired + fSumMarketValue / (100 / tCurrHold(i).fMargin)
 
                     Exit While ' get out of while loop
                 End If
@@ -147,7 +148,7 @@ Module modCHPieChart
                 tPieData(nCount).nIndex = 1000
 
                 tPieData(j).fMarketValue = tPieData(j).fMarketValue + fSumMarketValue
-                tPieData(j).fMarginRequired = tPieData(j).fMarginRequired + fSumMarginRequired
+                tPieData(j).fMarginRequired = tPieData(j).fMarginRequired + fSumMarketValue / (100 / tCurrHold(i).fMargin)
 
                 nCount = nCount + 1 ' make the array larger
             End If
@@ -280,6 +281,7 @@ Module modCHPieChart
                 tPieData(i).sName = rs.Fields("ShareCode").Value
             Else
                 MsgBox("Error Geting tblBuy!ID", vbCritical)
+                rs.Close()
                 Exit Function
             End If
             rs.Close()
@@ -413,6 +415,7 @@ Module modCHPieChart
                 sRiskName = Functions.GetRiskName(rs.Fields("TradeRiskID").Value)
             Else
                 MsgBox("Error Geting tblBuy!ID", MsgBoxStyle.Critical)
+                rs.Close()
                 Exit Function
             End If
             rs.Close()
@@ -435,7 +438,7 @@ Module modCHPieChart
                     tPieData(j).fPerc = tPieData(j).fPerc + fCurrVal
                     tPieData(j).fValue += fCurrVal
                     tPieData(j).fMarketValue = tPieData(j).fMarketValue + fSumMarketValue
-                    tPieData(j).fMarginRequired = tPieData(j).fMarginRequired + fSumMarginRequired
+                    tPieData(j).fMarginRequired = tPieData(j).fMarginRequired + fSumMarketValue / (100 / tCurrHold(i).fMargin)
 
                     Exit While ' get out of while loop
                 End If
@@ -450,7 +453,7 @@ Module modCHPieChart
                 tPieData(nCount).nIndex = 1000
 
                 tPieData(j).fMarketValue = tPieData(j).fMarketValue + fSumMarketValue
-                tPieData(j).fMarginRequired = tPieData(j).fMarginRequired + fSumMarginRequired
+                tPieData(j).fMarginRequired = tPieData(j).fMarginRequired + fSumMarketValue / (100 / tCurrHold(i).fMargin)
 
                 nCount = nCount + 1 ' make the array larger
             End If
