@@ -602,7 +602,7 @@ Module modCharts
                     ElseIf fCurrentPortValue < fMAXDrawdownAmount Then
                         'store this below max amount
                         'calculate the drawdown and store if better than before for this run
-                        fMAXDrawdownAmount = fPortValue
+                        fMAXDrawdownAmount = fCurrentPortValue
                         'calculate the max drawdown point
                         If fMAXPortValue - fMAXDrawdownAmount > tPortfolioDD.fMaxDDAmount Then
                             tPortfolioDD.fMaxDDAmount = fMAXPortValue - fMAXDrawdownAmount
@@ -661,6 +661,11 @@ Module modCharts
             GetAllTrades = True
 
         Catch myerror As Exception
+
+            Try
+                If Not rs Is Nothing Then rs.Close()
+            Catch
+            End Try
 
             MsgBox("Error " & Err.Number & " (" & myerror.Message & ") in procedure GetAllTrades of Module frmCharts" & _
                 vbLf & vbLf & _
@@ -894,7 +899,7 @@ ErrorHandler:
                 FormatClose = Format(fClose / 100, "percent")
                 sFormat = "percent"
                 iDivideBy = 100
-            Case InStr(1, sSeries, "EMA") <> 0
+            Case "EMA"
                 FormatClose = Format(fClose / 100, "0.0000%")
                 iDivideBy = 1
                 sFormat = "0.0000"
@@ -939,11 +944,19 @@ ErrorHandler:
         SCX.AddStaticText(iIndex, "www.PrideTec.example", "Copyright", CUInt(System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Red)), False, CInt(fXVal), CInt(fYVal))
         SCX.Update()
 
+        Err.Clear()
         SCX.SaveChartBitmap(sFileName & ".bmp")
         CompressSavedChart(sFileName & ".bmp")
+        Dim lSaveError As Integer = Err.Number
+        Dim sSaveError As String = Err.Description
 
         SCX.RemoveObject(STOCKCHARTXLib.ObjectType.otStaticTextObject, "Copyright")
         SCX.Update()
+
+        If lSaveError <> 0 Then
+            MsgBox(tPortSettings.PortfolioName & " chart could not be saved (" & sSaveError & ")", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
 
         MsgBox(tPortSettings.PortfolioName & " chart successfully saved to '" & sDirectory & "' folder", MsgBoxStyle.Information)
 
