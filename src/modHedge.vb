@@ -38,12 +38,14 @@ Module modHedge
 		Dim fBuyCosts As Double
 		Dim fSellCosts As Double
 		Dim fInterestCosts As Double
+		Dim dExitDate As Date
+		Dim strExitSignal As String
 		
 		Try
 			' Totals start from zero on every call, so repeated calls do not accumulate.
 			tClosedTrades = New UDTClosedHedgeTrades
 			'get the required trades to match buy and sells
-			strSQL = "SELECT tblHedgeBuys.TransDate as BuyDate, tblHedgeSells.Brokerage AS ExitBrokerage, " _
+			strSQL = "SELECT tblHedgeBuys.TransDate as BuyDate, Sum(tblHedgeSells.Brokerage) AS ExitBrokerage, " _
 			& "tblHedgeBuys.Brokerage AS EntryBrokerage, tblHedgeBuys.ShareCode as Share_Code, " _
 			& "tblHedgeBuys.ShareName as Share_Name, tblHedgeEntrySignals.EntryName as EntrySignal, " _
 			& "tblHedgeBuys.Price as Price, tblHedgeBuys.Quantity as Quantity, tblHedgeBuys.Interest as Interest, " _
@@ -55,6 +57,9 @@ Module modHedge
 			& " AND tblHedgeBuys.TransDate >= " & CStr(CLng(dStartDate.ToOADate())) _
 			& " And  tblHedgeBuys.TransDate <= " & CStr(CLng(dEndDate.ToOADate())) _
 			& " AND tblHedgeSells.BuyID = tblHedgeBuys.ID" _
+			& " GROUP BY tblHedgeBuys.TransDate, tblHedgeBuys.Brokerage, tblHedgeBuys.ShareCode, tblHedgeBuys.ShareName, " _
+			& "tblHedgeEntrySignals.EntryName, tblHedgeBuys.Price, tblHedgeBuys.Quantity, tblHedgeBuys.Interest, " _
+			& "tblHedgeBuys.HedgeCycle, tblHedgeBuys.HedgeFactor, tblHedgeBuys.ID" _
 			& " ORDER BY tblHedgeBuys.TransDate DESC"
 			
 			rs = dbRalsaVel.OpenRecordset(strSQL)
@@ -81,21 +86,29 @@ Module modHedge
 					strSQL = "SELECT tblHedgeSells.TransDate as ExitDate, tblHedgeSells.Price as Price, " _
 					& "tblHedgeSells.Quantity as Quantity, tblHedgeExitSignals.ExitName as ExitSignal " _
 					& "FROM tblHedgeSells, tblHedgeExitSignals " _
-					& "WHERE tblHedgeSells.BuyID = " & rs.Fields("BuyID").Value & " AND tblHedgeSells.ExitSignalID = tblHedgeExitSignals.ID"
+					& "WHERE tblHedgeSells.BuyID = " & rs.Fields("BuyID").Value & " AND tblHedgeSells.ExitSignalID = tblHedgeExitSignals.ID" _
+					& " ORDER BY tblHedgeSells.TransDate DESC"
 					
-					' Only the current sell row of this recordset is read. No MoveNext is called
-					' on it.
+					' The sell rows are read latest first; the latest gives the exit date and signal,
+					' and all rows add to the sell proceeds.
 					rs2 = dbRalsaVel.OpenRecordset(strSQL)
-					If rs2.Fields("ExitDate").Value > g_dLastSellDate Then g_dLastSellDate = rs2.Fields("ExitDate").Value
+					dExitDate = rs2.Fields("ExitDate").Value
+					strExitSignal = CStr(rs2.Fields("ExitSignal").Value)
+					fSellCosts = 0
+					Do While Not rs2.EOF
+						fSellCosts = fSellCosts + (rs2.Fields("Quantity").Value * rs2.Fields("Price").Value)
+						rs2.MoveNext()
+					Loop
+					If dExitDate > g_dLastSellDate Then g_dLastSellDate = dExitDate
 					fInterestCosts = rs.Fields("Interest").Value
 					' For example, 100 at 3.00 plus 30 brokerage, less 5 interest, gives 325.
-					fSellCosts = ((rs2.Fields("Quantity").Value * rs2.Fields("Price").Value) + rs.Fields("ExitBrokerage").Value) - fInterestCosts
+					fSellCosts = (fSellCosts + rs.Fields("ExitBrokerage").Value) - fInterestCosts
 					fHoldDays = fBuyCosts - fSellCosts
 					ClosedTradeInfo(lRecordCount).BuyDate = rs.Fields("BuyDate").Value
-					ClosedTradeInfo(lRecordCount).SellDate = rs2.Fields("ExitDate").Value
+					ClosedTradeInfo(lRecordCount).SellDate = dExitDate
 					ClosedTradeInfo(lRecordCount).Code = CStr(rs.Fields("Share_Code").Value)
 					ClosedTradeInfo(lRecordCount).EntrySignal = CStr(rs.Fields("EntrySignal").Value)
-					ClosedTradeInfo(lRecordCount).ExitSignal = CStr(rs2.Fields("ExitSignal").Value)
+					ClosedTradeInfo(lRecordCount).ExitSignal = strExitSignal
 					ClosedTradeInfo(lRecordCount).HedgeCycle = rs.Fields("Hedge_cycle").Value
 					ClosedTradeInfo(lRecordCount).HedgeFactor = rs.Fields("Hedge_factor").Value
 					ClosedTradeInfo(lRecordCount).ShareName = CStr(rs.Fields("Share_Name").Value)
@@ -111,12 +124,12 @@ Module modHedge
 						tClosedTrades.lProfitTrades = tClosedTrades.lProfitTrades + 1
 						tClosedTrades.fTotalProfit = tClosedTrades.fTotalProfit + fHoldDays
 						tClosedTrades.fExposureProfit = tClosedTrades.fExposureProfit + fBuyCosts
-						tClosedTrades.lHoldProfit = tClosedTrades.lHoldProfit + DateDiff(VB.DateInterval.Day, rs.Fields("BuyDate").Value, rs2.Fields("ExitDate").Value)
+						tClosedTrades.lHoldProfit = tClosedTrades.lHoldProfit + DateDiff(VB.DateInterval.Day, rs.Fields("BuyDate").Value, dExitDate)
 					Else 'loss
 						tClosedTrades.fTotalLoss = tClosedTrades.fTotalLoss + fHoldDays
 						tClosedTrades.lLossTrades = tClosedTrades.lLossTrades + 1
-						tClosedTrades.fExposureLoss = tClosedTrades.fExposureLoss + fSellCosts
-						tClosedTrades.lHoldLoss = tClosedTrades.lHoldLoss + DateDiff(VB.DateInterval.Day, rs.Fields("BuyDate").Value, rs2.Fields("ExitDate").Value)
+						tClosedTrades.fExposureLoss = tClosedTrades.fExposureLoss + fBuyCosts
+						tClosedTrades.lHoldLoss = tClosedTrades.lHoldLoss + DateDiff(VB.DateInterval.Day, rs.Fields("BuyDate").Value, dExitDate)
 					End If
 					tClosedTrades.lTotalTrades = tClosedTrades.lTotalTrades + 1
 					tClosedTrades.fExposureTotal = tClosedTrades.fExposureTotal + fBuyCosts
@@ -124,6 +137,7 @@ Module modHedge
 					pb.Value = lRecordCount
 					rs.MoveNext()
 					rs2.Close()
+					rs2 = Nothing
 				Loop 
 			Else
 				Call MessageBox.Show("There are no closed Hedge trades for the selected period", "No Trades", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -133,6 +147,8 @@ Module modHedge
 			End If
 			rs.Close()
 		Catch excep As Exception
+			If Not rs2 Is Nothing Then rs2.Close()
+			If Not rs Is Nothing Then rs.Close()
 			Call MessageBox.Show("Error getting Hedge closed trades - " & excep.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 			GetHedgeClosedTrades = False
 			Exit Function
