@@ -108,14 +108,17 @@ Module modINIFile
         Dim nProfile As New EntityLayerTM.PortfolioProfile
 
         ' Any read or parse failure sets Completed to False and stops before anything is written.
+        Dim reader As TextReader = Nothing
         Try
             Dim serializer As New Xml.Serialization.XmlSerializer(GetType(PortfolioProfile))
-            Dim reader As TextReader = New StreamReader(FileName)
+            reader = New StreamReader(FileName)
 
             nProfile = serializer.Deserialize(reader)
 
             reader.Close()
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
+            Rst.Close()
             Completed = False
             MessageBox.Show("There was an error reading the selected profile file. Please try again or select another profile file.", "Portfolio Profile", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -125,6 +128,7 @@ Module modINIFile
         ' left unchanged.
         If nProfile.Version <> XMLPortfolioProfileVersion Or nProfile.FileType <> FileType Then
             MessageBox.Show("The selected profile file is not compatible with the current version of GALDEVIO TradeMaster." & vbLf & vbLf & "Please select another profile file.", "Incompatible Profile", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Rst.Close()
             Exit Sub
         End If
 
