@@ -51,7 +51,7 @@ Module modImporter
 
         Rst = dbRalsaVel.OpenRecordset(sSQL)
 
-        If Rst.EOF Or fMarketCap < tPortSettings.NoTradeLimit Then
+        If Rst.EOF Or fMarketCap < (tPortSettings.NoTradeLimit * 1000000) Then
             lRisk = 0
         Else
             ' Any other EntryRisk text leaves lRisk at the value the caller passed in.
@@ -92,6 +92,8 @@ Module modImporter
         Else
             GetEntrySignalID = 280 ' Statistical Analysis 
         End If
+
+        Rst.Close()
 
     End Function
 
