@@ -272,7 +272,7 @@ Module modNorgate
                 ' prospects marked -1.
                 mShareCodeID = GetAssetID(mShareCode, DBEnum, rs_Assets.Fields("ExchangeID").Value)
                 ' Doubling apostrophes keeps a code that contains one inside the SQL literal.
-                sSQL = "UPDATE tblBuys SET AssetID = " & mShareCodeID & ", DB = " & DBEnum & " WHERE ShareCode = '" & Replace(mShareCode, "'", "''") & "' AND AssetID IS Null"
+                sSQL = "UPDATE tblBuys SET AssetID = " & mShareCodeID & ", DB = " & DBEnum & " WHERE ShareCode = '" & Replace(mShareCode, "'", "''") & "' AND ExchangeID = " & rs_Assets.Fields("ExchangeID").Value & " AND AssetID IS Null"
                 DatabaseName.Execute(sSQL) 'Update assetID database
                 rs_Assets.MoveNext()
                 ' DoEvents lets the window repaint during a long update loop.
@@ -480,7 +480,7 @@ Module modNorgate
                         mShareCode = rs_Stocks.Fields("ShareCode").Value
                         mMarketID = rs_Stocks.Fields("MarketID").Value
                         mShareCodeID = GetAssetID(mShareCode, db, mMarketID)
-                        sSQL = "UPDATE tblProspects SET AssetID = " & mShareCodeID & ", DB = " & db & " WHERE ShareCode = '" & Replace(mShareCode, "'", "''") & "' AND AssetID IS Null"
+                        sSQL = "UPDATE tblProspects SET AssetID = " & mShareCodeID & ", DB = " & db & " WHERE ShareCode = '" & Replace(mShareCode, "'", "''") & "' AND AssetID IS Null AND PortfolioID IN (SELECT ID FROM tblPortfolios WHERE MarketID = " & mMarketID & ")"
                         DatabaseName.Execute(sSQL) 'Update assetID database
                         rs_Stocks.MoveNext()
                     End While
