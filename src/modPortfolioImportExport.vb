@@ -140,9 +140,9 @@ Module modPortfolioImportExport
                     rs("BrokeragePerAmount").Value & "," &
                     rs("warnbrokerage").Value & "," &
             rs("WarnLimit").Value & "," &
-            rs("MMSeriesName").Value & "," &
+            Chr(34) & rs("MMSeriesName").Value & Chr(34) & "," &
             rs("NoTradeLimit").Value & "," &
-                    rs("MVRFile").Value & "," &
+                    Chr(34) & rs("MVRFile").Value & Chr(34) & "," &
                     rs("MarketID").Value & "," &
                     rs("DBPyramidsOnly").Value & "," &
                     rs("MaxPyramids").Value & "," &
@@ -297,7 +297,7 @@ Module modPortfolioImportExport
                 rs("ExchangeID").Value & "," &
                 rs("AssetID").Value & "," &
                 rs("DB").Value & "," &
-                rs("SectorName").Value & "," &
+                Chr(34) & rs("SectorName").Value & Chr(34) & "," &
                 rs("StockRisk").Value & "," &
                 rs("DollarRisk").Value & ","
 
@@ -590,20 +590,24 @@ Module modPortfolioImportExport
 
         Dim objReader As New StreamReader(sFileName)
 
-        If ReadPortfolio(objReader, sPortName) = False Then
-            Return False
-        End If
+        Try
 
-        ReadAdjustments(objReader)
-        ReadBuys(objReader)
-        ReadProspects(objReader)
-        ReadPyramids(objReader)
-        ReadSells(objReader)
-        ReadEntryRisk(objReader)
-        ReadHedgeBuys(objReader)
-        ReadHedgeSells(objReader)
+            If ReadPortfolio(objReader, sPortName) = False Then
+                Return False
+            End If
 
-        objReader.Close()
+            ReadAdjustments(objReader)
+            ReadBuys(objReader)
+            ReadProspects(objReader)
+            ReadPyramids(objReader)
+            ReadSells(objReader)
+            ReadEntryRisk(objReader)
+            ReadHedgeBuys(objReader)
+            ReadHedgeSells(objReader)
+
+        Finally
+            objReader.Close()
+        End Try
 
         If ShowMessage Then
 
@@ -648,6 +652,7 @@ Module modPortfolioImportExport
             ' no section is read or written.
             If MsgBox("The Portfolio name '" & sPortfolioName & "' is in use." &
                 vbNewLine & vbNewLine & "Do you wish to overwrite this portfolio with the portfolio being imported?", MsgBoxStyle.Question Or vbYesNo) = MsgBoxResult.No Then
+                rs.Close()
                 Exit Function
             End If
 
@@ -657,6 +662,7 @@ Module modPortfolioImportExport
 
         End If
 
+        rs.Close()
         rs = dbRalsaVel.OpenRecordset("tblPortfolios")
 
         rs.AddNew()
@@ -1204,7 +1210,7 @@ Module modPortfolioImportExport
 
         rs = dbRalsaVel.OpenRecordset(TBL_ENTRY_RISK)
 
-        Do While InStr(sLineOfData, THE_END) = 0
+        Do While sLineOfData IsNot Nothing AndAlso InStr(sLineOfData, THE_END) = 0
 
             nBufferPos = 0
 
@@ -1247,7 +1253,7 @@ Module modPortfolioImportExport
 
         Dim nPos As Integer = 0
 
-        Do While InStr(sLineOfData, THE_END) = 0
+        Do While sLineOfData IsNot Nothing AndAlso InStr(sLineOfData, THE_END) = 0
 
             rs.AddNew()
 
@@ -1306,7 +1312,7 @@ Module modPortfolioImportExport
 
         rs = dbRalsaVel.OpenRecordset(TBL_HEDGE_SELLS)
 
-        Do While InStr(sLineOfData, THE_END) = 0
+        Do While sLineOfData IsNot Nothing AndAlso InStr(sLineOfData, THE_END) = 0
 
             rs.AddNew()
 
