@@ -76,8 +76,8 @@ Module modPortfolioStatus
 
             pb.Value = 6
         Catch ex As Exception
-            ' The step subs catch their own errors, so False comes only from failures raised
-            ' directly in this routine. Structures already filled keep their values.
+            ' The step subs pass their errors up, so False also covers a failed step.
+            ' Structures already filled keep their values.
             Return False
         End Try
 
@@ -155,6 +155,8 @@ Module modPortfolioStatus
             rs.Close()
 
         Catch ex As Exception
+            If rs IsNot Nothing Then rs.Close()
+            Throw
         End Try
     End Sub
 
@@ -162,8 +164,9 @@ Module modPortfolioStatus
         'Fill the Hedge Summary table with the details of the 
         'Open hedge holdings
         '##################################################################
+        Dim rs As DAO.Recordset = Nothing
+        Dim rs2 As DAO.Recordset = Nothing
         Try
-            Dim rs As DAO.Recordset
             Dim SQL As String
 
             SQL = "SELECT Sum(Quantity * Price) as TotalRisked, " & _
@@ -181,7 +184,8 @@ Module modPortfolioStatus
                 SQL = "SELECT * FROM tblHedgeBuys WHERE PortfolioID = " & tPortSettings.PortfolioID & " AND AllSold = False"
                 ' Received for an open hedge is its market value. For example, 500 × a close of
                 ' 12.40 gives 6200. Only the first open row is priced.
-                Dim rs2 As DAO.Recordset = dbRalsaVel.OpenRecordset(SQL)
+                rs2 = dbRalsaVel.OpenRecordset(SQL)
+                tHedgeOpenTradeInfo.Received = 0
 
                 'There should only be one record returned here
                 If Not rs.EOF Then
@@ -200,6 +204,9 @@ Module modPortfolioStatus
             rs.Close()
 
         Catch ex As Exception
+            If rs2 IsNot Nothing Then rs2.Close()
+            If rs IsNot Nothing Then rs.Close()
+            Throw
         End Try
     End Sub
 End Module
