@@ -21,6 +21,7 @@ Module modSlippage
         dStartDate = Functions.GetPortfolioStartDate()
 
         Try
+            Erase tBuys, tPyramids, tLightens, tSells
             For i = 1 To 4
 
                 Select Case i
@@ -130,7 +131,7 @@ Module modSlippage
                 pb.Value = i
             End While
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
