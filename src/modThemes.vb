@@ -50,6 +50,7 @@ Module modThemes
 
 
         objReader = New XmlTextReader(sFileName)
+        Try
 
         Do While objReader.Read()
 
@@ -86,7 +87,9 @@ Module modThemes
             End Select
         Loop
 
-        objReader.Close()
+        Finally
+            objReader.Close()
+        End Try
 
     End Sub
 
@@ -141,7 +144,9 @@ Module modThemes
             ' if the defaults file does not exist then write it out and move it to the default db folder
         Else
             WriteThemesToXML(g_sDBLocation & "Themes\" & "Defaults.xml", True)
-            File.Copy(g_sDBLocation & "Themes\" & "Defaults.xml", g_sDBLocation & "Themes\" & sFolderName & "\" & "Themes.xml")
+            If Not FileExists(g_sDBLocation & "Themes\" & sFolderName & "\" & "Themes.xml") Then
+                File.Copy(g_sDBLocation & "Themes\" & "Defaults.xml", g_sDBLocation & "Themes\" & sFolderName & "\" & "Themes.xml")
+            End If
         End If
 
     End Sub
