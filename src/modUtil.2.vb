@@ -91,6 +91,8 @@ Partial Module modUtil
             Loop
         Catch ex As Exception
             MessageBox.Show("Error getting Adjustments information" & vbLf & vbLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If rsAdjustments IsNot Nothing Then rsAdjustments.Close()
         End Try
     End Sub
 
@@ -101,10 +103,10 @@ Partial Module modUtil
     ''' brokerage, interest and margin set to zero.
     ''' </summary>
     Public Sub TransAddAHedge(ByRef rsTrans As DAO.Recordset)
+        Dim rsHedgeBuys As DAO.Recordset = Nothing
+        Dim rsHedgeSells As DAO.Recordset = Nothing
         Try
             Dim sSQL As String
-            Dim rsHedgeBuys As DAO.Recordset
-            Dim rsHedgeSells As DAO.Recordset
             Dim nTotal As Double
 
             'Build the SQL
@@ -161,6 +163,7 @@ Partial Module modUtil
 
                 'Close the Recordset
                 rsHedgeSells.Close()
+                rsHedgeSells = Nothing
 
                 'Move to the next record
                 rsHedgeBuys.MoveNext()
@@ -168,8 +171,12 @@ Partial Module modUtil
 
             'Close the recordset
             rsHedgeBuys.Close()
+            rsHedgeBuys = Nothing
         Catch ex As Exception
             MsgBox("Error " & Err.Number & " (" & ex.Message & ") in procedure " & "TransAddAHedge" & " of Module " & "modUtil" & vbLf & vbLf & "Please contact Fabrikam Support with this error message", MsgBoxStyle.Exclamation)
+        Finally
+            If rsHedgeSells IsNot Nothing Then rsHedgeSells.Close()
+            If rsHedgeBuys IsNot Nothing Then rsHedgeBuys.Close()
         End Try
     End Sub
 
