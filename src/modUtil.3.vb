@@ -224,6 +224,11 @@ Partial Module modUtil
                     fAllAmtExp = fAllAmtExp + fAmtExp
                     fAllAmtTotal = fAllAmtTotal + fAllAmt
 
+                    ' The margin of any sold quantity is taken off at the average entry cost.
+                    If iNoTrades > 0 Then
+                        fBrokerage_AveEntryPriceOrig = iNoTrades * (fInitialAmtExp + fPyramidAmtMargin) / (.Fields("Quantity").Value + iNoPTs)
+                    End If
+
                     ' This must be worked out before the branch below, which overwrites it with
                     ' the full exposure.
                     fAmtExpLeveraged = fInitialAmtExp + fPyramidAmtMargin - fBrokerage_AveEntryPriceOrig
