@@ -261,6 +261,9 @@ Partial Module modUtil
             ' Lets the form process pending messages after a possibly long calculation.
             System.Windows.Forms.Application.DoEvents()
         Catch ex As Exception
+            If rsBuys IsNot Nothing Then rsBuys.Close()
+            If rsSells IsNot Nothing Then rsSells.Close()
+            If rsPyramids IsNot Nothing Then rsPyramids.Close()
             MsgBox("Error " & Err.Number & " (" & ex.Message _
              & ") in procedure" _
              & " CalcPyramidsAndLightnenig of Module modUtil" & vbLf & vbLf _
