@@ -154,7 +154,7 @@ Partial Module modUtil
             rsPyramids = dbRalsaVel.OpenRecordset("SELECT * FROM tblPyramids WHERE tblPyramids.BuyID= " & rsBuys.Fields("ID").Value)
             Do While Not rsPyramids.EOF
 
-                fLocalMargin = rsPyramids.Fields("Quantity").Value * rsPyramids.Fields("Price").Value + rsPyramids.Fields("BROKERAGE").Value
+                fLocalMargin = rsPyramids.Fields("Quantity").Value * rsPyramids.Fields("Price").Value / (100 / fMargin) + rsPyramids.Fields("BROKERAGE").Value
                 fSumLocalMargin = fSumLocalMargin + fLocalMargin
 
                 ' Pyramids have no MVR of their own, so the parent buy's fMargin is applied to
@@ -175,6 +175,7 @@ Partial Module modUtil
 
                 fReturned = fReturned + (rsSells.Fields("Quantity").Value * rsSells.Fields("Price").Value)
                 fInvested = fInvested + rsSells.Fields("BROKERAGE").Value + fInterest
+                fInterest = 0
                 ' fPL and fPLPer are recomputed from running totals on every sell, so the values
                 ' left after the last sell cover all buys. A zero fSumLocalMargin gives Infinity
                 ' or NaN rather than an error.
@@ -187,6 +188,7 @@ Partial Module modUtil
             rsSells.Close()
             rsBuys.MoveNext()
         Loop
+        rsBuys.Close()
 
     End Sub
 
@@ -285,6 +287,7 @@ Partial Module modUtil
             End If
             rsBuys.MoveNext()
         Loop
+        rsBuys.Close()
 
         'Return the calculated partial sells
         lCount = lSellIndex
