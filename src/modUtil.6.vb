@@ -20,7 +20,10 @@ Partial Module modUtil
 
         ' With no open buys the array is left exactly as the caller passed it. GetCurrHoldSummary
         ' sizes it to 0 beforehand, so a UBound of 0 means no holdings.
-        If rsTransactions.EOF Then Exit Sub
+        If rsTransactions.EOF Then
+            rsTransactions.Close()
+            Exit Sub
+        End If
         ' DAO fills RecordCount only as rows are visited, so moving to the last row first makes
         ' the count complete before the array is sized.
         rsTransactions.MoveLast(0)
@@ -85,6 +88,7 @@ Partial Module modUtil
             rsTransactions.MoveNext()
 
         Loop
+        rsTransactions.Close()
 
     End Sub
 
@@ -224,7 +228,7 @@ Partial Module modUtil
             dbRalsaVel.Execute(sTempSQL)
             sTempSQL = "INSERT INTO tblMarkets Values('20','JSX','R','R')"
             dbRalsaVel.Execute(sTempSQL)
-            sTempSQL = "INSERT INTO tblMarkets Values('30','LSE','GBP?,'?)"
+            sTempSQL = "INSERT INTO tblMarkets Values('30','LSE','GBP?','?')"
             dbRalsaVel.Execute(sTempSQL)
             sTempSQL = "INSERT INTO tblMarkets Values('40','USA','USD$','$')"
             dbRalsaVel.Execute(sTempSQL)
@@ -457,6 +461,7 @@ Partial Module modUtil
             SetNewPortfolioDetails(tPortSettings.PortfolioID, tPortSettings.PortfolioName)
             dlgSelectPortfolio.Dispose()
         Else
+            rsTemp.Close()
             frmProgress.Close()
             MenuItemsDisplayed(False)
         End If
@@ -524,9 +529,13 @@ Partial Module modUtil
         sResult = sStringIn
         iPos = InStr(sResult, vbCr)
         Do While iPos <> 0
-            ' Each CR and the character after it, the LF of a CRLF pair, become one space. For
+            ' Each CR, with the LF after it when present, becomes one space. For
             ' example, "a" CRLF "b" becomes "a b".
-            sResult = Left(sResult, iPos - 1) & " " & Right(sResult, Len(sResult) - iPos - 1)
+            If Mid(sResult, iPos + 1, 1) = vbLf Then
+                sResult = Left(sResult, iPos - 1) & " " & Right(sResult, Len(sResult) - iPos - 1)
+            Else
+                sResult = Left(sResult, iPos - 1) & " " & Right(sResult, Len(sResult) - iPos)
+            End If
             iPos = InStr(sResult, vbCr)
         Loop
         ' All double quotes are stripped.
