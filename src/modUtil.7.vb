@@ -212,7 +212,7 @@ Partial Module modUtil
             g_sFormatPrice = "R #,##0.00;R -#,##0.00"
             g_sFormatPrice3Dec = "R #,##0.00#;R -#,##0.00#"
             g_sFormatPrice4Dec = "R #,##0.0000;R -#,##0.0000"
-            g_sFormatPrice7Dec = "R#,##0.00#####;R -#,##0.00#####"
+            g_sFormatPrice7Dec = "R #,##0.00#####;R -#,##0.00#####"
         End If
 
     End Sub
