@@ -253,6 +253,8 @@ Partial Module modUtil
             bSuccess = True
         Catch ex As Exception
             MsgBox("Error " & Err.Number & " (" & ex.Message & ") in procedure GetGlobalSettings of Module modUtil" & vbLf & vbLf & "Please contact PrideTec with this error message", MsgBoxStyle.Exclamation)
+        Finally
+            If rsMarkets IsNot Nothing Then rsMarkets.Close()
         End Try
         Return bSuccess
     End Function
@@ -360,6 +362,8 @@ Partial Module modUtil
             MessageBox.Show("Error generating Financial Statement" & vbLf & vbLf & _
                             ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             Return False
+        Finally
+            If rsTrans IsNot Nothing Then rsTrans.Close()
         End Try
 
         Return True
@@ -424,6 +428,8 @@ Partial Module modUtil
         Catch ex As Exception
             MessageBox.Show("Error getting buy information" & vbLf & vbLf & _
                             ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+        Finally
+            If rsBuys IsNot Nothing Then rsBuys.Close()
         End Try
     End Sub
 
@@ -487,6 +493,8 @@ Partial Module modUtil
         Catch ex As Exception
             MessageBox.Show("Error getting sell information" & vbLf & vbLf & _
                             ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+        Finally
+            If rsSells IsNot Nothing Then rsSells.Close()
         End Try
 
 
@@ -544,6 +552,8 @@ Partial Module modUtil
         Catch ex As Exception
             MessageBox.Show("Error getting pyramid information" & vbLf & vbLf & _
                             ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+        Finally
+            If rsPyramids IsNot Nothing Then rsPyramids.Close()
         End Try
     End Sub
 End Module
