@@ -25,7 +25,7 @@ Public Class OperatingSystemInfo
                     operatingSystem = "95"
                     Exit Select
                 Case 10
-                    If vs.Revision.ToString() = "2222A" Then
+                    If vs.Build = 2222 Then
                         operatingSystem = "98SE"
 
                     Else
