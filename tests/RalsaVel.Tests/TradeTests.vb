@@ -102,7 +102,8 @@ Imports System.IO
     ''' <summary>
     ''' Job 27: New Pyramid › Open Trades › Pyramid offers the DB pyramid signals (a portfolio taking
     ''' DB pyramids only) and adds the planned 50% of the units held, with its brokerage worked out
-    ''' (1% of 30 x $118 here).
+    ''' (1% of 30 x $118 here). Job 28: a lighten after the pyramid counts towards the maximum of one,
+    ''' so a second lighten is refused.
     ''' </summary>
     <TestMethod()> Public Sub PyramidAddsHalfTheHolding()
         Dim dbFile As String = StartTrading()
@@ -130,6 +131,23 @@ Imports System.IO
         Assert.AreEqual("DB1 Pyramid,DB2 Pyramid,Other", offered)
         Assert.AreEqual("30", quantity)
         Assert.AreEqual("30 118.0 280 35.4", ReadValue(dbFile, "SELECT p.Quantity || ' ' || p.Price || ' ' || p.PyramidSignalID || ' ' || p.Brokerage FROM tblPyramids p JOIN tblBuys b ON b.ID = p.BuyID"))
+
+        tPortSettings.MaxLightens = 1
+        Dim buyID As Integer = CInt(ReadValue(dbFile, "SELECT ID FROM tblBuys"))
+        Using answers As New MessageBoxAnswerer()
+            For Each day As Date In {#12/9/2026#, #12/10/2026#}
+                Dim sell As New frmSell(TransactionType.Add, buyID, -1, -1)
+                sell.Show()
+                sell.DTPicker1.Value = day
+                sell.cmbExitSignal.SelectedItem = "TSL"
+                sell.txtPrice.Text = "117"
+                sell.txtQuantity.Text = "10"
+                sell.cmdCommit.PerformClick()
+                sell.Close()
+            Next
+            CollectionAssert.Contains(answers.Texts, "The maximum number of lightens for this trade (FBK) has been reached")
+        End Using
+        Assert.AreEqual("10 -1", ReadValue(dbFile, "SELECT group_concat(Quantity || ' ' || IsLighten) FROM tblSells"))
     End Sub
 
     ''' <summary>
