@@ -102,8 +102,9 @@ Imports System.IO
     ''' <summary>
     ''' Job 27: New Pyramid › Open Trades › Pyramid offers the DB pyramid signals (a portfolio taking
     ''' DB pyramids only) and adds the planned 50% of the units held, with its brokerage worked out
-    ''' (1% of 30 x $118 here). Job 28: a lighten after the pyramid counts towards the maximum of one,
-    ''' so a second lighten is refused.
+    ''' (1% of 30 x $118 here). Job 28: interest on a full sale runs over each holding period in date
+    ''' order at the prices of the buy's database, and a lighten after the pyramid counts towards the
+    ''' maximum of one, so a second lighten is refused.
     ''' </summary>
     <TestMethod()> Public Sub PyramidAddsHalfTheHolding()
         Dim dbFile As String = StartTrading()
@@ -132,8 +133,14 @@ Imports System.IO
         Assert.AreEqual("30", quantity)
         Assert.AreEqual("30 118.0 280 35.4", ReadValue(dbFile, "SELECT p.Quantity || ' ' || p.Price || ' ' || p.PyramidSignalID || ' ' || p.Brokerage FROM tblPyramids p JOIN tblBuys b ON b.ID = p.BuyID"))
 
-        tPortSettings.MaxLightens = 1
         Dim buyID As Integer = CInt(ReadValue(dbFile, "SELECT ID FROM tblBuys"))
+
+        ' Interest at 5% on selling all 91 on 12/11: 61 held from 12/1 to 12/8, then 91 to 12/11.
+        tPortSettings.InterestRate = 5
+        Dim daily As Double = 1 + 0.05 / 365
+        Assert.AreEqual(61 * (117.92 + 118.42) / 2 * (daily ^ 7 - 1) + 91 * (119.35 + 117.27) / 2 * (daily ^ 3 - 1), GetInterest(buyID, #12/11/2026#, 91), 0.000001)
+
+        tPortSettings.MaxLightens = 1
         Using answers As New MessageBoxAnswerer()
             For Each day As Date In {#12/9/2026#, #12/10/2026#}
                 Dim sell As New frmSell(TransactionType.Add, buyID, -1, -1)
