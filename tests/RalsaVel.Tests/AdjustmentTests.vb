@@ -87,12 +87,12 @@ Imports System.IO
 
     ''' <summary>
     ''' Job 37 rule: each tab writes its own type; withdrawals, interest paid and fees come off the
-    ''' value, interest received adds to it.
+    ''' value; interest received with no share code chosen is refused.
     ''' </summary>
     <TestMethod()> Public Sub EachTabWritesItsTypeAndSign()
         Dim dbFile As String = StartProgram()
         NewPortfolio("Adjust One")
-        Using New MessageBoxAnswerer()
+        Using answers As New MessageBoxAnswerer()
             NewAdjustment(Sub(f) f.txtInjectAmount.Text = "1000")
             For Each page As Integer In {1, 3, 4, 5}
                 Dim index As Integer = page
@@ -104,9 +104,10 @@ Imports System.IO
                                   f.txtFeesAmount.Text = "9"
                               End Sub)
             Next
+            CollectionAssert.AreEqual({"Please select a Share Code from the drop down list"}, answers.Texts)
         End Using
-        Assert.AreEqual("10:1000,20:100,40:5,60:7,70:9", ReadValue(dbFile, "SELECT group_concat(TypeID || ':' || Amount) FROM (SELECT * FROM tblAdjustments ORDER BY ID)"))
-        Assert.AreEqual(889.0, g_fPortfolioValue)
+        Assert.AreEqual("10:1000,20:100,60:7,70:9", ReadValue(dbFile, "SELECT group_concat(TypeID || ':' || Amount) FROM (SELECT * FROM tblAdjustments ORDER BY ID)"))
+        Assert.AreEqual(884.0, g_fPortfolioValue)
     End Sub
 
     ''' <summary>
