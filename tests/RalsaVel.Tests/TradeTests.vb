@@ -158,7 +158,8 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 28: New Lighten sells 30 of 61 (a lighten), New Sell the rest, which closes the trade.
+    ''' Job 28: New Lighten sells 30 of 61 (a lighten), New Sell the rest, which closes the trade;
+    ''' an edit that raises the buy but is not saved leaves it closed.
     ''' </summary>
     <TestMethod()> Public Sub LightenThenSellClosesTheTrade()
         Dim dbFile As String = StartTrading()
@@ -188,6 +189,16 @@ Imports System.IO
         Next
         Assert.AreEqual("30 -1, 31 0", ReadValue(dbFile, "SELECT group_concat(Quantity || ' ' || IsLighten, ', ') FROM (SELECT * FROM tblSells ORDER BY TransactionDate)"))
         Assert.AreEqual(True, ReadValue(dbFile, "SELECT AllSold FROM tblBuys"))
+        ' Raising the closed buy's quantity (reopen confirmed) with the MVR left empty saves nothing.
+        Using New MessageBoxAnswerer("Yes")
+            Dim buy As New frmBuy(TransactionType.Edit, CInt(ReadValue(dbFile, "SELECT ID FROM tblBuys")))
+            buy.Show()
+            buy.txtQuantity.Text = "70"
+            buy.txtMVRPerc.Text = ""
+            buy.cmdCommit.PerformClick()
+            buy.Close()
+        End Using
+        Assert.AreEqual("61 -1 -1,0", ReadValue(dbFile, "SELECT Quantity || ' ' || AllSold || ' ' || (SELECT group_concat(IsLighten) FROM (SELECT * FROM tblSells ORDER BY TransactionDate)) FROM tblBuys"))
     End Sub
 
     ''' <summary>
