@@ -313,6 +313,16 @@ Imports System.IO
         Assert.AreEqual("FBK=30 NWT=2245 CTM=0", sizes)
         Assert.AreEqual("NWT 2245", ReadValue(dbFile, "SELECT ShareCode || ' ' || Quantity FROM tblBuys WHERE AssetID = 1003"))
         Assert.AreEqual("1001 0 The ATRVE of 12 is outside the portfolio's range of 1 to 10", ReadValue(dbFile, "SELECT AssetID || ' ' || Quantity || ' ' || Comments FROM tblProspects"))
+        ' A sell signal's trade value is the proceeds less the costs shown (1% of 61 x $117).
+        tPortSettings.BrokPer = 1
+        Clipboard.SetText(SignalLine(1002, "FBK", "TSL", "117", "3", "0"))
+        Dim sell As String = ""
+        Using New MessageBoxAnswerer()
+            Using WhenShown(Of frmAllProspects)(Sub(scan) sell = String.Join(" ", scan.lvSells.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(9).Take(3).Select(Function(s) s.Text)))
+                RalsaVel.My.MyProject.Forms.frmSplash.mmuActResults_Click(Nothing, EventArgs.Empty)
+            End Using
+        End Using
+        Assert.AreEqual("61 $71.37 $7,065.63", sell)
     End Sub
 
     ''' <summary>
