@@ -163,7 +163,7 @@
 
     ''' <summary>
     ''' Job 3, Calculate Fee: when the top table's fees come to nothing the bottom table's are used
-    ''' (here a per-unit fee on the quantity); Remove takes a fee out of the group only, Delete (after
+    ''' (here a per-unit fee on the quantity); Remove takes a fee's row out of the group only, Delete (after
     ''' Yes) out of the database, and an emptied top table gets a new default fee.
     ''' </summary>
     <TestMethod()> Public Sub BottomTableCountsWhenTopIsZeroAndFeesAreRemovedOrDeleted()
@@ -196,6 +196,15 @@
         End Using
         Assert.AreEqual("New Fee #2,New Fee #3", ReadValue(dbFile, "SELECT group_concat(FeeName) FROM (SELECT FeeName FROM tblFees ORDER BY ID)"))
         Assert.AreEqual("New Fee #3", ReadValue(dbFile, "SELECT group_concat(f.FeeName) FROM tblFeeGroupItems i JOIN tblFees f ON f.ID = i.FeeID"))
+
+        ' A second row given the same fee: Remove takes that row only, the first one stays.
+        DialogSteps.Click(frm.picAdd)
+        frm.gridFeeTable1.BeginEdit(True)
+        DirectCast(frm.gridFeeTable1.EditingControl, ComboBox).SelectedItem = "New Fee #3"
+        frm.gridFeeTable1.EndEdit()
+        Assert.AreEqual(2L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblFeeGroupItems i JOIN tblFees f ON f.ID = i.FeeID WHERE f.FeeName = 'New Fee #3'"))
+        DialogSteps.Click(frm.picRemove)
+        Assert.AreEqual(1L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblFeeGroupItems i JOIN tblFees f ON f.ID = i.FeeID WHERE f.FeeName = 'New Fee #3'"))
         frm.Close()
     End Sub
 
