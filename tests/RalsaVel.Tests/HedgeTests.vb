@@ -106,12 +106,19 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 33: Hedge › Open Trade shows the hedge's profit at the latest index close; Edit changes
-    ''' the entry and the list follows; Sell closes it and the form with it.
+    ''' Job 33: Hedge › Open Trade shows the hedge's profit at the latest index close (Current Status
+    ''' totals it as its row shows it); Edit changes the entry and the list follows; Sell closes it and
+    ''' the form with it.
     ''' </summary>
     <TestMethod()> Public Sub OpenTradeShowsTheProfitAndEditsAndSells()
         Dim dbFile As String = FundedPortfolio()
         NewHedge(1, "9000")
+        ' Portfolio › Current Status totals the open hedge as its own row shows it.
+        Dim status As String = ""
+        Using WhenShown(Of frmPortfolioStatus)(Sub(f) status = String.Join("|", f.lblHedgeOpenRisked.Text, f.lblHedgeOpenRec.Text, f.lblTotalRisked.Text, f.lblTotalRec.Text))
+            Splash.mmuPortStatus.PerformClick()
+        End Using
+        Assert.AreEqual("$94,988.30|$99,000.00 *|$94,988.30|$99,000.00", status)
         Dim before As String = "", edited As String = ""
         Using answers As New MessageBoxAnswerer(), waiter As IDisposable = WhenShown(Of frmHedgeOpenTrade)(
             Sub(f)
