@@ -122,6 +122,16 @@ Imports System.Reflection
         Assert.AreEqual(0L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblMiscEntries WHERE ID = 30"))
         Assert.AreEqual(coefficients, ReadValue(dbFile, "SELECT COUNT(*) FROM tblCoefficients"))
         Assert.AreEqual(160L, ReadValue(dbFile, "SELECT COUNT(*) FROM tblATRVERiskTables"))
+
+        ' Buys left without an asset take the asset of their own exchange, also where two
+        ' exchanges list the same code.
+        Dim prices As String = CopyPrices()
+        File.WriteAllText(Path.Combine(prices, "USA.ngdb"), "AssetID,Code,Name,Exchange,GICS,ICB" & vbLf & "2001,CTM,Contoso Mining Inc,NASDAQ,15104020,1775" & vbLf)
+        ngDB = New pdu.dataapi.PduApi(prices)
+        AddRow("tblBuys", "ShareCode", "CTM", "ExchangeID", 10)
+        AddRow("tblBuys", "ShareCode", "CTM", "ExchangeID", 40)
+        Assert.IsTrue(InsertAssetID(dbRalsaVel))
+        Assert.AreEqual("10:1001:0,40:2001:4", ReadValue(dbFile, "SELECT group_concat(ExchangeID || ':' || AssetID || ':' || DB) FROM (SELECT * FROM tblBuys ORDER BY ExchangeID)"))
     End Sub
 
     ''' <summary>
