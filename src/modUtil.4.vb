@@ -149,14 +149,14 @@ Partial Module modUtil
             ' Sets the average price from the original buy alone, before any pyramid or sell.
             GetAvgPrice(rsBuys, lBuyQty, tPDetails.fMarginAllocated, lSellQty, fAvePricePaid)
             ' Walks one day at a time from the earliest transaction date. Records are matched to
-            ' that day by exact equality, so TransactionDate is expected to carry no time part.
+            ' that calendar day; the time of day stored on a row does not stop it matching.
             ' Pyramids on a day are applied before sells on the same day.
             Do While Not rsPyramids.EOF Or Not rsSells.EOF
                 ' process transactions on date to check
                 If Not rsPyramids.EOF Then
                     ' The Exit Do on EOF is needed because reading Fields past the last record
                     ' raises an error.
-                    Do While rsPyramids.Fields("TransactionDate").Value = dDateToCheck
+                    Do While CType(rsPyramids.Fields("TransactionDate").Value, Date).Date = dDateToCheck.Date
                         fTempAmt = 0
                         ' A skipped pyramid still advances the cursor, so the walk continues past
                         ' it.
@@ -189,7 +189,7 @@ Partial Module modUtil
                     Loop
                 End If
                 If Not rsSells.EOF Then
-                    Do While rsSells.Fields("TransactionDate").Value = dDateToCheck
+                    Do While CType(rsSells.Fields("TransactionDate").Value, Date).Date = dDateToCheck.Date
                         If rsSells.Fields("ID").Value <> lSellToSkip Then
                             fSellAmt = fSellAmt - (rsSells.Fields("Quantity").Value * rsSells.Fields("Price").Value)
                             fMargin = fMargin + (rsSells.Fields("Quantity").Value * rsSells.Fields("Price").Value / (100 / fMVR))
