@@ -1078,7 +1078,7 @@ Friend Class frmAllTrades
         Dim dPyramidDate As Date = "01/01/2099"
         Dim dSellDate As Date = "01/01/2099"
 
-        sSQL = "SELECT * FROM tblPyramids WHERE BuyID = " & lBuyID & "AND Date > " & CLng(dDate.ToOADate) & " ORDER BY TransactionDate ASC"
+        sSQL = "SELECT * FROM tblPyramids WHERE BuyID = " & lBuyID & " AND TransactionDate > " & CLng(dDate.ToOADate) & " ORDER BY TransactionDate ASC"
 
         rsX = dbRalsaVel.OpenRecordset(sSQL)
 
@@ -1089,7 +1089,7 @@ Friend Class frmAllTrades
         rsX.Close()
         rsX = Nothing
 
-        sSQL = "SELECT * FROM tblSells WHERE BuyID = " & lBuyID & "AND Date > " & CLng(dDate.ToOADate) & " ORDER BY TransactionDate ASC"
+        sSQL = "SELECT * FROM tblSells WHERE BuyID = " & lBuyID & " AND TransactionDate > " & CLng(dDate.ToOADate) & " ORDER BY TransactionDate ASC"
 
         rsX = dbRalsaVel.OpenRecordset(sSQL)
 
