@@ -521,7 +521,7 @@ Friend Class frmPyramid
 			' present, the caret is past it and seven decimals are already there. For "1.1234567"
 			' the point is at 2 and 9 - 2 = 7.
 			If CBool(intDecPos > 0) And intAsciCode <> 8 Then
-				If txtPrice.SelectionStart > intDecPos Then
+				If txtPrice.SelectionStart >= intDecPos Then
 					If Len(txtPrice.Text) - intDecPos >= 7 Then
 						MsgBox("A maximum of 7 decimal places is allowed for the pyramid price.", MsgBoxStyle.Information)
 						intAsciCode = 0
