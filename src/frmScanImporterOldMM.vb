@@ -621,7 +621,7 @@ Public Class frmScanImporterOldMM
 
         lDecPosition = InStr(1, txtMinLiqMult.Text, ".")
 
-        If (lDecPosition > 0 And KeyAscii <> 8 And txtMinLiqMult.SelectionStart > lDecPosition) Then
+        If (lDecPosition > 0 And KeyAscii <> 8 And txtMinLiqMult.SelectionStart >= lDecPosition) Then
 
 
             If Len(txtMinLiqMult.Text) - lDecPosition >= 1 Then
