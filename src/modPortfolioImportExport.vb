@@ -53,14 +53,11 @@ Module modPortfolioImportExport
         If FileExists(sFile) Then
             If bShowMessage = True Then
                 If MsgBox("A file named " & sFile & " already exists. " & vbNewLine & "If you continue, the existing file will be replaced by the new one." & vbNewLine & vbNewLine & "Do you wish to replace the existing file with the new one?", vbYesNo + vbQuestion) = vbYes Then
-                    ' The existing file is deleted only after the user confirms, or without asking
-                    ' when bShowMessage is False.
-                    File.Delete(sFile)
+                    ' The existing file is replaced once the new one has been written, after the
+                    ' user confirms, or without asking when bShowMessage is False.
                 Else
                     Exit Sub
                 End If
-            Else
-                File.Delete(sFile)
             End If
         End If
 
@@ -69,7 +66,7 @@ Module modPortfolioImportExport
         m_UseTransactionDate = CheckIfUseTransactionDate()
 
         ' StreamWriter creates the file here, and later lines are appended in section order.
-        objReader = New StreamWriter(sFile)
+        objReader = New StreamWriter(sFile & ".tmp")
 
         Try
 
@@ -86,14 +83,15 @@ Module modPortfolioImportExport
             WriteHedgeSells(objReader)
 
             objReader.Close()
+            If FileExists(sFile) Then File.Delete(sFile)
+            File.Move(sFile & ".tmp", sFile)
 
             If bShowMessage = True Then
                 MsgBox("The Portfolio '" & txtPortfolioName & "' has been exported to:" & vbLf & vbLf & sFile, MsgBoxStyle.Information)
             End If
 
         Catch ex As Exception
-            ' After a failure the writer is closed. The file keeps whatever was written before the
-            ' error.
+            ' After a failure the writer is closed. An existing file is left as it was.
             MessageBox.Show("Error exporting portfolio " & vbLf & vbLf & ex.Message, "Error Exporting", MessageBoxButtons.OK, MessageBoxIcon.Error)
             objReader.Close()
         End Try
