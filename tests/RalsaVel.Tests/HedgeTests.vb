@@ -208,6 +208,15 @@ Imports System.IO
         Assert.AreEqual(row, listed)
         Assert.AreEqual("1|1|$5,835.20|9|1.000", summary)
         Assert.AreEqual(row.Replace(",", "").Replace("|", ","), File.ReadAllLines(export.Replace("\", "/"))(1))
+        ' A losing hedge, 19 contracts bought at 8000 (152000) and closed at 8635.30: its exposure is
+        ' what it cost, as for a profit.
+        NewHedge(3, "8000")
+        NewExit()
+        Dim lossPosition As String = ""
+        Using answers As New MessageBoxAnswerer(), waiter As IDisposable = WhenShown(Of frmHedgeClosed)(Sub(f) lossPosition = f.lblLossTradesAvePosition.Text)
+            Splash.mmuHedgeClosed_Click(Nothing, EventArgs.Empty)
+        End Using
+        Assert.AreEqual("$152,000.00", lossPosition)
     End Sub
 
     ''' <summary>
