@@ -397,6 +397,11 @@ Imports System.Reflection
         Trading()
         Using answers As New MessageBoxAnswerer()
             OpenClosedTrades(Sub(frm)
+                Dim first As Date = frm.DTPFrom.Value
+                frm.DTPFrom.Value = #11/1/2026#
+                frm.cmdApply.PerformClick()
+                Assert.AreEqual("", frm.lblProfitRatio.Text, "only FBK, a profit, was sold from 1/11: no profit ratio")
+                frm.DTPFrom.Value = first
                 frm.DTPTo.Value = #10/31/2026#
                 frm.cmdApply.PerformClick()
                 Assert.AreEqual(7, m_nProcessType)
