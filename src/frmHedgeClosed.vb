@@ -97,7 +97,7 @@ Friend Class frmHedgeClosed
         ClosedInfo.dEndDate = dtpTo.Value
 
         ClosedInfo.bNoTrades = False
-        m_nProcessType = 25
+        m_nProcessType = PROCESS_HEDGE_CLOSED_TRADES
         frm = New frmProgress
         frm.ShowDialog()
 		

@@ -80,12 +80,12 @@ Partial Friend Class frmProgress
         ' m_nProcessType selects the job. ProgressBarComplete is set only when the called routine
         ' returns True. Jobs 6, 39 and 99 never set it, and an unknown code just closes the form.
         Select Case m_nProcessType
-            Case 6
+            Case PROCESS_CALC_PORTFOLIO_VALUE
                 Me.Text = My.Application.Info.Title & " - Calculating Portfolio Value"
 
                 DoCalculatePortfolioValue(pbUpdater, False)
 
-            Case 7
+            Case PROCESS_STATS_ALL_DATES
 
 
                 FormTagID = 2
@@ -93,20 +93,20 @@ Partial Friend Class frmProgress
                 If StatsAllDates(Me, ClosedInfo.dStartDate, ClosedInfo.dEndDate, ClosedInfo.bFirstLoad, _
                                  ClosedInfo.bClosedTrade, ClosedInfo.iClosedType, pbUpdater) Then ProgressBarComplete = True
 
-            Case 11
+            Case PROCESS_STATS_PARTIAL_SELLS
 
                 FormTagID = 2
                 Me.Text = "Preparing Data for partial sells ..."
                 If StatsPartialSells(Me, ClosedInfo.dStartDate, ClosedInfo.dEndDate, ClosedInfo.iClosedType) Then ProgressBarComplete = True
 
-            Case 10
+            Case PROCESS_STATS_CLOSE_TO_CLOSE
 
                 FormTagID = 2
                 Me.Text = "Preparing Data for closed trades ..."
                 If StatsCloseToClose(Me, ClosedInfo.dStartDate, ClosedInfo.dEndDate, _
                                      ClosedInfo.bClosedTrade, pbUpdater) Then ProgressBarComplete = True
 
-            Case 12
+            Case PROCESS_FINANCIAL_STATEMENT
 
                 'calculate values
                 If g_bReloadMargins Then
@@ -144,7 +144,7 @@ Partial Friend Class frmProgress
                 Me.Text = My.Application.Info.Title & " - Calculating Current Status Values"
                 If DoPortfolioStatusCalcs(pbUpdater) Then ProgressBarComplete = True
 
-            Case 1000
+            Case PROCESS_SLIPPAGE
                 Me.Text = "Calculating Portfolio Slippage..."
 
                 If (CalculateSlippage(pbUpdater)) Then ProgressBarComplete = True
@@ -170,13 +170,13 @@ Partial Friend Class frmProgress
                 'calculate values
                 Me.Text = My.Application.Info.Title & " - Calculating margin values..."
                 CalcMarginForAllTrades(pbUpdater)
-            Case 25
+            Case PROCESS_HEDGE_CLOSED_TRADES
                 FormTagID = 2
                 Me.Text = "Preparing data for closed hedge trades..."
                 If GetHedgeClosedTrades(ClosedInfo.bFirstLoad, ClosedInfo.dStartDate, ClosedInfo.dEndDate, pbUpdater) Then ProgressBarComplete = True
 
 
-            Case 75
+            Case PROCESS_GALDEVIO_RESULTS
                 Me.Text = "Importing GALDEVIO Scan Results..."
                 If (ProcessGALDEVIOScanResults(pbUpdater, ClipboardContent)) Then
                     ProgressBarComplete = True

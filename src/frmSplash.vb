@@ -491,7 +491,7 @@ Friend Class frmSplash
 
         Cursor = Cursors.WaitCursor
 
-        m_nProcessType = 25
+        m_nProcessType = PROCESS_HEDGE_CLOSED_TRADES
         frmProgress.ShowDialog()
 
         If ProgressBarComplete Then
@@ -619,7 +619,7 @@ Friend Class frmSplash
     End Sub
     Public Sub mmuPortState_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mmuPortState.Click
 
-        m_nProcessType = 12
+        m_nProcessType = PROCESS_FINANCIAL_STATEMENT
         Cursor = Cursors.WaitCursor
 
         Dim frmProg As New frmProgress
@@ -661,7 +661,7 @@ Friend Class frmSplash
         Else
             rsBuyTrades.Close()
 
-            m_nProcessType = 1000
+            m_nProcessType = PROCESS_SLIPPAGE
             Cursor = Cursors.WaitCursor
 
             Dim frmProg As New frmProgress
@@ -702,7 +702,7 @@ Friend Class frmSplash
 
         Cursor = Cursors.WaitCursor
 
-        m_nProcessType = 7
+        m_nProcessType = PROCESS_STATS_ALL_DATES
         Dim frmProg As New frmProgress
         frmProg.ShowDialog()
 

@@ -159,7 +159,7 @@ Module modAutoEntries
         ' Every available figure passed here is one of the zeros just set.
         Functions.StatusScreenValues(tAvailRisk.fCash, 0, 0, 0, tAvailRisk.fPLLowAvail, tAvailRisk.fPLMedAvail, tAvailRisk.fPLHighAvail, tAvailRisk.fMarginAllocatedLow, tAvailRisk.fMarginAllocatedMed, tAvailRisk.fMarginAllocatedHigh, 0, 0, 0, tAvailRisk.fPLLowAvail, tAvailRisk.fPLMedAvail, tAvailRisk.fPLHighAvail, 0, 0, 0, False)
 
-        m_nProcessType = 75    'Auto Buys
+        m_nProcessType = PROCESS_GALDEVIO_RESULTS    'Auto Buys
         oProgressScreen = New frmProgress(sTextArray)
         oProgressScreen.ShowDialog()
 
