@@ -517,7 +517,7 @@ Partial Module Functions
         Dim rs As DAO.Recordset
         Dim sSQL As String
 
-        sSQL = "SELECT  * FROM tblMiscEntries WHERE ID = 10"
+        sSQL = "SELECT  * FROM tblMiscEntries WHERE ID = " & PORTFOLIOKEY
 
         rs = dbRalsaVel.OpenRecordset(sSQL)
 

@@ -152,12 +152,12 @@ Partial Friend Class frmPortProfile
 
         ' Row 10 of tblMiscEntries records which portfolio is current. It is created on first use
         ' and edited afterwards.
-        strSQL = "SELECT * FROM tblMiscEntries WHERE ID = 10"
+        strSQL = "SELECT * FROM tblMiscEntries WHERE ID = " & PORTFOLIOKEY
         rs = dbRalsaVel.OpenRecordset(strSQL)
 
         If rs.EOF Then
             rs.AddNew()
-            rs.Fields("ID").Value = 10
+            rs.Fields("ID").Value = PORTFOLIOKEY
         Else
             rs.Edit()
         End If

@@ -63,7 +63,7 @@ Partial Module modUtil
             lMiscKey(4) = 43
             lMiscKey(5) = 44
             lMiscKey(6) = 60
-            lMiscKey(7) = 100
+            lMiscKey(7) = NEW_BUY_PROSPECT
             lMiscKey(8) = NEW_PYRAMID_PROSPECT
             lMiscKey(9) = NEW_SELL_PROSPECT
             lMiscKey(10) = 350
