@@ -429,7 +429,7 @@ Partial Module Functions
             ' In VB a String compared to Nothing is also equal when empty, so both Nothing and ""
             ' become "0". This writes back into assetItems.
             If assetItems.ICB = Nothing Then
-                assetItems.ICB = CStr(0)
+                assetItems.ICB = "0"
             End If
             Return assetItems.ICB
         End If

@@ -208,7 +208,7 @@ Partial Friend Class frmBuy
         If Trim(txtPrice.Text) <> "" Then
             'Add decimal places after data has been entered by the user
             'The decimal places are removed when the textbox is entered
-            txtPrice.Text = CStr(Format(CnvtTextToDouble(txtPrice.Text), g_sFormatPrice7Dec))
+            txtPrice.Text = Format(CnvtTextToDouble(txtPrice.Text), g_sFormatPrice7Dec)
         End If
     End Sub
     Private Sub txtQuantity_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtQuantity.Enter
@@ -238,7 +238,7 @@ Partial Friend Class frmBuy
         ' "1,000,000,000" is compared as 1000000000.
         TempNumber = Replace(txtQuantity.Text, ",", "")
         If Trim(TempNumber) <> "" And IsNumeric(TempNumber) Then
-            If CDbl(TempNumber) > CInt("999999999") Then
+            If CDbl(TempNumber) > 999999999 Then
                 MsgBox("You can not enter a quantity greater than 999,999,999", MsgBoxStyle.Exclamation)
                 ' The last character is dropped, not the one just typed. This assignment raises
                 ' TextChanged again, which re-checks the shortened text. Exit Sub keeps
@@ -320,7 +320,7 @@ Partial Friend Class frmBuy
         If Trim(txtBrokerage.Text) <> "" Then
             'Add decimal places after data has been entered by the user
             'The decimal places are removed when the textbox is entered
-            txtBrokerage.Text = CStr(Format(CnvtTextToDouble(txtBrokerage.Text), g_sFormatPrice))
+            txtBrokerage.Text = Format(CnvtTextToDouble(txtBrokerage.Text), g_sFormatPrice)
         End If
     End Sub
 #Region "Market/Sector/Mvr Events"

@@ -322,7 +322,7 @@ Friend Class frmCurrHoldings
             If IsDBNull(rsGALDEVIO.Fields("MVR").Value) Then
                 ' A null, zero or negative MVR is treated as 100, so the MVR divisor used for the
                 ' risk column is never zero.
-                dMarkValueProp = CDbl("100") 'Changed MVR to 100 and assigned to same value
+                dMarkValueProp = 100 'Changed MVR to 100 and assigned to same value
             ElseIf rsGALDEVIO.Fields("MVR").Value > 0 Then
                 dMarkValueProp = CDbl(rsGALDEVIO.Fields("MVR").Value)
             Else
@@ -486,7 +486,7 @@ Friend Class frmCurrHoldings
 	
 	Private Sub frmCurrHoldings_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 		Erase m_tPieData
-		Me.Tag = CStr("") 'Opened Tag
+		Me.Tag = "" 'Opened Tag
 		Me.Dispose(True)
 	End Sub
 	

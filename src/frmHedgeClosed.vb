@@ -262,13 +262,13 @@ Friend Class frmHedgeClosed
 		If tClosedTrades.lProfitTrades <> 0 Then
 			Me.lblProfTradesAveHold.Text = CnvtTextToInteger(CStr(tClosedTrades.lHoldProfit / tClosedTrades.lProfitTrades))
 		Else
-			Me.lblProfTradesAveHold.Text = CStr(0)
+			Me.lblProfTradesAveHold.Text = "0"
 		End If
 		
 		If tClosedTrades.lLossTrades <> 0 Then
 			Me.lblLossTradesAveHold.Text = CnvtTextToInteger(CStr(tClosedTrades.lHoldLoss / tClosedTrades.lLossTrades))
 		Else
-			Me.lblLossTradesAveHold.Text = CStr(0)
+			Me.lblLossTradesAveHold.Text = "0"
 		End If
 		
 		' Declared as Double so the hold-day sum divides as floating point. The same variable is

@@ -597,7 +597,7 @@ Friend Class frmPyramid
 			' The cap of 999,999,999 lies within Integer range, so the CInt conversions below
 			' cannot overflow. Removing the last character raises TextChanged again with the
 			' shorter text.
-			If CDbl(sCheck) > CInt("999999999") Then
+			If CDbl(sCheck) > 999999999 Then
 				MsgBox("You can not enter a quantity greater than 999,999,999", MsgBoxStyle.Exclamation)
 				txtQuantity.Text = Microsoft.VisualBasic.Left(txtQuantity.Text, Len(txtQuantity.Text) - 1)
 				Exit Sub

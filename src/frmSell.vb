@@ -759,7 +759,7 @@ EventExitSub:
         Dim sNewQuantity As String = Replace(txtQuantity.Text, ",", "")
 
         If Trim(sNewQuantity) <> "" Then
-            If CDbl(sNewQuantity) > CInt("999999999") Then
+            If CDbl(sNewQuantity) > 999999999 Then
                 MsgBox("You can not enter a quantity greater than 999,999,999", MsgBoxStyle.Exclamation)
                 ' Dropping the last character raises this handler again with the shorter text.
                 ' Exit Sub stops the rest of this pass from using the oversized value.

@@ -743,8 +743,8 @@ Module modAutoEntries
                     ' Counts the entries after the last L, so " P L P P" gives 2.
                     Do While i >= 1
                         If Mid(sCode2, i, 1) = "L" Then Exit Do
-                        If Trim(Mid(sCode2, i, 1)) <> "" Then iPartialSells += CShort(1)
-                        i -= CInt(1)
+                        If Trim(Mid(sCode2, i, 1)) <> "" Then iPartialSells += 1
+                        i -= 1
                     Loop
                 End If
             End If
@@ -768,7 +768,7 @@ Module modAutoEntries
             ' and becomes 1666.
             lQtyRtn = CInt(fAmtThisTrade2 * fTotMult / fPrice)
             If (lQtyRtn * fPrice) > (fAmtThisTrade2 * fTotMult) Then
-                lQtyRtn = lQtyRtn - CInt(1)
+                lQtyRtn = lQtyRtn - 1
             End If
 
         Catch ex As Exception

@@ -569,7 +569,7 @@ Module modCharts
                 If fCollateral + fOpenMarketValue <> 0 Then
                     ' When the denominator is zero, the previous day's ratio is kept because fMVR
                     ' lives outside the day loop. fInvValue below behaves the same way.
-                    fMVR = CStr(Format(fPortValue / (fCollateral + fOpenMarketValue) * 100, "0.00"))
+                    fMVR = Format(fPortValue / (fCollateral + fOpenMarketValue) * 100, "0.00")
                 End If
 
                 If fOpenValue <> 0 Then
