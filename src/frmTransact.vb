@@ -646,7 +646,7 @@ Friend Class frmTransact
 				
                 CountDays = DateDiff(DateInterval.Day, dDates, rs.Fields("Date").Value) - 1
 				lstBalance.Items.Add(CStr(Balance) & "," & CStr(dDates))
-				PrevBalance = CDbl(Balance)
+				PrevBalance = Balance
 				BalDate = rs.Fields("Date").Value
 				
 			End If

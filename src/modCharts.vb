@@ -1189,18 +1189,18 @@ ErrorHandler:
         'Profit / Loss
         Dim iPanel As Short
         iPanel = SCX.AddChartPanel()
-        SCX.AddSeries("1:Closed Trade Profit.close", STOCKCHARTXLib.SeriesType.stLineChart, CInt(iPanel))
+        SCX.AddSeries("1:Closed Trade Profit.close", STOCKCHARTXLib.SeriesType.stLineChart, iPanel)
         SCX.AddHorizontalLine(0, 0.0)
 
         If Not bProfitByTime Then
 
             'Win Rate
             iPanel = SCX.AddChartPanel()
-            SCX.AddSeries("2:Win Rate.close", STOCKCHARTXLib.SeriesType.stLineChart, CInt(iPanel))
+            SCX.AddSeries("2:Win Rate.close", STOCKCHARTXLib.SeriesType.stLineChart, iPanel)
 
             'Profit Ratio
             iPanel = SCX.AddChartPanel()
-            SCX.AddSeries("3:Profit Ratio.close", STOCKCHARTXLib.SeriesType.stLineChart, CInt(iPanel))
+            SCX.AddSeries("3:Profit Ratio.close", STOCKCHARTXLib.SeriesType.stLineChart, iPanel)
 
             'Set SCX properties back
             SCX.ShowRecordsForXLabels = True
