@@ -67,7 +67,7 @@ Imports System.IO
     End Function
 
     ''' <summary>
-    ''' Job 37: Adjustments › New, Injection tab: a type-10 row with amount and comment, and the
+    ''' Adjustments › New, Injection tab: a type-10 row with amount and comment, and the
     ''' portfolio revalued.
     ''' </summary>
     <TestMethod()> Public Sub NewInjectionIsStoredAndRevalued()
@@ -86,7 +86,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 37 rule: each tab writes its own type; withdrawals, interest paid and fees come off the
+    ''' Rule: each tab writes its own type; withdrawals, interest paid and fees come off the
     ''' value; interest received with no share code chosen is refused.
     ''' </summary>
     <TestMethod()> Public Sub EachTabWritesItsTypeAndSign()
@@ -111,7 +111,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 37 error path: Save with no amount shows the program's message and writes nothing.
+    ''' Error path: Save with no amount shows the program's message and writes nothing.
     ''' </summary>
     <TestMethod()> Public Sub EmptyAmountIsRefused()
         Dim dbFile As String = StartProgram()
@@ -124,7 +124,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 37 rules, dividend tab: a share code from the portfolio's buys is required, and on XASX the
+    ''' Rules, dividend tab: a share code from the portfolio's buys is required, and on XASX the
     ''' franking credit may not exceed the amount; then code, franking and tax withheld are stored.
     ''' </summary>
     <TestMethod()> Public Sub DividendTabNeedsCodeAndFrankingWithinAmount()
@@ -152,7 +152,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 38: Adjustments › View &amp; Edit lists the portfolio's adjustments; Edit changes an amount
+    ''' Adjustments › View &amp; Edit lists the portfolio's adjustments; Edit changes an amount
     ''' and Delete (confirmed) removes a row, each revaluing the portfolio.
     ''' </summary>
     <TestMethod()> Public Sub ViewEditAndDeleteAdjustments()
@@ -196,7 +196,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 38 rules: New from the view with an earlier date widens the "All" period to it; the type
+    ''' Rules: New from the view with an earlier date widens the "All" period to it; the type
     ''' filter and the period filter (applied with Apply) narrow the list; a From date after the To
     ''' date is refused with the program's message.
     ''' </summary>
@@ -244,7 +244,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 38: Export writes the list as shown to a CSV file (sort mark kept, commas dropped);
+    ''' Export writes the list as shown to a CSV file (sort mark kept, commas dropped);
     ''' Edit and Delete with no row selected ask for one.
     ''' </summary>
     <TestMethod()> Public Sub ExportWritesCsvAndEditNeedsASelection()
@@ -271,7 +271,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 51: the revaluation after buying a share held over a paid dividend reports it as gone
+    ''' The revaluation after buying a share held over a paid dividend reports it as gone
     ''' ex-dividend and as paid and flags the buy; the next revaluation reports nothing.
     ''' </summary>
     <TestMethod()> Public Sub DividendNoticesFlagTheBuy()
@@ -288,7 +288,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 51 rule: a share bought after its ex-date, or whose ex-date is still to come, gets no
+    ''' Rule: a share bought after its ex-date, or whose ex-date is still to come, gets no
     ''' notice and no flags.
     ''' </summary>
     <TestMethod()> Public Sub NoNoticeForBuysAfterTheExDate()
@@ -302,7 +302,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 24: Act On › Upcoming Dividends lists the dividends from two months before to four months
+    ''' Act On › Upcoming Dividends lists the dividends from two months before to four months
     ''' after the prices' date, marks held shares (paid and still to pay apart), and Act On records the
     ''' dividend on the shares held before the ex-date, with its franking credit.
     ''' </summary>
@@ -336,7 +336,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 24 rules: with no share held nothing is marked; Act On needs a selected dividend; shares
+    ''' Rules: with no share held nothing is marked; Act On needs a selected dividend; shares
     ''' bought on or after the ex-date earn nothing, so Save asks for an amount; Export writes a CSV.
     ''' </summary>
     <TestMethod()> Public Sub UpcomingDividendsRules()

@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
-''' Jobs 13 (Portfolio › Chart), 14 (Theme Manager) and 18 (Portfolio › Closed Trades), on a portfolio
+''' Portfolio › Chart, Theme Manager and Portfolio › Closed Trades, on a portfolio
 ''' with two closed trades (CTM at a loss, FBK at a profit) and one open (NWT).
 ''' </summary>
 <TestClass()> Public Class ChartTests
@@ -131,7 +131,7 @@ Imports System.Reflection
     Private Const DefaultCharts As String = "0|1:Charts.close, 0|2:Collateral.close, 0|3:Allocated.close, 1|4:Invested %.close, 2|5:Open Trades.close"
 
     ''' <summary>
-    ''' Job 13: the chart plots the portfolio from its first deposit to the price date, ending at the
+    ''' The chart plots the portfolio from its first deposit to the price date, ending at the
     ''' portfolio value; an inserted chart and an index overlay are kept by Save Layout, reloaded on
     ''' the next opening and brought back by Restore Layout; Delete Layout removes the file.
     ''' </summary>
@@ -169,7 +169,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 13: a moving average is drawn on the selected chart; without a selection, or with more
+    ''' A moving average is drawn on the selected chart; without a selection, or with more
     ''' days than the chart has, the program says so and adds nothing.
     ''' </summary>
     <TestMethod()> Public Sub MovingAverageNeedsAChartAndEnoughDays()
@@ -193,7 +193,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 13: Remove Chart needs a selected chart, and removing a chart takes its overlay with it.
+    ''' Remove Chart needs a selected chart, and removing a chart takes its overlay with it.
     ''' </summary>
     <TestMethod()> Public Sub RemoveChartTakesItsOverlays()
         Trading()
@@ -212,7 +212,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 13: an index whose prices start after the portfolio's first deposit can not be overlaid.
+    ''' An index whose prices start after the portfolio's first deposit can not be overlaid.
     ''' </summary>
     <TestMethod()> Public Sub OverlayNeedsIndexPricesFromThePortfolioStart()
         Trading(#9/1/2026#)
@@ -228,7 +228,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 13: Quick Info shows the record under the mouse; Log Mode switches the scale to semi-log
+    ''' Quick Info shows the record under the mouse; Log Mode switches the scale to semi-log
     ''' and back.
     ''' </summary>
     <TestMethod()> Public Sub QuickInfoAndLogMode()
@@ -248,7 +248,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 13: Export writes one CSV row per plotted day with every chart's value; Save Chart writes
+    ''' Export writes one CSV row per plotted day with every chart's value; Save Chart writes
     ''' the chart as a JPEG in the documents folder.
     ''' </summary>
     <TestMethod()> Public Sub ExportValuesAndSaveChart()
@@ -270,7 +270,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 14: a new theme gets its own Themes.xml; a colour picked and applied colours the chart, and
+    ''' A new theme gets its own Themes.xml; a colour picked and applied colours the chart, and
     ''' OK saves the colours and makes the theme the portfolio's (tblPortfolios.Theme).
     ''' </summary>
     <TestMethod()> Public Sub NewThemeColoursTheChartAndIsSaved()
@@ -293,7 +293,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 14: a theme name already listed and the Default theme are refused; another theme is
+    ''' A theme name already listed and the Default theme are refused; another theme is
     ''' deleted with its folder once confirmed; Cancel keeps the portfolio's theme.
     ''' </summary>
     <TestMethod()> Public Sub ThemesAreDeletedButNotDefault()
@@ -324,7 +324,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 13: the index overlay and its exported values move with the index on the same day: on
+    ''' The index overlay and its exported values move with the index on the same day: on
     ''' 11 Dec the deposit grown from the $XJO close of 14 Sep (8708.1) to that of 11 Dec (8635.3).
     ''' </summary>
     <TestMethod()> Public Sub OverlayFollowsTheIndexOnTheSameDay()
@@ -341,7 +341,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 14: Apply again keeps each series in its colour (the portfolio line in the primary one).
+    ''' Apply again keeps each series in its colour (the portfolio line in the primary one).
     ''' </summary>
     <TestMethod()> Public Sub ApplyAgainKeepsTheSeriesColours()
         Trading()
@@ -357,7 +357,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 18: the analysis's position size of unleveraged trades (LevFactor 0) is their exposure.
+    ''' The analysis's position size of unleveraged trades (LevFactor 0) is their exposure.
     ''' </summary>
     <TestMethod()> Public Sub AnalysisPositionSizeOfUnleveragedTrades()
         Dim dbFile As String = Trading()
@@ -370,7 +370,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 18: Closed Trades lists the two closed trades with their transactions, sums them in the
+    ''' Closed Trades lists the two closed trades with their transactions, sums them in the
     ''' summary and analysis, and charts the profit by time and trade by trade.
     ''' </summary>
     <TestMethod()> Public Sub ClosedTradesSummariseTheClosedTrades()
@@ -390,7 +390,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 18: Apply runs the frmProgress job the filter asks for (7 all dates, 10 close to close, 11
+    ''' Apply runs the frmProgress job the filter asks for (7 all dates, 10 close to close, 11
     ''' partial sells) over the dates chosen.
     ''' </summary>
     <TestMethod()> Public Sub ApplyRunsTheJobOfTheFilter()
@@ -420,7 +420,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 18: Apply refuses a 'From' date after the 'To' date and an empty signal choice, also
+    ''' Apply refuses a 'From' date after the 'To' date and an empty signal choice, also
     ''' after an export (whose job code frmProgress still holds).
     ''' </summary>
     <TestMethod()> Public Sub ApplyChecksTheFilter()
@@ -442,7 +442,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 18: the summary and analysis go to Excel, the trade details and the chart values to CSV.
+    ''' The summary and analysis go to Excel, the trade details and the chart values to CSV.
     ''' </summary>
     <TestMethod()> Public Sub ClosedTradesExportToExcelAndCsv()
         Trading()
@@ -467,7 +467,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Jobs 13 and 18 on a portfolio without trades: neither window opens, and the program says why.
+    ''' Chart and Closed Trades on a portfolio without trades: neither window opens, and the program says why.
     ''' </summary>
     <TestMethod()> Public Sub NoTradesNoChartOrStatistics()
         Trading(trades:=False)

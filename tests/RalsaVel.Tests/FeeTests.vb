@@ -7,7 +7,7 @@
     End Sub
 
     ''' <summary>
-    ''' Job 3: File › Fee Groups adds a group, gives its default fee a tier, copies the fee and
+    ''' File › Fee Groups adds a group, gives its default fee a tier, copies the fee and
     ''' calculates the fee of a trade (both fees of the top table, raised to their minimum).
     ''' </summary>
     <TestMethod()> Public Sub FeeGroupWithTieredFeeCalculatesFee()
@@ -46,7 +46,7 @@
     End Sub
 
     ''' <summary>
-    ''' Job 3: every picture button of File › Fee Groups shows an image, so the user can see it.
+    ''' Every picture button of File › Fee Groups shows an image, so the user can see it.
     ''' </summary>
     <TestMethod()> Public Sub FeeGroupButtonsShowAnImage()
         StartProgram()
@@ -65,7 +65,7 @@
     End Sub
 
     ''' <summary>
-    ''' Job 47: each item of the Brokerage menu opens the TestFees dialog, which Calculate Fee closes.
+    ''' Each item of the Brokerage menu opens the TestFees dialog, which Calculate Fee closes.
     ''' </summary>
     <TestMethod()> Public Sub BrokerageMenuOpensTestFees()
         StartProgram()
@@ -93,7 +93,7 @@
     End Sub
 
     ''' <summary>
-    ''' Job 3, groups: an empty or taken name is refused with the editor's own error, a group is
+    ''' Groups: an empty or taken name is refused with the editor's own error, a group is
     ''' renamed, and deleting it (after Yes) removes it with its items.
     ''' </summary>
     <TestMethod()> Public Sub GroupNamesAreCheckedRenamedAndDeleted()
@@ -126,7 +126,7 @@
     End Sub
 
     ''' <summary>
-    ''' Job 3, fee tiers: an empty fee name and overlapping or open-ended middle tiers are refused with
+    ''' Fee tiers: an empty fee name and overlapping or open-ended middle tiers are refused with
     ''' the fee form's own messages; the corrected tiers are saved as the fee's XML.
     ''' </summary>
     <TestMethod()> Public Sub FeeTiersAreCheckedBeforeSaving()
@@ -162,7 +162,7 @@
     End Sub
 
     ''' <summary>
-    ''' Job 3, Calculate Fee: when the top table's fees come to nothing the bottom table's are used
+    ''' Calculate Fee: when the top table's fees come to nothing the bottom table's are used
     ''' (here a per-unit fee on the quantity); Remove takes a fee's row out of the group only, Delete (after
     ''' Yes) out of the database, and an emptied top table gets a new default fee.
     ''' </summary>

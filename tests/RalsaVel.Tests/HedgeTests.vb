@@ -62,7 +62,7 @@ Imports System.IO
     End Function
 
     ''' <summary>
-    ''' Job 32: Hedge › New Entry hedges the portfolio value at the index close times the cycle's
+    ''' Hedge › New Entry hedges the portfolio value at the index close times the cycle's
     ''' factor, with CFD brokerage, and stores an open tblHedgeBuys row.
     ''' </summary>
     <TestMethod()> Public Sub NewEntryHedgesThePortfolioValue()
@@ -89,7 +89,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 32 rules: Commit without an instrument shows the program's message and keeps the form;
+    ''' Rules: Commit without an instrument shows the program's message and keeps the form;
     ''' a second New Entry is refused while a hedge is open.
     ''' </summary>
     <TestMethod()> Public Sub NewEntryNeedsAnInstrumentAndNoOpenHedge()
@@ -106,7 +106,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 33: Hedge › Open Trade shows the hedge's profit at the latest index close (Current Status
+    ''' Hedge › Open Trade shows the hedge's profit at the latest index close (Current Status
     ''' totals it as its row shows it); Edit changes the entry and the list follows; Sell closes it and
     ''' the form with it.
     ''' </summary>
@@ -152,7 +152,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 34: Hedge › New Exit refuses a date before the entry, then stores the exit at the index
+    ''' Hedge › New Exit refuses a date before the entry, then stores the exit at the index
     ''' close, marks the buy sold with the interest charged over the holding and revalues.
     ''' </summary>
     <TestMethod()> Public Sub NewExitStoresTheSellAndTheInterest()
@@ -179,7 +179,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 35: Hedge › Closed Trades sums up the closed hedge and lists it; Export writes the list;
+    ''' Hedge › Closed Trades sums up the closed hedge and lists it; Export writes the list;
     ''' Apply on a period without closed hedges says so and keeps the figures.
     ''' </summary>
     <TestMethod()> Public Sub ClosedTradesSummariseListAndExport()
@@ -220,7 +220,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 35: Print on the Summary tab (the button shows once a tab is picked) prints the form, as
+    ''' Print on the Summary tab (the button shows once a tab is picked) prints the form, as
     ''' Print Form of the entry and exit forms does; there is no printer here.
     ''' </summary>
     <TestMethod()> Public Sub ClosedTradesPrintTheSummary()
@@ -244,7 +244,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 35 and 33/34 guards: the hedge menus say so when there is no hedge to show or close.
+    ''' Guards: the hedge menus say so when there is no hedge to show or close.
     ''' </summary>
     <TestMethod()> Public Sub HedgeMenusNeedTheirTrades()
         FundedPortfolio()
@@ -257,7 +257,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 36: Hedge › View &amp; Edit lists entries and exits, exports the entries, edits an exit
+    ''' Hedge › View &amp; Edit lists entries and exits, exports the entries, edits an exit
     ''' (the list follows), and Previous goes back to its entry.
     ''' </summary>
     <TestMethod()> Public Sub ViewAndEditListsExportsAndEdits()
@@ -296,7 +296,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 36 rules: Apply with From after To shows the program's message; Delete asks first, and a
+    ''' Rules: Apply with From after To shows the program's message; Delete asks first, and a
     ''' confirmed delete of an entry takes its exits with it.
     ''' </summary>
     <TestMethod()> Public Sub DeleteAsksAndTakesTheExits()

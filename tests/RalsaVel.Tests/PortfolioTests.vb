@@ -41,7 +41,7 @@ Imports System.Reflection
     End Function
 
     ''' <summary>
-    ''' Job 1: File › New Portfolio stores the profile with its exchange, system and risk table, and
+    ''' File › New Portfolio stores the profile with its exchange, system and risk table, and
     ''' makes it the current portfolio.
     ''' </summary>
     <TestMethod()> Public Sub NewPortfolioIsStoredAndMadeCurrent()
@@ -54,7 +54,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 1 rules: the name may not be empty nor repeat another portfolio's (in any case); the
+    ''' Rules: the name may not be empty nor repeat another portfolio's (in any case); the
     ''' exchange's defaults, when taken, fill the profile (its % risk too), which then saves.
     ''' </summary>
     <TestMethod()> Public Sub NewPortfolioRefusesAnEmptyOrTakenName()
@@ -83,7 +83,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 21: Portfolio › Profile shows the saved settings and stores changed ones and another risk
+    ''' Portfolio › Profile shows the saved settings and stores changed ones and another risk
     ''' table; each Default button fills its section from the exchange's defaults file.
     ''' </summary>
     <TestMethod()> Public Sub ProfileEditIsSaved()
@@ -117,7 +117,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 2: File › Change Portfolio makes the chosen portfolio current.
+    ''' File › Change Portfolio makes the chosen portfolio current.
     ''' </summary>
     <TestMethod()> Public Sub ChangePortfolioMakesTheChosenOneCurrent()
         Dim dbFile As String = StartProgram()
@@ -134,7 +134,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 4: Portfolio Tools › Export writes the portfolio as XML under the exports folder.
+    ''' Portfolio Tools › Export writes the portfolio as XML under the exports folder.
     ''' </summary>
     <TestMethod()> Public Sub ExportWritesThePortfolioFile()
         StartProgram()
@@ -149,7 +149,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 5: Portfolio Tools › Import reads an export back over the same-name portfolio (after
+    ''' Portfolio Tools › Import reads an export back over the same-name portfolio (after
     ''' asking), its sell pointing at the buy's new ID.
     ''' </summary>
     <TestMethod()> Public Sub ImportReplacesTheSameNamePortfolioAndRemapsIDs()
@@ -174,7 +174,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 5 rule: declining to overwrite the same-name portfolio imports nothing.
+    ''' Rule: declining to overwrite the same-name portfolio imports nothing.
     ''' </summary>
     <TestMethod()> Public Sub ImportDeclinedKeepsThePortfolio()
         Dim dbFile As String = StartProgram()
@@ -189,7 +189,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 6: Download &amp; Import fetches the published zip over HTTP, here from a listener on this
+    ''' Download &amp; Import fetches the published zip over HTTP, here from a listener on this
     ''' machine set as the HTTP proxy, unpacks it and imports the portfolio in it.
     ''' </summary>
     <TestMethod()> Public Sub DownloadImportsThePublishedPortfolio()
@@ -243,7 +243,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 6 rule: without a connection (nothing answers at the proxy) the program says so and
+    ''' Rule: without a connection (nothing answers at the proxy) the program says so and
     ''' imports nothing.
     ''' </summary>
     <TestMethod()> Public Sub DownloadWithoutConnectionImportsNothing()
@@ -263,7 +263,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 7: Portfolio Tools › Delete removes the current portfolio and has another one chosen.
+    ''' Portfolio Tools › Delete removes the current portfolio and has another one chosen.
     ''' </summary>
     <TestMethod()> Public Sub DeleteRemovesThePortfolio()
         Dim dbFile As String = StartProgram()
@@ -283,7 +283,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 7: deleting a portfolio that is not current, with GPS installed, writes the deleted
+    ''' Deleting a portfolio that is not current, with GPS installed, writes the deleted
     ''' portfolio's watch list (not the current one's).
     ''' </summary>
     <TestMethod()> Public Sub DeleteWritesTheDeletedPortfoliosWatchList()
@@ -306,7 +306,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Jobs 5-7 rule: a lock file in the database folder stops Import, Download and Delete.
+    ''' Rule: a lock file in the database folder stops Import, Download and Delete.
     ''' </summary>
     <TestMethod()> Public Sub LockFileStopsImportAndDelete()
         Dim dbFile As String = StartProgram()
@@ -322,7 +322,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Jobs 8 and 9: Save Profile writes a portfolio's settings to a profile file; Load Profile
+    ''' Save Profile writes a portfolio's settings to a profile file; Load Profile
     ''' reads them into another portfolio.
     ''' </summary>
     <TestMethod()> Public Sub SavedProfileLoadsIntoAnotherPortfolio()
@@ -343,7 +343,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 9: Load Profile into a portfolio that is not current leaves the current portfolio and
+    ''' Load Profile into a portfolio that is not current leaves the current portfolio and
     ''' its value in place.
     ''' </summary>
     <TestMethod()> Public Sub LoadProfileIntoAnotherPortfolioKeepsTheCurrentOne()
@@ -366,7 +366,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 10: Export and Upload (in-house) writes the .tm export; the FTP upload can't reach its
+    ''' Export and Upload (in-house) writes the .tm export; the FTP upload can't reach its
     ''' host here and says so.
     ''' </summary>
     <TestMethod()> Public Sub ExportAndUploadWritesTheTmFile()

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Jobs 12, 15, 17, 19, 20 and 31: the portfolio status, open trades, snapshot, financial statement,
+''' The portfolio status, open trades, snapshot, financial statement,
 ''' drawdown and slippage reports, opened from the main window's menus.
 ''' </summary>
 <TestClass()> Public Class ReportTests
@@ -59,7 +59,7 @@ Imports System.IO
     End Function
 
     ''' <summary>
-    ''' Job 12: Current Status sums the capital, the partial sell and the open trades at the last
+    ''' Current Status sums the capital, the partial sell and the open trades at the last
     ''' close; Print captures the form as on the screen and hands it to the printer (there is none here).
     ''' </summary>
     <TestMethod()> Public Sub CurrentStatusSummarisesTradesAndPrints()
@@ -83,7 +83,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 15: Open Trades lists the holdings valued at the last close with the chosen trade's
+    ''' Open Trades lists the holdings valued at the last close with the chosen trade's
     ''' transactions, draws the pie on its tab (Save writes the form as a JPEG), and Export writes the
     ''' list to a CSV.
     ''' </summary>
@@ -114,7 +114,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 15 (pie tab): the pie splits market value and cash by share, by sector and by risk; an
+    ''' (pie tab): the pie splits market value and cash by share, by sector and by risk; an
     ''' unknown kind is refused with the program's message.
     ''' </summary>
     <TestMethod()> Public Sub PieSlicesBySharesSectorsAndRisk()
@@ -139,7 +139,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 17: the snapshot lists the trades open on the date applied (before the lighten), priced
+    ''' The snapshot lists the trades open on the date applied (before the lighten), priced
     ''' at that day's close; a weekend date is ignored; Export writes the list.
     ''' </summary>
     <TestMethod()> Public Sub SnapshotShowsTradesOpenOnAPastDate()
@@ -166,7 +166,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 17: the snapshot opens at the prices' date, and the chosen trade's transactions go up to
+    ''' The snapshot opens at the prices' date, and the chosen trade's transactions go up to
     ''' it (the FBK lighten of 9 Dec is one).
     ''' </summary>
     <TestMethod()> Public Sub SnapshotOpensAtThePricesDate()
@@ -181,7 +181,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 19: the Financial Statement rebuilds tblTransactions and shows the statement from the
+    ''' The Financial Statement rebuilds tblTransactions and shows the statement from the
     ''' first injection to the last prices; Apply narrows the period (a From date after the To date
     ''' is refused); Export writes the summary and the lines.
     ''' </summary>
@@ -214,7 +214,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 20: Drawdown replays every trading day from the first injection and finds the deepest
+    ''' Drawdown replays every trading day from the first injection and finds the deepest
     ''' fall from the peak: 51,765.54 on 2 Dec to 51,164.18 on 4 Dec.
     ''' </summary>
     <TestMethod()> Public Sub DrawdownFindsTheDeepestFallAndItsDate()
@@ -236,7 +236,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 31: Slippage compares each buy and lighten price with that day's close and totals the
+    ''' Slippage compares each buy and lighten price with that day's close and totals the
     ''' percentages per kind of trade.
     ''' </summary>
     <TestMethod()> Public Sub SlippageComparesPricesWithTheClose()
@@ -255,7 +255,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Jobs 15, 17, 20 and 31 on a portfolio without trades: each menu item says why it shows nothing.
+    ''' Open trades, snapshot, drawdown and slippage on a portfolio without trades: each menu item says why it shows nothing.
     ''' </summary>
     <TestMethod()> Public Sub ReportsOnAPortfolioWithoutTradesSayWhy()
         StartProgram()

@@ -48,7 +48,7 @@
     End Function
 
     ''' <summary>
-    ''' Job 42: Research › Scan Importer creates a test portfolio (Create, then Edit) and imports a
+    ''' Research › Scan Importer creates a test portfolio (Create, then Edit) and imports a
     ''' scan as a portfolio: two buys sized by the money-management rules, a pyramid on a repeated
     ''' entry held to the maximum position size, a lighten of a third and an exit of all units (on the
     ''' IDs the buys got), and the capital as an injection two weeks before the first buy. View &amp;
@@ -102,7 +102,7 @@
     End Sub
 
     ''' <summary>
-    ''' Job 42, Trades: each entry is bought for the fixed position size (whole units, at the signal
+    ''' Trades: each entry is bought for the fixed position size (whole units, at the signal
     ''' price when there is no action price), an exit sells the open position, a security name
     ''' holding a comma is joined back, and the capital recorded is 100000.
     ''' </summary>
@@ -131,7 +131,7 @@
     End Sub
 
     ''' <summary>
-    ''' Job 42, cash check: in Portfolio mode a buy that the cash left after the open positions can't
+    ''' Cash check: in Portfolio mode a buy that the cash left after the open positions can't
     ''' cover is not taken.
     ''' </summary>
     <TestMethod()> Public Sub PortfolioImportSkipsBuysTheCashCannotCover()
@@ -152,7 +152,7 @@
     End Sub
 
     ''' <summary>
-    ''' Job 42, checks and Cancel: no file, a missing file, no portfolio, no capital, a file in another
+    ''' Checks and Cancel: no file, a missing file, no portfolio, no capital, a file in another
     ''' format and one without rows are refused with the importer's own messages; Cancel then deletes
     ''' the test portfolio and makes the previous one current again.
     ''' </summary>

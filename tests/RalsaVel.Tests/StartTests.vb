@@ -103,7 +103,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 0: a fresh database is opened and upgraded, cleaned and initialised twice in a row, as on
+    ''' A fresh database is opened and upgraded, cleaned and initialised twice in a row, as on
     ''' two starts; the upgrade steps leave their tables and rows, the start clears the leftover
     ''' entries of tblMiscEntries, and a blank database asks for a portfolio (only File is usable).
     ''' </summary>
@@ -135,7 +135,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 0 rule: in-house, a database file that does not exist is refused at start-up and the
+    ''' Rule: in-house, a database file that does not exist is refused at start-up and the
     ''' splash offers its database picker.
     ''' </summary>
     <TestMethod()> Public Sub MissingDatabaseIsRefused()
@@ -151,7 +151,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 0: the splash refuses a stored database whose name is not a TradeMaster one with the
+    ''' The splash refuses a stored database whose name is not a TradeMaster one with the
     ''' program's message and offers its picker; a file picked there is checked the same way, and a
     ''' refused one is not stored as the database location.
     ''' </summary>
@@ -173,7 +173,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 0 behind the licence: an older database's buys get their price-database IDs, the
+    ''' Behind the licence: an older database's buys get their price-database IDs, the
     ''' portfolio is valued at the latest closes, and the main window shows the prices' date and the
     ''' portfolio's menus.
     ''' </summary>
@@ -200,7 +200,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 11: on exit (OnEnd, after the database is closed) the temporary files are removed and
+    ''' On exit (OnEnd, after the database is closed) the temporary files are removed and
     ''' frmCompact compacts the database file in place, keeping its data.
     ''' </summary>
     <TestMethod()> Public Sub ExitRemovesTempFilesAndCompactsTheDatabase()
@@ -229,7 +229,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 52: closing a window stores its size in tblFormSize, one row per window, and the next
+    ''' Closing a window stores its size in tblFormSize, one row per window, and the next
     ''' opening restores it; the main window stores its size as it closes.
     ''' </summary>
     <TestMethod()> Public Sub WindowSizesAreRemembered()
@@ -255,7 +255,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 39: Options › Database Location and Installation Location hand their folders to the
+    ''' Options › Database Location and Installation Location hand their folders to the
     ''' desktop to open.
     ''' </summary>
     <TestMethod()> Public Sub DatabaseAndInstallationFoldersAreOpened()
@@ -267,7 +267,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 40: Options › Change Database opens, checks and loads another database file, makes its
+    ''' Options › Change Database opens, checks and loads another database file, makes its
     ''' portfolio current and stores its location for the next start.
     ''' </summary>
     <TestMethod()> Public Sub ChangeDatabaseLoadsAnotherFile()
@@ -296,7 +296,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 40 error path: a file that is not a database is refused with the program's message, and
+    ''' Error path: a file that is not a database is refused with the program's message, and
     ''' the database in use stays open.
     ''' </summary>
     <TestMethod()> Public Sub ChangeDatabaseRefusesAFileThatIsNotADatabase()
@@ -314,7 +314,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 41: Options › Reload Price Data reads the price lists again (a newly listed share is
+    ''' Options › Reload Price Data reads the price lists again (a newly listed share is
     ''' found), with the menus off meanwhile and back as they were, then says so.
     ''' </summary>
     <TestMethod()> Public Sub ReloadPriceDataReadsTheListsAgain()
@@ -335,7 +335,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 43: Research › price database location refuses a folder without the licensed price
+    ''' Research › price database location refuses a folder without the licensed price
     ''' databases (the program's message; the old folder stays), and loads from one that has them.
     ''' </summary>
     <TestMethod()> Public Sub PriceDatabaseLocationIsCheckedThenLoaded()
@@ -358,7 +358,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 44: Help › Contents hands the help file shipped beside the program to the viewer.
+    ''' Help › Contents hands the help file shipped beside the program to the viewer.
     ''' </summary>
     <TestMethod()> Public Sub HelpContentsOpensTheHelpFile()
         Dim note As String = NoteOpened()
@@ -369,7 +369,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 45: a leveraged portfolio (from before the warning existed, so it is on) gets the CFD
+    ''' A leveraged portfolio (from before the warning existed, so it is on) gets the CFD
     ''' risk warning menu item and is offered the warning; ticking "don't show again" is saved to
     ''' tblPortfolios, so it is not offered again. Help › CFD Risk Warning shows the warning shipped
     ''' beside the program without the box, or the program's message when the file is missing.
@@ -417,7 +417,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 46: Help › About shows the version, title and company, its website label hands the site
+    ''' Help › About shows the version, title and company, its website label hands the site
     ''' to the browser, and a click closes it.
     ''' </summary>
     <TestMethod()> Public Sub AboutShowsVersionTitleAndCompany()
@@ -437,7 +437,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 48: the Lite upgrade link hands the vendor's contact page to the browser.
+    ''' The Lite upgrade link hands the vendor's contact page to the browser.
     ''' </summary>
     <TestMethod()> Public Sub LiteUpgradeLinkOpensTheContactPage()
         Dim note As String = NoteOpened()
@@ -446,7 +446,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 49: when the price files are updated, the main window waits for them to settle, reads the
+    ''' When the price files are updated, the main window waits for them to settle, reads the
     ''' new prices' date and revalues the portfolio at the new closes.
     ''' </summary>
     <TestMethod()> Public Sub UpdatedPriceFilesRevalueThePortfolio()
@@ -472,7 +472,7 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Job 50: an open trade whose share has been renamed in the price database takes the new code
+    ''' An open trade whose share has been renamed in the price database takes the new code
     ''' and name; closed trades, and shares the price database does not know, keep theirs.
     ''' </summary>
     <TestMethod()> Public Sub RenamedCodesAreCarriedIntoOpenTrades()

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Jobs 16, 22, 23, 25 to 30: buying, pyramiding, selling, prospects and signals, driven through the
+''' Buying, pyramiding, selling, prospects and signals, driven through the
 ''' menus and forms the user clicks.
 ''' </summary>
 <TestClass()> Public Class TradeTests
@@ -57,7 +57,7 @@ Imports System.IO
     End Function
 
     ''' <summary>
-    ''' Job 26: New Buy sizes the position from the portfolio value, the signal's risk and the price,
+    ''' New Buy sizes the position from the portfolio value, the signal's risk and the price,
     ''' writes tblBuys and revalues the portfolio at the latest close.
     ''' </summary>
     <TestMethod()> Public Sub NewBuySizesAndCommitsTheBuy()
@@ -69,7 +69,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Jobs 26, 27: Available on New Buy is the portfolio value less the margin allocated to the
+    ''' Available on New Buy is the portfolio value less the margin allocated to the
     ''' open buy (its cost is taken off once).
     ''' </summary>
     <TestMethod()> Public Sub AvailableIsPortfolioValueLessMarginAllocated()
@@ -83,7 +83,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 26: Commit without a share code shows the program's message and writes nothing.
+    ''' Commit without a share code shows the program's message and writes nothing.
     ''' </summary>
     <TestMethod()> Public Sub NewBuyWithoutShareCodeIsRefused()
         Dim dbFile As String = StartTrading()
@@ -100,9 +100,9 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 27: New Pyramid › Open Trades › Pyramid offers the DB pyramid signals (a portfolio taking
+    ''' New Pyramid › Open Trades › Pyramid offers the DB pyramid signals (a portfolio taking
     ''' DB pyramids only) and adds the planned 50% of the units held, with its brokerage worked out
-    ''' (1% of 30 x $118 here). Job 28: interest on a full sale runs over each holding period in date
+    ''' (1% of 30 x $118 here). Interest on a full sale runs over each holding period in date
     ''' order at the prices of the buy's database, and a lighten after the pyramid counts towards the
     ''' maximum of one, so a second lighten is refused.
     ''' </summary>
@@ -158,7 +158,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 28: New Lighten sells 30 of 61 (a lighten), New Sell the rest, which closes the trade;
+    ''' New Lighten sells 30 of 61 (a lighten), New Sell the rest, which closes the trade;
     ''' an edit that raises the buy but is not saved leaves it closed.
     ''' </summary>
     <TestMethod()> Public Sub LightenThenSellClosesTheTrade()
@@ -202,7 +202,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 29: Save on the buy form stores a buy prospect and no trade.
+    ''' Save on the buy form stores a buy prospect and no trade.
     ''' </summary>
     <TestMethod()> Public Sub SaveOnBuyFormStoresAProspect()
         Dim dbFile As String = StartTrading()
@@ -212,7 +212,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 30: View &amp; Edit lists the buy, edits it through the buy form, steps to its pyramid
+    ''' View &amp; Edit lists the buy, edits it through the buy form, steps to its pyramid
     ''' with Next, and Delete takes the buy with its pyramid and sell.
     ''' </summary>
     <TestMethod()> Public Sub ViewEditNextAndDeleteTrades()
@@ -267,7 +267,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 22: a buy signal on the clipboard opens New Buy filled in for the next trading day; Commit
+    ''' A buy signal on the clipboard opens New Buy filled in for the next trading day; Commit
     ''' writes the buy.
     ''' </summary>
     <TestMethod()> Public Sub ActOnSignalOpensTheFilledBuy()
@@ -287,7 +287,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 23: scan results become sized prospects (a pyramid for the share held, buys for the
+    ''' Scan results become sized prospects (a pyramid for the share held, buys for the
     ''' others, NO TRADE sizing as 0); Act On commits one buy, Save stores another.
     ''' </summary>
     <TestMethod()> Public Sub ScanResultsAreSizedActedOnAndSaved()
@@ -326,7 +326,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 25: Saved Prospects › Act On commits the prospect as a buy and removes it; Delete removes
+    ''' Saved Prospects › Act On commits the prospect as a buy and removes it; Delete removes
     ''' another after confirmation.
     ''' </summary>
     <TestMethod()> Public Sub SavedProspectsActOnAndDelete()
@@ -354,7 +354,7 @@ Imports System.IO
     End Sub
 
     ''' <summary>
-    ''' Job 16: with GPS installed, Create Watch List on the open trades and on the saved prospects
+    ''' With GPS installed, Create Watch List on the open trades and on the saved prospects
     ''' writes the .watch files into the GPS watch-list folder.
     ''' </summary>
     <TestMethod()> Public Sub CreateWatchListsWritesWatchFiles()
