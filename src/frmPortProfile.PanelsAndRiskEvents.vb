@@ -405,7 +405,7 @@ Partial Friend Class frmPortProfile
         m_AddNumber = True
 
     End Sub
-    Private Sub txtAvgMVR0_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAvgMVR0.Leave, txtAvgMVR1.Leave, txtAvgMVR2.Leave
+    Private Sub txtAvgMVR0_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAvgMVR0.Leave, txtAvgMVR1.Leave, txtAvgMVR2.Leave
         'this is to recalculate risk and margin when the user chooses not to enter the portfolio % from the risk pts.
         If m_FormLoad = False And bLoadProfile = False Then
             UpdateMarginReq()
