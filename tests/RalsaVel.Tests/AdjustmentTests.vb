@@ -126,6 +126,7 @@ Imports System.IO
     ''' <summary>
     ''' Rules, dividend tab: a share code from the portfolio's buys is required, and on XASX the
     ''' franking credit may not exceed the amount; then code, franking and tax withheld are stored.
+    ''' Interest received with a code chosen is stored with it.
     ''' </summary>
     <TestMethod()> Public Sub DividendTabNeedsCodeAndFrankingWithinAmount()
         Dim dbFile As String = FundedPortfolio()
@@ -146,7 +147,13 @@ Imports System.IO
                           End Sub)
             CollectionAssert.AreEqual({"Please select a Share Code from the drop down list",
                                        "The Franking Credit amount must be equal or less than the Dividend Amount"}, answers.Texts)
+            NewAdjustment(Sub(f)
+                              f.TabControl1.SelectedIndex = 3
+                              f.txtIntRecAmount.Text = "5"
+                              f.cboIntRecCode.SelectedItem = "FBK"
+                          End Sub)
         End Using
+        Assert.AreEqual("40|5|FBK", ReadValue(dbFile, "SELECT TypeID || '|' || Amount || '|' || [Share Code] FROM tblAdjustments WHERE TypeID = 40"))
         Assert.AreEqual("FBK", codes)
         Assert.AreEqual("30|83|35.57|4.0|FBK", ReadValue(dbFile, "SELECT TypeID || '|' || Amount || '|' || Imputation || '|' || TaxWithheld || '|' || [Share Code] FROM tblAdjustments WHERE TypeID = 30"))
     End Sub
