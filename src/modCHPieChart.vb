@@ -325,7 +325,6 @@ Module modCHPieChart
         tPieData(UBound(tPieData)).sName = "CASH"
         tPieData(UBound(tPieData)).fPerc = 1 - fSum
         tPieData(UBound(tPieData)).fValue = CashAvailable
-        fSum += tPieData(i).fPerc
         tPieData(UBound(tPieData)).nIndex = 1000
         Dim nDCnt As Short
 

@@ -124,11 +124,16 @@ Imports System.IO
         Assert.AreEqual(151523.94 - 20228.34, cash, 0.001)
         Dim total As Double = 62 * 116.85 + 3368 * 3.855
         Dim slices() As tPieChartData = Nothing
+        Dim cashShare As Double
         Dim slicesOf = Function(kind As Short) As String
-                           Assert.IsTrue(DevelopPieChartData(slices, kind, 0, 2, cash, total))
+                           Assert.IsTrue(DevelopPieChartData(slices, kind, cashShare, 2, cash, total))
                            Return String.Join(" ", slices.OrderBy(Function(s) s.nIndex).Select(Function(s) s.sName & "=" & Math.Round(s.fPerc * (total + cash), 2)))
                        End Function
         Assert.AreEqual("CASH=131295.6 NWT=12983.64 FBK=7244.7", slicesOf(1))
+        Assert.AreEqual(cash / (total + cash), cashShare, 0.000001)
+        ' Holdings worth more than the whole (cash below zero) leave no cash share.
+        Assert.IsTrue(DevelopPieChartData(slices, 1, cashShare, 2, -10000, total))
+        Assert.IsTrue(bZeroCash)
         ' Sectors and risks have no cash slice; sector names are upper-cased and cut to 15 characters.
         Assert.AreEqual("CONSUMER STAPLE=12983.64 FINANCIALS=7244.7", slicesOf(2))
         Assert.AreEqual("LOW=20228.34", slicesOf(3))
