@@ -222,17 +222,19 @@ Partial Friend Class frmStatistics1
 
     Public Sub PlotData(ByRef sSeriesName As String)
         Dim iLoop As Integer
-        Dim dtFirstBuy As Date
+        Dim dtFirstBuy As Date = CDate("01/01/2008")
 
 
-        ' Entries start at index 1; element 0 of tClosedCharts is not plotted.
-        For iLoop = 1 To UBound(tClosedCharts)
+        ' Each trade takes the next day from 1 January 2008, the dates DrawCharts gives the
+        ' other closed-trade charts.
+        For iLoop = 0 To UBound(tClosedCharts)
+            dtFirstBuy = DateAdd(DateInterval.Day, 1, dtFirstBuy)
             Select Case sSeriesName
-                Case "Closed Trade Profit.close"
+                Case "1:Closed Trade Profit.close"
+                    SCX.AppendValue(sSeriesName, GetJDate(dtFirstBuy, SCX), tClosedCharts(iLoop).fProfitLoss)
+                Case "2:Win Rate.close"
                     SCX.AppendValue(sSeriesName, GetJDate(dtFirstBuy, SCX), tClosedCharts(iLoop).fWinRate)
-                Case "Win Rate.close"
-                    SCX.AppendValue(sSeriesName, GetJDate(dtFirstBuy, SCX), tClosedCharts(iLoop).fWinRate)
-                Case "Profit Ratio.close"
+                Case "3:Profit Ratio.close"
                     SCX.AppendValue(sSeriesName, GetJDate(dtFirstBuy, SCX), tClosedCharts(iLoop).fProfitRatio)
             End Select
         Next
