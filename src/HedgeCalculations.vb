@@ -19,7 +19,7 @@ Public Class HedgeCalculations
             Dim DataAdapt As DAO.Recordset
             Dim DataTbl As New System.Data.DataTable
 
-            ' On any error this shows a message box and returns Nothing instead of throwing.
+            ' On any error this shows a message box and returns an empty table instead of throwing.
             ConnectDb = New DAO.DBEngine().OpenDatabase(_dbName)
             DataAdapt = ConnectDb.OpenRecordset(strSQL)
             For Each fld As DAO.Field In DataAdapt.Fields : DataTbl.Columns.Add(fld.Name, GetType(Object)) : Next
@@ -32,7 +32,7 @@ Public Class HedgeCalculations
 
         Catch ex As Exception
             MessageBox.Show("Error executing query. " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Return Nothing
+            Return New DataTable
         End Try
     End Function
 
