@@ -515,7 +515,8 @@ Public Class frmScanImporter
             .Brokerage = GenericMethods.GetTradeBrokerage(.Price * .Quantity, tPortSettings, BuyDetails.MVR)
         End With
         If cboImportType.Text = "Portfolio" Then
-            If ScanImporterLogic.IsCashAvailableToTakeTrade(BuyDetails, ListOpenBuys, ListPyramidTransactions, _
+            If ScanImporterLogic.IsCashAvailableToTakeTrade(New Buys With {.Price = NewPyramid.Price, .Quantity = NewPyramid.Quantity, _
+                          .Brokerage = NewPyramid.Brokerage, .MVR = BuyDetails.MVR}, ListOpenBuys, ListPyramidTransactions, _
                           ListSellTransactions, ListBuyTransactions, InitialCapital, _
                           ListDataRecords, CurrentDate) = False Then
                 Exit Sub

@@ -152,6 +152,31 @@
     End Sub
 
     ''' <summary>
+    ''' Cash check of a pyramid: the pyramid is taken when the cash left covers the pyramid itself,
+    ''' though not the first buy of its share.
+    ''' </summary>
+    <TestMethod()> Public Sub PortfolioImportChecksTheCashForThePyramidItself()
+        Dim dbFile As String = StartWithMainPortfolio()
+        Dim file As String = ScanFile(Header,
+                                      "CTM,1001,Contoso Mining Ltd,1.5,2026-09-15,0,LOW,LOW,Materials,5000000000,WCB2,42.18,42.18",
+                                      "NWT,1003,Northwind Traders Ltd,1.5,2026-09-15,0,LOW,LOW,Industrials,800000000,WCB2,3.243,3.243",
+                                      "FBK,1002,Fabrikam Bank Ltd,1.5,2026-09-15,0,LOW,LOW,Banks,9000000000,WCB2,117.54,117.54",
+                                      "CTM,1001,Contoso Mining Ltd,1.5,2026-10-01,0,LOW,LOW,Materials,5000000000,WCB2,41.46,41.46")
+        Dim frm As New frmScanImporter
+        frm.Show()
+        Using steps As New DialogSteps(), answers As MessageBoxAnswerer = CreateAndEditPortfolio(frm, steps, "40", "2")
+            frm.txtImportFile.Text = file
+            frm.txtPositionSize.Text = "100000"
+            DialogSteps.Click(frm.cmdImport)
+            Assert.AreEqual("GALDEVIO3 scan import complete", answers.Texts.Last())
+        End Using
+        Dim portfolio As String = " WHERE b.PortfolioID = " & tPortSettings.PortfolioID
+        Assert.AreEqual("CTM:667 ; NWT:8680 ; FBK:239", Rows(dbFile, "SELECT ShareCode || ':' || Quantity AS r FROM tblBuys b" & portfolio & " ORDER BY ID"))
+        Assert.AreEqual("CTM:316", Rows(dbFile, "SELECT b.ShareCode || ':' || p.Quantity AS r FROM tblPyramids p JOIN tblBuys b ON b.ID = p.BuyID" & portfolio))
+        frm.Close()
+    End Sub
+
+    ''' <summary>
     ''' Checks and Cancel: no file, a missing file, no portfolio, no capital, a file in another
     ''' format and one without rows are refused with the importer's own messages; Cancel then deletes
     ''' the test portfolio and makes the previous one current again.
