@@ -453,7 +453,7 @@ Public Class frmScanImporter
             .MarketHighRisk = trade.MarketRisk
             .SectorHighRisk = trade.SectorRisk
             .MSPercentage = 0
-            .MVR = GetStockMVR(trade.SecurityCode)
+            .MVR = GetMVRForStock(trade.SecurityCode, trade.MarketRisk)
             .PortfolioLeverage = 1
             .SectorName = trade.Sector
             .ShareCode = trade.SecurityCode
@@ -769,12 +769,12 @@ Public Class frmScanImporter
         cboImportType.SelectedIndex = 0
     End Sub
 
-    Private Function GetMVRForStock(ByVal StockCode As String) As Double
+    Private Function GetMVRForStock(ByVal StockCode As String, ByVal MarketRiskHigh As Boolean) As Double
 
         Dim MVR As Double = 100
 
         If ExchangeEnabledForLeverage(tPortSettings.MarketID) = True And tPortSettings.Leveraged = True Then
-            If tPortSettings.ForceMVR100 = True And tPosSize.MarketRiskHigh = True Then
+            If tPortSettings.ForceMVR100 = True And MarketRiskHigh = True Then
                 MVR = 100
             Else
                 MVR = GetStockMVR(StockCode)

@@ -177,6 +177,31 @@
     End Sub
 
     ''' <summary>
+    ''' MVR of the buys in a leveraged portfolio that forces MVR 100: a share bought while market
+    ''' risk is high gets 100, another keeps the MVR of the portfolio's MVR file.
+    ''' </summary>
+    <TestMethod()> Public Sub PortfolioImportKeepsThePortfoliosMVRSettings()
+        Dim dbFile As String = StartWithMainPortfolio()
+        ListExchanges.Single().LeveragedEnabled = True
+        Dim mvrFile As String = ScanFile("CTM,50", "NWT,50")
+        Dim file As String = ScanFile(Header,
+                                      "CTM,1001,Contoso Mining Ltd,1.5,2026-09-15,0,HIGH,LOW,Materials,5000000000,WCB2,42.18,42.18",
+                                      "NWT,1003,Northwind Traders Ltd,3,2026-09-15,0,LOW,LOW,Industrials,800000000,WCB2,3.243,3.243")
+        Dim frm As New frmScanImporter
+        frm.Show()
+        Using steps As New DialogSteps(), answers As MessageBoxAnswerer = CreateAndEditPortfolio(frm, steps, "20", "1")
+            ReadValue(dbFile, "UPDATE tblPortfolios SET IsLeverage = 1, ForceMVR100 = 1, MVRFile = '" & mvrFile & "' WHERE ID = " & tPortSettings.PortfolioID)
+            GetAllPortfolioValues(tPortSettings.PortfolioID)
+            frm.txtImportFile.Text = file
+            frm.txtPositionSize.Text = "100000"
+            DialogSteps.Click(frm.cmdImport)
+            Assert.AreEqual("GALDEVIO3 scan import complete", answers.Texts.Last())
+        End Using
+        Assert.AreEqual("CTM:100.0 ; NWT:50.0", Rows(dbFile, "SELECT ShareCode || ':' || MVR AS r FROM tblBuys WHERE PortfolioID = " & tPortSettings.PortfolioID & " ORDER BY ID"))
+        frm.Close()
+    End Sub
+
+    ''' <summary>
     ''' Checks and Cancel: no file, a missing file, no portfolio, no capital, a file in another
     ''' format and one without rows are refused with the importer's own messages; Cancel then deletes
     ''' the test portfolio and makes the previous one current again.
