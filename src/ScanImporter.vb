@@ -156,10 +156,9 @@ Public Class ScanImporter
         Dim vField As String = String.Empty
         Dim strSecurityName As String = String.Empty
 
-        'Each record
-        For Each iRow As String In strValues
+        'Each record after the header line
+        For Each iRow As String In strValues.Skip(1)
 
-            ' The header line is not skipped, so the first table row repeats the column names.
             strLine = iRow.Replace(Chr(13), "") 'Remove carriage returns
             strRow = strLine.Split(",")
             vField = String.Empty

@@ -31,7 +31,7 @@ Public Class ScanImporterLogic
         Dim Importer As New ScanImporter
         Try
             Dim Table As DataTable = Importer.ReadCSVFileIntoDataTable(FileName)
-            For i As Integer = 1 To Table.Rows.Count - 1
+            For i As Integer = 0 To Table.Rows.Count - 1
                 Dim Row As DataRow = Table.Rows(i)
                 List.Add(New ScanImportItem With {
                     .SecurityCode = Row("Code").ToString, .SecurityId = CInt(Val(Row("SecurityId").ToString)),

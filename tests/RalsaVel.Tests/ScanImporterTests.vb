@@ -241,4 +241,14 @@
         Assert.AreEqual("Main", ReadValue(dbFile, "SELECT group_concat(Name) FROM tblPortfolios"))
     End Sub
 
+    ''' <summary>
+    ''' The scan table holds the data rows only: the header line gives its columns, not a row.
+    ''' </summary>
+    <TestMethod()> Public Sub ScanTableLeavesTheHeaderLineOut()
+        Dim table As Data.DataTable = New ScanImporter().ReadCSVFileIntoDataTable(ScanFile(Header,
+                                      "CTM,1001,Contoso Mining Ltd,1.5,2026-09-15,0,LOW,LOW,Materials,5000000000,WCB2,42.18,42.18"))
+        Assert.AreEqual(1, table.Rows.Count)
+        Assert.AreEqual("CTM", table.Rows(0)("Code"))
+    End Sub
+
 End Class
