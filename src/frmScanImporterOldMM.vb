@@ -107,7 +107,7 @@ Public Class frmScanImporterOldMM
         _scanimporter.ScanCancelled = False
         _scanimporter.ScanComplete = False
         _scanimporter.WaitForUpdateToComplete = False
-        _scanimporter.MaxProgressBar = dtAllTrades.Rows.Count - 1
+        _scanimporter.MaxProgressBar = Math.Max(dtAllTrades.Rows.Count - 1, 0)
         pbUpdater.Value = 0
         pbUpdater.Maximum = _scanimporter.MaxProgressBar
         pbUpdater.Visible = True
