@@ -261,6 +261,15 @@ Public Class frmScanImporterOldMM
             End If
 
             BuyID = BuyID + 1
+        Else
+            'No buy recorded, so release the open position counted above
+            If NewBuy.EntryRiskID = 100 Then
+                OpenLowRiskTrades = OpenLowRiskTrades - 1
+            ElseIf NewBuy.EntryRiskID = 200 Then
+                OpenMedRiskTrades = OpenMedRiskTrades - 1
+            ElseIf NewBuy.EntryRiskID = 300 Then
+                OpenHighRiskTrades = OpenHighRiskTrades - 1
+            End If
         End If
 
     End Sub
