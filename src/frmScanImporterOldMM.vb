@@ -680,6 +680,9 @@ Public Class frmScanImporterOldMM
 
     Private Sub SetAllScanOptions()
         InitialCapital = CnvtTextToDouble(txtInitialCapital.Text)
+        OpenLowRiskTrades = 0
+        OpenMedRiskTrades = 0
+        OpenHighRiskTrades = 0
         ClearExistingArrays()
     End Sub
 
