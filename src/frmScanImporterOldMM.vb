@@ -564,9 +564,9 @@ Public Class frmScanImporterOldMM
 
         With ImporterSettings
             .CloseAllPositions = CBool(chkUPARClose.Checked)
-            .MinBrokeragePercentLow = Convert.ToDouble(txtTargetB_L.Text)
-            .MinBrokeragePercentMed = Convert.ToDouble(txtTargetB_M.Text)
-            .MinBrokeragePercentHigh = Convert.ToDouble(txtTargetB_H.Text)
+            .MinBrokeragePercentLow = CnvtTextToDouble(txtTargetB_L.Text)
+            .MinBrokeragePercentMed = CnvtTextToDouble(txtTargetB_M.Text)
+            .MinBrokeragePercentHigh = CnvtTextToDouble(txtTargetB_H.Text)
             .ImportAsPortfolio = CBool(optImportAsPortfolio.Checked)
             .IntitalCapital = CnvtTextToDouble(txtInitialCapital.Text)
             .TakePositions = CBool(chkAvailPos.Checked)
