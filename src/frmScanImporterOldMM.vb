@@ -464,6 +464,7 @@ Public Class frmScanImporterOldMM
                 chkUPARClose.Checked = ImporterSettings.CloseAllPositions
 
             Catch ex As Exception
+                If Reader IsNot Nothing Then Reader.Close()
                 System.IO.File.Delete(StorageName)
             End Try
 
