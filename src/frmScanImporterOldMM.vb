@@ -190,8 +190,8 @@ Public Class frmScanImporterOldMM
     Private Sub AddBuyTransaction(ByVal CurrentSignalRow As DataRow)
         Dim NewBuy As New BuyDetailsStructure
 
-        NewBuy.ATRVE = CDbl(CurrentSignalRow.Item("ATRVE"))
-        NewBuy.MarketCap = CDbl(CurrentSignalRow.Item("MarketCap"))
+        NewBuy.ATRVE = Val(CurrentSignalRow.Item("ATRVE"))
+        NewBuy.MarketCap = Val(CurrentSignalRow.Item("MarketCap"))
         NewBuy.ShareCategory = _scanimporter.GetShareCategory(NewBuy.MarketCap)
         NewBuy.EntryRiskID = _scanimporter.GetEntryRiskID(NewBuy.ShareCategory, NewBuy.ATRVE, _
                              _scanimporter.UpdateCurrentSignalName(CurrentSignalRow.Item("Signal")))
@@ -245,10 +245,10 @@ Public Class frmScanImporterOldMM
 
         'Get price and qty
         If CurrentSignalRow.Item("ActionPrice") = 0 Then
-            NewBuy.Price = CDbl(CurrentSignalRow.Item("SignalPrice"))
+            NewBuy.Price = Val(CurrentSignalRow.Item("SignalPrice"))
             NewBuy.Quantity = Fix(InitialCapital / NewBuy.Price)
         Else
-            NewBuy.Price = CDbl(CurrentSignalRow.Item("ActionPrice"))
+            NewBuy.Price = Val(CurrentSignalRow.Item("ActionPrice"))
             NewBuy.Quantity = Fix(InitialCapital / NewBuy.Price)
         End If
 
@@ -285,9 +285,9 @@ Public Class frmScanImporterOldMM
         NewSell.IsLighten = False
 
         If CurrentSignalRow.Item("ActionPrice") = 0 Then
-            NewSell.Price = CDbl(CurrentSignalRow.Item("SignalPrice"))
+            NewSell.Price = Val(CurrentSignalRow.Item("SignalPrice"))
         Else
-            NewSell.Price = CDbl(CurrentSignalRow.Item("ActionPrice"))
+            NewSell.Price = Val(CurrentSignalRow.Item("ActionPrice"))
         End If
 
         NewSell.Quantity = Quantity
