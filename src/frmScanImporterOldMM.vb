@@ -330,17 +330,17 @@ Public Class frmScanImporterOldMM
                         "ATRVE, ShareCapCategory, SectorRiskHigh, MarketRiskHigh, TradeRiskID, Quantity, Price, Brokerage, " & _
                         "Comments, Interest, MSPer, PortLev, LevFactor, MarketCap, MVR, ExchangeID, AssetID, DB, SectorName) " & _
                         "VALUES(" & tPortSettings.PortfolioID & "," & CurrentBuyTransaction.AllSold & "," & _
-                        CurrentBuyTransaction.BuyDate.ToOADate & ",'" & CurrentBuyTransaction.ShareCode.Replace("'", "''") & "','" & _
-                        currentShareName & "'," & CurrentBuyTransaction.EntrySignalID & "," & CurrentBuyTransaction.ATRVE & "," & _
+                        Str(CurrentBuyTransaction.BuyDate.ToOADate) & ",'" & CurrentBuyTransaction.ShareCode.Replace("'", "''") & "','" & _
+                        currentShareName & "'," & CurrentBuyTransaction.EntrySignalID & "," & Str(CurrentBuyTransaction.ATRVE) & "," & _
                         CurrentBuyTransaction.ShareCategory & "," & CurrentBuyTransaction.SectorRisk & "," & _
                         CurrentBuyTransaction.MarketRisk & "," & CurrentBuyTransaction.EntryRiskID & "," & _
-                        CurrentBuyTransaction.Quantity & "," & CurrentBuyTransaction.Price & "," & _
-                        CurrentBuyTransaction.Brokerage & ",'" & _
-                        CurrentBuyTransaction.Comments.Replace("'", "''") & "'," & CurrentBuyTransaction.Interest & "," & _
-                        CurrentBuyTransaction.MarketSectorRiskReduction & "," & _
-                        CurrentBuyTransaction.PortfolioLeverage & "," & _
-                        CurrentBuyTransaction.LeverageFactor & "," & CurrentBuyTransaction.MarketCap & "," & _
-                        CurrentBuyTransaction.MVR & "," & CurrentBuyTransaction.ExchangeID & "," & _
+                        CurrentBuyTransaction.Quantity & "," & Str(CurrentBuyTransaction.Price) & "," & _
+                        Str(CurrentBuyTransaction.Brokerage) & ",'" & _
+                        CurrentBuyTransaction.Comments.Replace("'", "''") & "'," & Str(CurrentBuyTransaction.Interest) & "," & _
+                        Str(CurrentBuyTransaction.MarketSectorRiskReduction) & "," & _
+                        Str(CurrentBuyTransaction.PortfolioLeverage) & "," & _
+                        Str(CurrentBuyTransaction.LeverageFactor) & "," & Str(CurrentBuyTransaction.MarketCap) & "," & _
+                        Str(CurrentBuyTransaction.MVR) & "," & CurrentBuyTransaction.ExchangeID & "," & _
                         CurrentBuyTransaction.AssetID & "," & CurrentBuyTransaction.DB & ",'" & CurrentBuyTransaction.SectorName.Replace("'", "''") & "')"
 
             dbRalsaVel.Execute(mySQLText)
@@ -369,9 +369,9 @@ Public Class frmScanImporterOldMM
             mySQLText = "INSERT INTO tblSells (PortfolioID, BuyID, TransactionDate, GALDEVIOExitID, Quantity, Price, " & _
                         "Brokerage, Comments, IsLighten) " & _
                         "VALUES(" & tPortSettings.PortfolioID & "," & CurrentSellTransaction.BuyID & "," & _
-                        CurrentSellTransaction.SellDate.ToOADate & "," & CurrentSellTransaction.ExitSignalID & "," & _
-                        CurrentSellTransaction.Quantity & "," & CurrentSellTransaction.Price & "," & _
-                        CurrentSellTransaction.Brokerage & ",'" & CurrentSellTransaction.Comments.Replace("'", "''") & "'," & _
+                        Str(CurrentSellTransaction.SellDate.ToOADate) & "," & CurrentSellTransaction.ExitSignalID & "," & _
+                        CurrentSellTransaction.Quantity & "," & Str(CurrentSellTransaction.Price) & "," & _
+                        Str(CurrentSellTransaction.Brokerage) & ",'" & CurrentSellTransaction.Comments.Replace("'", "''") & "'," & _
                         CurrentSellTransaction.IsLighten & ")"
 
             dbRalsaVel.Execute(mySQLText)
