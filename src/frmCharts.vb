@@ -732,9 +732,9 @@ Friend Class frmCharts
             For lIndexes = 1 To UBound(tDefaultCharts)
 
                 If tDefaultCharts(lIndexes).bIsOverlay = False Then
-                    ' The portfolio series is added above, so entries containing "1:" are not
+                    ' The portfolio series is added above, so entries starting with "1:" are not
                     ' added again.
-                    If InStr(1, tDefaultCharts(lIndexes).sSeriesName, "1:") = 0 Then
+                    If InStr(1, tDefaultCharts(lIndexes).sSeriesName, "1:") <> 1 Then
 
                         ' A new panel opens only when the panel number differs from the previous
                         ' entry's, so entries must be grouped by panel in order.

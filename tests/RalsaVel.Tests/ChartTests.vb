@@ -169,6 +169,28 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
+    ''' On a leveraged portfolio, an inserted Open Trades - Med chart is kept by Save Layout and
+    ''' reloaded on the next opening.
+    ''' </summary>
+    <TestMethod()> Public Sub LeveragedChartsAreInsertedAndKeptInTheLayout()
+        Dim dbFile As String = Trading()
+        ReadValue(dbFile, "UPDATE tblPortfolios SET IsLeverage = 1")
+        ListExchanges(0).LeveragedEnabled = True
+        GetGlobalSettings()
+        Using answers As New MessageBoxAnswerer()
+            OpenChart(Sub(frm)
+                PickChart("Open Trades - Med")
+                frm.mInsertChart.PerformClick()
+                ClickTool(frm.ToolStrip1, "save_layout")
+            End Sub)
+            OpenChart(Sub(frm)
+                StringAssert.Contains(SeriesOf(frm.StockChartX1), "|11:Open Trades - Med.close")
+                ClickTool(frm.ToolStrip1, "delete_layout")
+            End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' A moving average is drawn on the selected chart; without a selection, or with more
     ''' days than the chart has, the program says so and adds nothing.
     ''' </summary>
