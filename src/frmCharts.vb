@@ -378,7 +378,7 @@ Friend Class frmCharts
                         StockChartX1.AppendValue(sSeriesName & ".close", GetJDate(tCharts(lPos).dDate, StockChartX1), tCharts(lPos).fOpenPL)
                     Case "8:Open Trade Profit %"
                         StockChartX1.AppendValue(sSeriesName & ".close", GetJDate(tCharts(lPos).dDate, StockChartX1), tCharts(lPos).fUPAtRisk)
-                    Case "3:Allocated", "Margin Allocated"
+                    Case "3:Allocated", "3:Margin Allocated"
                         StockChartX1.AppendValue(sSeriesName & ".close", GetJDate(tCharts(lPos).dDate, StockChartX1), tCharts(lPos).fMargin)
                     Case "2:Collateral"
                         StockChartX1.AppendValue(sSeriesName & ".close", GetJDate(tCharts(lPos).dDate, StockChartX1), tCharts(lPos).fCollateral)

@@ -169,8 +169,8 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' On a leveraged portfolio, an inserted Open Trades - Med chart is kept by Save Layout and
-    ''' reloaded on the next opening.
+    ''' On a leveraged portfolio, Margin Allocated removed and inserted again is plotted as before,
+    ''' and an inserted Open Trades - Med chart is kept by Save Layout and reloaded on the next opening.
     ''' </summary>
     <TestMethod()> Public Sub LeveragedChartsAreInsertedAndKeptInTheLayout()
         Dim dbFile As String = Trading()
@@ -179,6 +179,12 @@ Imports System.Reflection
         GetGlobalSettings()
         Using answers As New MessageBoxAnswerer()
             OpenChart(Sub(frm)
+                Dim margin As Double = frm.StockChartX1.GetValue("3:Margin Allocated.close", 65)
+                frm.GetSeriesDetails("3:Margin Allocated.close")
+                frm.mRemoveChart.PerformClick()
+                PickChart("Margin Allocated")
+                frm.mInsertChart.PerformClick()
+                Assert.AreEqual(margin, frm.StockChartX1.GetValue("3:Margin Allocated.close", 65))
                 PickChart("Open Trades - Med")
                 frm.mInsertChart.PerformClick()
                 ClickTool(frm.ToolStrip1, "save_layout")
