@@ -249,7 +249,7 @@ Friend Class frmCharts
         End If
 
         ' The portfolio chart on panel 0 can not be removed.
-        If StockChartX1.CurrentPanel = 0 And sSeries = tPortSettings.PortfolioName Then
+        If StockChartX1.CurrentPanel = 0 And sSeries = "1:" & tPortSettings.PortfolioName Then
             MsgBox("You can not remove the " & tPortSettings.PortfolioName & " chart", MsgBoxStyle.Critical)
             Exit Sub
         End If

@@ -221,13 +221,17 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
-    ''' Remove Chart needs a selected chart, and removing a chart takes its overlay with it.
+    ''' Remove Chart needs a selected chart, the portfolio series can not be deleted from its panel,
+    ''' and removing a chart takes its overlay with it.
     ''' </summary>
     <TestMethod()> Public Sub RemoveChartTakesItsOverlays()
         Trading()
         Using answers As New MessageBoxAnswerer()
             OpenChart(Sub(frm)
                 frm.mRemoveChart.PerformClick()
+                sSeriesName = "1:Charts.close"
+                frm.mnuDeleteSeries_Click(Nothing, EventArgs.Empty)
+                Assert.AreEqual(DefaultCharts, SeriesOf(frm.StockChartX1))
                 frm.GetSeriesDetails("1:Charts.close")
                 PickChart("$XJO")
                 frm.mOverlayIndices.PerformClick()
@@ -235,7 +239,7 @@ Imports System.Reflection
                 frm.mRemoveChart.PerformClick()
                 Assert.AreEqual("0|2:Collateral.close, 0|3:Allocated.close, 1|4:Invested %.close, 2|5:Open Trades.close", SeriesOf(frm.StockChartX1))
             End Sub)
-            Assert.AreEqual("Please select a chart to remove", answers.Texts.Single())
+            CollectionAssert.AreEqual({"Please select a chart to remove", "You can not remove the Charts chart"}, answers.Texts)
         End Using
     End Sub
 
