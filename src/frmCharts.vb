@@ -526,7 +526,7 @@ Friend Class frmCharts
             tValue.Add(fCurrentValue)
 
             For i = 0 To PriceData.Count - 1
-                If PriceData(i).CloseDate >= dNextInvestedDate Then
+                If lInvestedPos <= UBound(tInvested) And PriceData(i).CloseDate >= dNextInvestedDate Then
                     'shares bought or sold 
                     fReturnedInvested = tInvested(lInvestedPos).fAmt - fInvestmentValue
                     fValue += fReturnedInvested / PriceData(i).ClosePrice

@@ -373,6 +373,23 @@ Imports System.Reflection
     End Sub
 
     ''' <summary>
+    ''' A portfolio whose only deposit is on the price date (after its trades) gets the index
+    ''' overlay to its last day, where it is the deposit, without an error.
+    ''' </summary>
+    <TestMethod()> Public Sub OverlayOfAPortfolioWithOneDeposit()
+        Trading(#12/11/2026#)
+        Using answers As New MessageBoxAnswerer()
+            OpenChart(Sub(frm)
+                frm.GetSeriesDetails("1:Charts.close")
+                PickChart("$XJO")
+                frm.mOverlayIndices.PerformClick()
+                Assert.AreEqual(100000.0, frm.StockChartX1.GetValue("1:0:$XJO.close", frm.StockChartX1.RecordCount))
+            End Sub)
+            Assert.AreEqual(0, answers.Texts.Count)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Apply again keeps each series in its colour (the portfolio line in the primary one).
     ''' </summary>
     <TestMethod()> Public Sub ApplyAgainKeepsTheSeriesColours()
